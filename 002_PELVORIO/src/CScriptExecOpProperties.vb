@@ -50,7 +50,7 @@ Public Class CScriptExecOpProperties
                     Dim Code As String = Me.Code
                     m_CodeType.TextObject = Nothing
                     m_CodeType.NumberObject = CType(value, Integer)
-                    ScriptOp.Source = Code.Replace(L, SourceName)
+                    ScriptOp.Source = If(Code Is Nothing, Nothing, Code.Replace(L, SourceName))
                 Else
                     ' Switching to Library drops the inline source; switching back copies the
                     ' library's code in.

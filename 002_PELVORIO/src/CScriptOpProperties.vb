@@ -117,7 +117,7 @@ Public Class CScriptReadOpProperties
 
     Public Function DeviceTypeProperties() As CDevTypeProperties
         ' No device-type properties are looked up when no device is set.
-        If DeviceType = TBGlobals.DevTypes.None Then
+        If DeviceType = TBGlobals.DevTypes.Unknown Then
             Return Nothing
         Else
             Return CDevTypeInputProperties.DeviceTypeProperties(Me.ScriptOp)

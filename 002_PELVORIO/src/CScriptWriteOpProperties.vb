@@ -5,7 +5,7 @@ Public Class CScriptWriteOpProperties
         MyBase.New(ScriptOp)
         ' The op row must belong to an RTScripts DataSet, or the CType throws
         ' InvalidCastException.
-        m_TBSite = CType(ScriptOp.Table.DataSet, RTScripts).TBSite.kc
+        m_TBSite = CType(ScriptOp.Table.DataSet, RTScripts).TBSite.SiteRow()
         m_UsingSharedProps = ScriptOp.UsingSharedProperties
         ' With shared properties, only the two run-at-server rows come from the shared set. All
         ' other settings below are always read from this op's own Properties.
@@ -146,7 +146,7 @@ Public Class CScriptWriteOpProperties
     Public Function DeviceTypeProperties() As CDevTypeProperties
         ' All has no device-specific properties, so Nothing is returned for it.
         Select Case Me.DeviceType
-            Case TBGlobals.DevTypes.All
+            Case TBGlobals.DevTypes.Unknown
                 Return Nothing
             Case Else
                 Return CDevTypeOutputProperties.DeviceTypeProperties(Me.ScriptOp)
@@ -558,6 +558,7 @@ Public Class CScriptWriteOpProperties
         'shuffle record order
         Order = 0
         For Each pair In dicField
+            If Not dicFormat.ContainsKey(pair.Key) Then Continue For
             If pair.Key <> Order Then
                 pair.Value.VALUEORDER = Order
                 dicFormat(pair.Key).VALUEORDER = Order

@@ -14,7 +14,7 @@ Public Class CTBGlobals
     'IDI user id
     Public Function IDIUserID(ByVal TBSite As SiteInfo.TBSITERow) As [Decimal]
 
-        Return TBGlobals.IDIUserID(TBSite)
+        Return TBGlobals.SELVOLINUserID(TBSite)
 
     End Function
 
@@ -35,7 +35,7 @@ Public Class CTBGlobals
     'IDI user id
     Public Function IDIUserID(ByVal SiteID As Integer) As [Decimal]
 
-        Return TBGlobals.IDIUserID(SiteID)
+        Return TBGlobals.SELVOLINUserID(SiteID)
 
     End Function
 

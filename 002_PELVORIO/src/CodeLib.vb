@@ -1131,6 +1131,7 @@ Public Class CodeLib
         ' The site id comes from the first TBSITE row. SITEID goes in before SourceCode, which is
         ' encrypted with it.
         CodeLib.SITEID = Me.m_oSite.TBSITE(0).SITEID
+        CodeLib.ID = 0
         CodeLib.LIBID = LibID
         CodeLib.NAME = Name
         CodeLib.SourceCode = Source

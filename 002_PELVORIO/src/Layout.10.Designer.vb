@@ -98,7 +98,7 @@ Partial Public Class Layout
             Dim ds As Layout = CType(Me.Table.DataSet, Layout)
             
             Dim si As New SiteInfo
-            si.Merge(New SiteInfo.TBSITERow() {ds.TBSite.kc})
+            si.Merge(New SiteInfo.TBSITERow() {ds.TBSite.SiteRow()})
             
             Dim Layout As New Layout(si)
             Layout.EnforceConstraints = False
@@ -370,7 +370,7 @@ Partial Public Class Layout
             Dim ds As Layout = CType(Me.Table.DataSet, Layout)
             
             Dim si As New SiteInfo
-            si.Merge(New SiteInfo.TBSITERow() {ds.TBSite.kc})
+            si.Merge(New SiteInfo.TBSITERow() {ds.TBSite.SiteRow()})
             
             Dim Layout As New Layout(si)
             Layout.EnforceConstraints = False

@@ -127,11 +127,11 @@ Partial Public Class Layout
             'add it to the DATALAYOUT table
             Dim DLNew As DATALAYOUTRow = Layout.DATALAYOUT.NewDATALAYOUTRow
             With DLNew
-                .SITEID = Layout.TBSite.kc.SITEID
+                .SITEID = Layout.TBSite.SiteRow().SITEID
                 .ID = 0
                 'If we are copying the DataLayout that we have within our own site then we need
                 'to make sure that we change the name so that it is different
-                If DL.SITEID = DirectCast(DataSet, Layout).TBSite.kc.SITEID AndAlso Layout.DATALAYOUT.FindByID(DL.ID) IsNot Nothing Then
+                If DL.SITEID = DirectCast(DataSet, Layout).TBSite.SiteRow().SITEID AndAlso Layout.DATALAYOUT.FindByID(DL.ID) IsNot Nothing Then
                     .NAME = "Copy of " & DL.NAME
                 Else
                     .NAME = DL.NAME
@@ -228,7 +228,7 @@ Partial Public Class Layout
                     End If
 
                     If NewCodeLibrary Is Nothing Then
-                        DLNew.CodeLibrary(DATALAYOUTRow.ScriptTypes.PostMap) = dsCodeLib.CODELIBRARY.AddCodeLibraryLike(CodeLibrary, Layout.TBSite.kc)
+                        DLNew.CodeLibrary(DATALAYOUTRow.ScriptTypes.PostMap) = dsCodeLib.CODELIBRARY.AddCodeLibraryLike(CodeLibrary, Layout.TBSite.SiteRow())
                     Else
                         DLNew.CodeLibrary(DATALAYOUTRow.ScriptTypes.PostMap) = NewCodeLibrary
                         SetCodeLibraryLike(NewCodeLibrary, CodeLibrary)
@@ -256,7 +256,7 @@ Partial Public Class Layout
                     End If
 
                     If NewCodeLibrary Is Nothing Then
-                        DLNew.CodeLibrary(DATALAYOUTRow.ScriptTypes.PostRead) = dsCodeLib.CODELIBRARY.AddCodeLibraryLike(CodeLibrary, Layout.TBSite.kc)
+                        DLNew.CodeLibrary(DATALAYOUTRow.ScriptTypes.PostRead) = dsCodeLib.CODELIBRARY.AddCodeLibraryLike(CodeLibrary, Layout.TBSite.SiteRow())
                     Else
                         DLNew.CodeLibrary(DATALAYOUTRow.ScriptTypes.PostRead) = NewCodeLibrary
                         SetCodeLibraryLike(NewCodeLibrary, CodeLibrary)
@@ -284,7 +284,7 @@ Partial Public Class Layout
                     End If
 
                     If NewCodeLibrary Is Nothing Then
-                        DLNew.CodeLibrary(DATALAYOUTRow.ScriptTypes.PreMap) = dsCodeLib.CODELIBRARY.AddCodeLibraryLike(CodeLibrary, Layout.TBSite.kc)
+                        DLNew.CodeLibrary(DATALAYOUTRow.ScriptTypes.PreMap) = dsCodeLib.CODELIBRARY.AddCodeLibraryLike(CodeLibrary, Layout.TBSite.SiteRow())
                     Else
                         DLNew.CodeLibrary(DATALAYOUTRow.ScriptTypes.PreMap) = NewCodeLibrary
                         SetCodeLibraryLike(NewCodeLibrary, CodeLibrary)
@@ -312,7 +312,7 @@ Partial Public Class Layout
                     End If
 
                     If NewCodeLibrary Is Nothing Then
-                        DLNew.CodeLibrary(DATALAYOUTRow.ScriptTypes.PreWrite) = dsCodeLib.CODELIBRARY.AddCodeLibraryLike(CodeLibrary, Layout.TBSite.kc)
+                        DLNew.CodeLibrary(DATALAYOUTRow.ScriptTypes.PreWrite) = dsCodeLib.CODELIBRARY.AddCodeLibraryLike(CodeLibrary, Layout.TBSite.SiteRow())
                     Else
                         DLNew.CodeLibrary(DATALAYOUTRow.ScriptTypes.PreWrite) = NewCodeLibrary
                         SetCodeLibraryLike(NewCodeLibrary, CodeLibrary)
@@ -424,7 +424,7 @@ Partial Public Class Layout
             If e.Row.Table.Columns.Item(TBGlobals.ColumnNames.ID) Is Me.IDColumn AndAlso e.Row.RowState <> Global.System.Data.DataRowState.Deleted AndAlso e.Action = Global.System.Data.DataRowAction.Add AndAlso e.Row.ID = 0 Then
                 Me.IDColumn.ReadOnly = False
                 With DirectCast(Me.DataSet, Layout)
-                    TBGlobals.SetID(DirectCast(Me.DataSet, Layout).TBSite.kc, e.Row, .TBSite(TBGlobals.TableIDs.idDATALAYOUT))
+                    TBGlobals.SetID(DirectCast(Me.DataSet, Layout).TBSite.SiteRow(), e.Row, .TBSite(TBGlobals.TableIDs.idDATALAYOUT))
                 End With
 
                 Me.IDColumn.ReadOnly = True
@@ -482,8 +482,8 @@ Partial Public Class Layout
                 End If
                 If .TBSite Is Nothing = False Then
                     'Clear the CapacityLayout setting
-                    If DirectCast(Me.DataSet, Layout).TBSite.kc.CapacityLayout Is e.Row Then
-                        DirectCast(Me.DataSet, Layout).TBSite.kc.CapacityLayout = Nothing
+                    If DirectCast(Me.DataSet, Layout).TBSite.SiteRow().CapacityLayout Is e.Row Then
+                        DirectCast(Me.DataSet, Layout).TBSite.SiteRow().CapacityLayout = Nothing
                     End If
                     If .TBUserTables Is Nothing = False Then
                         For Each Row As UserTables.TABLEVALUERow In .TBUserTables.TABLEVALUE.Layouts(DLID)

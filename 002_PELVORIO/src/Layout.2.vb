@@ -213,7 +213,7 @@ Partial Public Class Layout
                     m_htRecSetAdding.Item(e.Row) = e.Row
                 End If
             ElseIf e.Row.HasVersion(DataRowVersion.Current) AndAlso e.Row.HasVersion(DataRowVersion.Proposed) Then
-                If e.Row("SUBSETNAME", DataRowVersion.Current) <> e.Row("SUBSETNAME", DataRowVersion.Proposed) Then
+                If e.Row("RECSETID", DataRowVersion.Current) <> e.Row("RECSETID", DataRowVersion.Proposed) Then
                     ' The old record set is captured while the row still holds its current
                     ' SUBSETNAME, so layouts of both the old and the new set can be notified after
                     ' the change.
@@ -346,7 +346,7 @@ Partial Public Class Layout
             ' the name change is reported.
             If e.Row("NAME", DataRowVersion.Current) <> e.Row("NAME", DataRowVersion.Proposed) Then
                 m_htRecordNameChanging(e.Row) = e.Row
-            ElseIf e.Row("RECORDTYPE", DataRowVersion.Current) <> e.Row("RECORDTYPE", DataRowVersion.Proposed) Then
+            ElseIf e.Row("RECTYPE", DataRowVersion.Current) <> e.Row("RECTYPE", DataRowVersion.Proposed) Then
                 m_htRecordTypeChanging(e.Row) = e.Row
             End If
         End If
@@ -407,7 +407,7 @@ Partial Public Class Layout
             ' raises no FieldMoved.
             If e.Row("NAME", DataRowVersion.Current) <> e.Row("NAME", DataRowVersion.Proposed) Then
                 m_htFieldNameChanging(e.Row) = e.Row
-            ElseIf e.Row("POSITION", DataRowVersion.Current) <> e.Row("POSITION", DataRowVersion.Proposed) Then
+            ElseIf e.Row("SEQUENCE", DataRowVersion.Current) <> e.Row("SEQUENCE", DataRowVersion.Proposed) Then
                 m_htFieldMoving(e.Row) = e.Row
             End If
             ' no schema reset here as nothing has been actually changed yet

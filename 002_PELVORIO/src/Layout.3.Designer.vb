@@ -176,7 +176,7 @@ Partial Public Class Layout
         Public Function InputCategories(ByVal DL As DATALAYOUTRow) As CATEGORYLISTRow()
             Dim CL As New ArrayList
             For Each C As CATEGORYLISTRow In DL.InputCategorySet.GetCATEGORYLISTRows
-                Dim cF() As FIELDRow = C(Me.Record)
+                Dim cF() As FIELDRow = C.Fields(Me.Record)
                 For Each F As FIELDRow In cF
                     If F Is Me Then
                         CL.Add(C)
@@ -187,9 +187,9 @@ Partial Public Class Layout
             Return CL.ToArray(GetType(CATEGORYLISTRow))
         End Function
 
-        Default Public Property InputCategory(ByVal DL As DATALAYOUTRow, ByVal CatType As TBGlobals.Categories) As Boolean
+        Public Property InputCategory(ByVal DL As DATALAYOUTRow, ByVal CatType As TBGlobals.Categories) As Boolean
             Get
-                For Each F As FIELDRow In DL.InputCategory(CatType)(Me.Record)
+                For Each F As FIELDRow In DL.InputCategory(CatType).Fields(Me.Record)
                     If F Is Me Then Return True
                 Next
                 Return False
@@ -202,7 +202,7 @@ Partial Public Class Layout
         Public Function OutputCategories(ByVal DL As DATALAYOUTRow) As CATEGORYLISTRow()
             Dim CL As New ArrayList
             For Each C As CATEGORYLISTRow In DL.OutputCategorySet.GetCATEGORYLISTRows
-                Dim cF() As FIELDRow = C(Me.Record)
+                Dim cF() As FIELDRow = C.Fields(Me.Record)
                 For Each F As FIELDRow In cF
                     If F Is Me Then
                         CL.Add(C)
@@ -215,7 +215,7 @@ Partial Public Class Layout
 
         Public Property OutputCategory(ByVal DL As DATALAYOUTRow, ByVal CatType As TBGlobals.Categories) As Boolean
             Get
-                For Each F As FIELDRow In DL.OutputCategory(CatType)(Me.Record)
+                For Each F As FIELDRow In DL.OutputCategory(CatType).Fields(Me.Record)
                     If F Is Me Then Return True
                 Next
                 Return False
@@ -290,7 +290,7 @@ Partial Public Class Layout
         Public Function LayoutInfo() As Layout
             Dim curr As Layout = Me.Table.DataSet
             Dim I As New SiteInfo
-            I.Merge({curr.TBSite._Home})
+            I.Merge({curr.TBSite.SiteRow()})
             Dim ret As New Layout(I)
             ret.EnforceConstraints = False
 

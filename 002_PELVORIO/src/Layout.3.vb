@@ -229,7 +229,7 @@ Partial Public Class Layout
         Dim biglay As Layout = CType(Me.Table.DataSet, Layout)
         Dim siteData As New SiteInfo
 
-        siteData.Merge(New SiteInfo.TBSITERow() {biglay.TBSite.Clone})
+        siteData.Merge(New SiteInfo.TBSITERow() {biglay.TBSite.SiteRow()})
 
         Dim lay As New Layout(siteData)
 
@@ -530,10 +530,10 @@ Partial Public Class Layout
        Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")> _
       Public Property RECORDRow() As RECORDRow
         Get
-          Return CType(Me.GetParentRow(Me.Table.ParentRelations("FK_RL_IDRECORD")), RECORDRow)
+          Return CType(Me.GetParentRow(Me.Table.ParentRelations("FK_RL_IDIRECORD")), RECORDRow)
         End Get
         Set(ByVal value As RECORDRow)
-          Me.SetParentRow(value, Me.Table.ParentRelations("FK_RL_IDRECORD"))
+          Me.SetParentRow(value, Me.Table.ParentRelations("FK_RL_IDIRECORD"))
         End Set
       End Property
 
@@ -873,7 +873,7 @@ Partial Public Class Layout
         Dim biglay As Layout = CType(Me.Table.DataSet, Layout)
         Dim siteData As New SiteInfo
 
-        siteData.Merge(New SiteInfo.TBSITERow() {biglay.TBSite.Clone})
+        siteData.Merge(New SiteInfo.TBSITERow() {biglay.TBSite.SiteRow()})
 
         Dim lay As New Layout(siteData)
 

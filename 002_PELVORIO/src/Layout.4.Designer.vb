@@ -561,10 +561,10 @@ Partial Public Class Layout
          System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>
         Public Property RECORDSETRow() As RECORDSETRow
             Get
-                Return CType(Me.GetParentRow(Me.Table.ParentRelations(ha.hy.bC)), RECORDSETRow)
+                Return CType(Me.GetParentRow(Me.Table.ParentRelations(ha.hy.bC2)), RECORDSETRow)
             End Get
             Set(value As RECORDSETRow)
-                Me.SetParentRow(value, Me.Table.ParentRelations(ha.hy.bC))
+                Me.SetParentRow(value, Me.Table.ParentRelations(ha.hy.bC2))
             End Set
         End Property
 

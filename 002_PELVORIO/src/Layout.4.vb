@@ -338,22 +338,22 @@ Partial Public Class Layout
         <System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Function GetPROPERTIESRows() As PROPERTIESRow()
-            If (Me.Table.ChildRelations("PROPERTIES_VALUESET") Is Nothing) Then
+            If (Me.Table.ChildRelations("FK_PROP_IDIVALUESET") Is Nothing) Then
                 ' Returns an empty array, not Nothing, when the relation is missing.
                 Return New PROPERTIESRow(-1) {}
             Else
-                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("PROPERTIES_VALUESET")),PROPERTIESRow())
+                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("FK_PROP_IDIVALUESET")),PROPERTIESRow())
             End If
         End Function
 
         <System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Function GetVALUERows() As VALUERow()
-            If (Me.Table.ChildRelations("VALUESET_VALUE") Is Nothing) Then
+            If (Me.Table.ChildRelations("FK_VALUE_IDIVALUESET") Is Nothing) Then
                 ' Returns an empty array, not Nothing, when the relation is missing.
                 Return New VALUERow(-1) {}
             Else
-                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("VALUESET_VALUE")),VALUERow())
+                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("FK_VALUE_IDIVALUESET")),VALUERow())
             End If
         End Function
 
@@ -669,10 +669,10 @@ Partial Public Class Layout
             Get
                 ' Uses the VALUESET_VALUE relation. Setting it through SetParentRow also fills
                 ' VALUESETID from the parent key.
-                Return CType(Me.GetParentRow(Me.Table.ParentRelations("VALUESET_VALUE")),VALUESETRow)
+                Return CType(Me.GetParentRow(Me.Table.ParentRelations("FK_VALUE_IDIVALUESET")),VALUESETRow)
             End Get
             Set
-                Me.SetParentRow(value, Me.Table.ParentRelations("VALUESET_VALUE"))
+                Me.SetParentRow(value, Me.Table.ParentRelations("FK_VALUE_IDIVALUESET"))
             End Set
         End Property
 
@@ -716,7 +716,7 @@ Partial Public Class Layout
                 Return CType((VALUETYPE And &HFFFFFF), ValueTypes)
             End Get
             Set(ByVal value As ValueTypes)
-                If IsNull("") Then
+                If IsNull("VALUETYPE") Then
                     VALUETYPE = CType(value, Integer) And &HFFFFFF
                 Else
                     ' Only the low 24 bits are replaced, so the TextType bits in the high byte
@@ -746,7 +746,7 @@ Partial Public Class Layout
                 Return CType((VALUETYPE And &HFF000000), ValueTypes)
             End Get
             Set(ByVal value As ValueTypes)
-                If IsNull("") Then
+                If IsNull("VALUETYPE") Then
                     VALUETYPE = CType(value, Integer) And &HFF000000
                 Else
                     Dim valOld As ValueTypes = CType(VALUETYPE, ValueTypes)

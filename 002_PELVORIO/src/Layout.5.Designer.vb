@@ -174,7 +174,7 @@ Partial Public Class Layout
         Public Function LayoutInfo() As Layout
             Dim master As Layout = DirectCast(Table.DataSet, Layout)
             Dim info As New SiteInfo
-            info.Merge(New SiteInfo.TBSITERow() {master.TBSite.MasterRow})
+            info.Merge(New SiteInfo.TBSITERow() {master.TBSite.SiteRow()})
 
             Dim detached As New Layout(info)
             detached.EnforceConstraints = False
@@ -443,7 +443,7 @@ Partial Public Class Layout
         ''' Gets or sets array of FIELDs at the given <c>Index</c> value.
         ''' </summary>
         ''' <param name="Index">Index  value of the key, corresponding to values 100-199 in the PROPERTIES.VALUE table.</param>
-        Default Public Property Key(ByVal Index As Integer) As FIELDRow()
+        Public Property Key(ByVal Index As Integer) As FIELDRow()
             Get
 
                 Dim propertyIndex As Integer = Index + PROPERTYKEYS_FIRST_INDEX

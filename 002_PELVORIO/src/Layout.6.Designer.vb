@@ -112,7 +112,7 @@ Partial Public Class Layout
         End Function
         
         
-        Default Public Property Script(ScriptType As ScriptTypes) As String
+        Public Property Script(ScriptType As ScriptTypes) As String
             Get
                 Dim idrwalissrc As String = Nothing
                 Dim RecRow As LAYOBJECTINFORow = CType(Me.Table.DataSet,Layout).LAYOBJECTINFO.FindByOBJTYPEOBJID(CInt(ScriptType), Me.ID)
@@ -322,10 +322,10 @@ Partial Public Class Layout
          System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Property RECORDSETRowParent() As RECORDSETRow
             Get
-                Return CType(Me.GetParentRow(Me.Table.ParentRelations("FK_RS_IDIRECORDSET")),RECORDSETRow)
+                Return CType(Me.GetParentRow(Me.Table.ParentRelations("FK_RS_IDIPARENTSET")),RECORDSETRow)
             End Get
             Set(value As RECORDSETRow)
-                Me.SetParentRow(value, Me.Table.ParentRelations("FK_RS_IDIRECORDSET"))
+                Me.SetParentRow(value, Me.Table.ParentRelations("FK_RS_IDIPARENTSET"))
             End Set
         End Property
         
@@ -356,20 +356,20 @@ Partial Public Class Layout
         <System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Function GetRECORDSETRows() As RECORDSETRow()
-            If (Me.Table.ChildRelations("FK_RS_IDIRECORDSET") Is Nothing) Then
+            If (Me.Table.ChildRelations("FK_RS_IDIPARENTSET") Is Nothing) Then
                 Return New RECORDSETRow(-1) {}
             Else
-                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("FK_RS_IDIRECORDSET")),RECORDSETRow())
+                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("FK_RS_IDIPARENTSET")),RECORDSETRow())
             End If
         End Function
         
         <System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Function GetDATALAYOUTRows() As DATALAYOUTRow()
-            If (Me.Table.ChildRelations("FK_DAL_IDIRECORDSET") Is Nothing) Then
+            If (Me.Table.ChildRelations("FK_DL_IDIRECORDSET") Is Nothing) Then
                 Return New DATALAYOUTRow(-1) {}
             Else
-                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("FK_DAL_IDIRECORDSET")),DATALAYOUTRow())
+                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("FK_DL_IDIRECORDSET")),DATALAYOUTRow())
             End If
         End Function
         

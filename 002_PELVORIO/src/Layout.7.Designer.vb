@@ -102,10 +102,10 @@ Partial Public Class Layout
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Property PROPERTIESRow() As PROPERTIESRow
             Get
-                Return CType(Me.GetParentRow(Me.Table.ParentRelations("PROPERTIES_RECORD")),PROPERTIESRow)
+                Return CType(Me.GetParentRow(Me.Table.ParentRelations("FK_REC_IDIPROP")),PROPERTIESRow)
             End Get
             Set
-                Me.SetParentRow(value, Me.Table.ParentRelations("PROPERTIES_RECORD"))
+                Me.SetParentRow(value, Me.Table.ParentRelations("FK_REC_IDIPROP"))
             End Set
         End Property
         
@@ -148,20 +148,20 @@ Partial Public Class Layout
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Function GetFIELDRows() As FIELDRow()
-            If (Me.Table.ChildRelations("FIELD_RECORD") Is Nothing) Then
+            If (Me.Table.ChildRelations("FK_FIELD_IDIRECORD") Is Nothing) Then
                 Return New FIELDRow(-1) {}
             Else
-                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("FIELD_RECORD")),FIELDRow())
+                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("FK_FIELD_IDIRECORD")),FIELDRow())
             End If
         End Function
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Function GetRECORDLISTRows() As RECORDLISTRow()
-            If (Me.Table.ChildRelations("RECORD_RECORDLIST") Is Nothing) Then
+            If (Me.Table.ChildRelations("FK_RL_IDIRECORD") Is Nothing) Then
                 Return New RECORDLISTRow(-1) {}
             Else
-                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("RECORD_RECORDLIST")),RECORDLISTRow())
+                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("FK_RL_IDIRECORD")),RECORDLISTRow())
             End If
         End Function
         
@@ -350,7 +350,7 @@ Partial Public Class Layout
 
             Dim Result As PELVORIO.SiteInfo
             Result = New SiteInfo
-            Result.Merge(New SiteInfo.TBSITERow() {FilteredDatabase.TBSite.SITEROW})
+            Result.Merge(New SiteInfo.TBSITERow() {FilteredDatabase.TBSite.SiteRow()})
 
             Dim rvLayout As Layout
             rvLayout = New Layout(Result)

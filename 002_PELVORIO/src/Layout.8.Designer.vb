@@ -505,10 +505,10 @@ Partial Public Class Layout
         <DebuggerNonUserCodeAttribute(),  _
          CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Function GetRECORDRows() As RECORDRow()
-            If (Me.Table.ChildRelations(ha.hy.bE()) Is Nothing) Then
+            If (Me.Table.ChildRelations(ha.hy.bE2()) Is Nothing) Then
                 Return New RECORDRow(-1) {}
             Else
-                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations(ha.hy.bE())),RECORDRow())
+                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations(ha.hy.bE2())),RECORDRow())
             End If
         End Function
         

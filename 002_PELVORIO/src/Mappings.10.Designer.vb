@@ -432,11 +432,11 @@ Partial Public Class Mappings
             Return CType(recs.ToArray(GetType(RECORDRow)), RECORDRow())
         End Function
 
-        Default Public ReadOnly Property MapsTo(ByVal Rec As RECORDRow, Optional ByVal CheckChildren As Boolean = False) As Boolean
+        Public ReadOnly Property MapsTo(ByVal Rec As RECORDRow, Optional ByVal CheckChildren As Boolean = False) As Boolean
             Get
                 Dim map As MAPPINGRow
                 For Each map In Mappings()
-                    If map(Rec) Then Return True
+                    If map.MapsTo(Rec) Then Return True
                 Next
                 If CheckChildren AndAlso Rec.RecordLists(0).SubSet IsNot Nothing Then
                     Dim s As RECORDLISTRow
@@ -449,17 +449,17 @@ Partial Public Class Mappings
             End Get
         End Property
 
-        Default Public ReadOnly Property MapsTo(ByVal fld As FIELDRow, Optional ByVal CheckWiths As Boolean = True) As Boolean
+        Public ReadOnly Property MapsTo(ByVal fld As FIELDRow, Optional ByVal CheckWiths As Boolean = True) As Boolean
             Get
                 Dim map As MAPPINGRow
                 If CheckWiths Then
                     For Each map In Mappings()
-                        If map(fld) Then Return True
+                        If map.MapsTo(fld) Then Return True
                     Next
                 Else 'just see if the first from set includes this field
                     If Mappings.Length > 0 Then
                         map = Mappings(0)
-                        If map(fld) Then Return True
+                        If map.MapsTo(fld) Then Return True
                     End If
                 End If
                 Return False
@@ -469,7 +469,7 @@ Partial Public Class Mappings
         Public Function MappingsInfo() As Mappings
             Dim ds As Mappings = CType(Me.Table.DataSet, Mappings)
             Dim di As New SiteInfo()
-            di.Merge(New SiteInfo.TBSITERow() {ds.TBSite.GetSitesAndChildren})
+            di.Merge(New SiteInfo.TBSITERow() {ds.TBSite.SiteRow()})
             di.SetTBLayout(ds.TBLayout, False)
             Dim m As New Mappings(di)
             m.EnforceConstraints = False

@@ -80,7 +80,7 @@ Partial Public Class Mappings
                         AndAlso (e.Row.ID = 0)))) Then
                 Me.IDColumn.ReadOnly = false
                 Dim Mappings As Mappings = CType(Me.DataSet,Mappings)
-                TBGlobals.SetID(Mappings.TBSite.kc, e.Row, Mappings.TBSite.Item(TBGlobals.TableIDs.idMAPFROM))
+                TBGlobals.SetID(Mappings.TBSite.SiteRow(), e.Row, Mappings.TBSite(TBGlobals.TableIDs.idMAPFROM))
                 Me.IDColumn.ReadOnly = true
                 If (e.Row.HasTranslations AndAlso (e.Row.ID <> 0)) Then e.Row.Translations.NAME = String.Format(My.Resources.MappingTranslationName, e.Row.ID)
                 If (e.Row.HasReplacements AndAlso (e.Row.ID <> 0)) Then e.Row.Replacements.NAME = String.Format(My.Resources.MappingReplacementName, e.Row.ID)
@@ -423,7 +423,7 @@ Partial Public Class Mappings
         Public Function AddFromSet(ByVal Name As String) As MAPFROMSETRow
             Dim Mappings As Mappings = CType(Me.DataSet,Mappings)
             Dim NewMAPFROMSETRow As MAPFROMSETRow = Me.NewMAPFROMSETRow
-            NewMAPFROMSETRow.SITEID = Mappings.TBSite.kc.SITEID
+            NewMAPFROMSETRow.SITEID = Mappings.TBSite.SiteRow().SITEID
             NewMAPFROMSETRow.ID = 0
             NewMAPFROMSETRow.NAME = Name
             Me.AddMAPFROMSETRow(NewMAPFROMSETRow)
@@ -437,7 +437,7 @@ Partial Public Class Mappings
                         AndAlso (e.Row.ID = 0)))) Then
                 Me.IDColumn.ReadOnly = false
                 Dim Mappings As Mappings = CType(Me.DataSet,Mappings)
-                TBGlobals.SetID(Mappings.TBSite.kc, e.Row, Mappings.TBSite.Item(TBGlobals.TableIDs.idMAPFROMSET))
+                TBGlobals.SetID(Mappings.TBSite.SiteRow(), e.Row, Mappings.TBSite(TBGlobals.TableIDs.idMAPFROMSET))
                 Me.IDColumn.ReadOnly = true
                 If (e.Row.HasReplacements AndAlso (e.Row.ID <> 0)) Then e.Row.Replacements.NAME = String.Format(My.Resources.MappingReplacementName, e.Row.ID)
                 If (e.Row.HasTranslations AndAlso (e.Row.ID <> 0)) Then e.Row.Translations.NAME = String.Format(My.Resources.MappingTranslationName, e.Row.ID)

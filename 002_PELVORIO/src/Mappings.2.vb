@@ -54,7 +54,7 @@ Partial Class Mappings
                     ' True.
                     Dim Value As MAPVALUERow = Properties.Value(0,2)
                     If ((Not (Value) Is Nothing)  _
-                                AndAlso (Value.NumType = Global.TBGlobals.ValueTypes.vtBoolean)) Then
+                                AndAlso (Value.NumType = Global.PELVORIO.TBGlobals.ValueTypes.vtBoolean)) Then
                         Return CType(Value.NumberObject,Boolean)
                     End If
                 End If
@@ -160,9 +160,9 @@ Partial Class Mappings
                 Dim p As MAPPROPERTIESRow = DS.MAPPROPERTIES.NewMAPPROPERTIESRow
                 p.SITEID = Me.SITEID
                 p.ID = 0
-                p.DatasetType = Global.TBGlobals.DatasetTypes.DSMappings
+                p.DatasetType = Global.PELVORIO.TBGlobals.DatasetTypes.DSMappings
                 p.NAME = (Global.StringTable.Texts.PropertiesNamePrefix() & Me.NAME)
-                p.MAPVALUESETRow = DS.MAPVALUESET.AddMAPVALUESETRow(Me.SITEID, 0, Global.TBGlobals.DatasetTypes.DSMappings, (Global.StringTable.Texts.ValueSetNamePrefix() & Me.NAME))
+                p.MAPVALUESETRow = DS.MAPVALUESET.AddMAPVALUESETRow(Me.SITEID, 0, Global.PELVORIO.TBGlobals.DatasetTypes.DSMappings, (Global.StringTable.Texts.ValueSetNamePrefix() & Me.NAME))
                 DS.MAPPROPERTIES.AddMAPPROPERTIESRow(p)
                 Me.MAPPROPERTIESRow = p
             End If
@@ -191,7 +191,7 @@ Partial Class Mappings
                 p.ID = 0
                 ' The dataset type is always DSMappings; only the value set's DSTYPE comes from
                 ' the template.
-                p.DatasetType = Global.TBGlobals.DatasetTypes.DSMappings
+                p.DatasetType = Global.PELVORIO.TBGlobals.DatasetTypes.DSMappings
                 p.NAME = (Global.StringTable.Texts.PropertiesNamePrefix() & Me.NAME)
                 Dim vs As MAPVALUESETRow = DS.MAPVALUESET.NewMAPVALUESETRow
                 With vs
@@ -220,7 +220,7 @@ Partial Class Mappings
         Public Function MappingsInfo() As Mappings
             Dim DS As Mappings = CType(Me.Table.DataSet,Mappings)
             Dim SI As New SiteInfo
-            SI.Merge(New SiteInfo.TBSITERow() {DS.TBSite.CurrentSiteRow})
+            SI.Merge(New SiteInfo.TBSITERow() {DS.TBSite.SiteRow()})
             SI.SetTBLayout(DS.TBLayout,  False)
             Dim mInfo As New Mappings(SI)
             ' Constraints are off because this mapping row is merged without its parent group and

@@ -134,10 +134,10 @@ Partial Public Class Mappings
             Get
                 ' GetParentRow returns Nothing when no MAPPROPERTIES row matches PROPID, so
                 ' callers must allow for Nothing.
-                Return CType(Me.GetParentRow(Me.Table.ParentRelations("FK_MAPPINGGROUP_MAPPROPERTIES")), MAPPROPERTIESRow)
+                Return CType(Me.GetParentRow(Me.Table.ParentRelations("FK_MG_IDIPROP")), MAPPROPERTIESRow)
             End Get
             Set(ByVal value As MAPPROPERTIESRow)
-                Me.SetParentRow(value, Me.Table.ParentRelations("FK_MAPPINGGROUP_MAPPROPERTIES"))
+                Me.SetParentRow(value, Me.Table.ParentRelations("FK_MG_IDIPROP"))
             End Set
         End Property
 
@@ -146,10 +146,10 @@ Partial Public Class Mappings
         Public Property MAPPINGSETRow() As MAPPINGSETRow
             Get
                 ' This returns Nothing when MAPPINGSETID is null or has no matching set.
-                Return CType(Me.GetParentRow(Me.Table.ParentRelations("FK_MAPPINGGROUP_MAPPINGSET")), MAPPINGSETRow)
+                Return CType(Me.GetParentRow(Me.Table.ParentRelations("FK_MAPPINGSET_IDIMAPPINGGROUP")), MAPPINGSETRow)
             End Get
             Set(ByVal value As MAPPINGSETRow)
-                Me.SetParentRow(value, Me.Table.ParentRelations("FK_MAPPINGGROUP_MAPPINGSET"))
+                Me.SetParentRow(value, Me.Table.ParentRelations("FK_MAPPINGSET_IDIMAPPINGGROUP"))
             End Set
         End Property
 
@@ -232,10 +232,10 @@ Partial Public Class Mappings
         Public Property MAPPINGGROUPRow() As MAPPINGGROUPRow
             Get
                 ' This returns Nothing when MAPPINGGROUPID is null or has no matching group.
-                Return CType(Me.GetParentRow(Me.Table.ParentRelations("FK_MAPPINGCONDITION_MAPPINGGROUP")), MAPPINGGROUPRow)
+                Return CType(Me.GetParentRow(Me.Table.ParentRelations("FK_IDIMAPPINGCONDITION_IDIMAPPINGGROUP")), MAPPINGGROUPRow)
             End Get
             Set(ByVal value As MAPPINGGROUPRow)
-                Me.SetParentRow(value, Me.Table.ParentRelations("FK_MAPPINGCONDITION_MAPPINGGROUP"))
+                Me.SetParentRow(value, Me.Table.ParentRelations("FK_IDIMAPPINGCONDITION_IDIMAPPINGGROUP"))
             End Set
         End Property
 
@@ -383,7 +383,7 @@ Partial Public Class Mappings
             Dim dsSite As New SiteInfo()
             ' The new dataset gets this site's row and the same layout. Those are the only site
             ' data carried over.
-            dsSite.Merge(New SiteInfo.TBSITERow() {dsMappings.TBSite.GetSiteRow()})
+            dsSite.Merge(New SiteInfo.TBSITERow() {dsMappings.TBSite.SiteRow()})
             dsSite.SetTBLayout(dsMappings.TBLayout, False)
             Dim result As New Mappings(dsSite)
             ' Only this condition and its sets are merged into the new dataset, not its group or

@@ -141,7 +141,7 @@ Partial Public Class Mappings
                 e.Row.ID = 0 Then
                 IDColumn.ReadOnly = False
                 'changed to use base value for IDStart in ClassConstructor keeps changing with rollback...
-                TBGlobals.SetID(CType(DataSet, Mappings).TBSite.MakeRow(), e.Row, CType(DataSet, Mappings).TBSite.ID(TBGlobals.TableIDs.idMAPPINGGROUP))
+                TBGlobals.SetID(CType(DataSet, Mappings).TBSite.SiteRow(), e.Row, CType(DataSet, Mappings).TBSite(TBGlobals.TableIDs.idMAPPINGGROUP))
                 IDColumn.ReadOnly = True
             End If
         End Sub
@@ -251,10 +251,10 @@ Partial Public Class Mappings
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>
         Public Property MAPPROPERTIESRow As MAPPROPERTIESRow
             Get
-                Return CType(Me.GetParentRow(Me.Table.ParentRelations("")), MAPPROPERTIESRow)
+                Return CType(Me.GetParentRow(Me.Table.ParentRelations("FK_MF_IDIPROP")), MAPPROPERTIESRow)
             End Get
             Set(value As MAPPROPERTIESRow)
-                Me.SetParentRow(value, Me.Table.ParentRelations(""))
+                Me.SetParentRow(value, Me.Table.ParentRelations("FK_MF_IDIPROP"))
             End Set
         End Property
 
@@ -262,10 +262,10 @@ Partial Public Class Mappings
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>
         Public Property MAPFROMSETRow As MAPFROMSETRow
             Get
-                Return CType(Me.GetParentRow(Me.Table.ParentRelations("")), MAPFROMSETRow)
+                Return CType(Me.GetParentRow(Me.Table.ParentRelations("FK_MF_IDIMAPFROMSET")), MAPFROMSETRow)
             End Get
             Set(value As MAPFROMSETRow)
-                Me.SetParentRow(value, Me.Table.ParentRelations(""))
+                Me.SetParentRow(value, Me.Table.ParentRelations("FK_MF_IDIMAPFROMSET"))
             End Set
         End Property
 
@@ -281,16 +281,6 @@ Partial Public Class Mappings
             Me(Me.tableMAPFROM.PROPIDColumn) = Global.System.Convert.DBNull
         End Sub
 
-        Public Enum MAPFROMFormats
-            LJ = 0
-            RJ
-            R0
-            Custom
-        End Enum
-        Public Enum MAPFROMTRANSDefaults
-            Input = 0
-            Constant
-        End Enum
 
         Const PROPERTY_INDEX As Integer = 0
         Const OFFSET_ORDER As Integer = 0

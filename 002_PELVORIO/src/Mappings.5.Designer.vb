@@ -238,10 +238,10 @@ Partial Public Class Mappings
          System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Property MAPPROPERTIESRow() As MAPPROPERTIESRow
             Get
-                Return CType(Me.GetParentRow(Me.Table.ParentRelations("MAPPROPERTIES_MAPFROMSET")),MAPPROPERTIESRow)
+                Return CType(Me.GetParentRow(Me.Table.ParentRelations("FK_MFS_IDIPROP")),MAPPROPERTIESRow)
             End Get
             Set
-                Me.SetParentRow(value, Me.Table.ParentRelations("MAPPROPERTIES_MAPFROMSET"))
+                Me.SetParentRow(value, Me.Table.ParentRelations("FK_MFS_IDIPROP"))
             End Set
         End Property
         
@@ -272,40 +272,40 @@ Partial Public Class Mappings
         <System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Function GetMAPPINGCONDITIONRowsByFK_LEFT_FROM() As MAPPINGCONDITIONRow()
-            If (Me.Table.ChildRelations("FK_MAPPINGCONDITION_LEFT_FROM") Is Nothing) Then
+            If (Me.Table.ChildRelations("FK_LEFT_FROM") Is Nothing) Then
                 Return New MAPPINGCONDITIONRow(-1) {}
             Else
-                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("FK_MAPPINGCONDITION_LEFT_FROM")),MAPPINGCONDITIONRow())
+                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("FK_LEFT_FROM")),MAPPINGCONDITIONRow())
             End If
         End Function
         
         <System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Function GetMAPPINGCONDITIONRowsByFK_RIGHT_FROM() As MAPPINGCONDITIONRow()
-            If (Me.Table.ChildRelations("FK_MAPPINGCONDITION_RIGHT_FROM") Is Nothing) Then
+            If (Me.Table.ChildRelations("FK_RIGHT_FROM") Is Nothing) Then
                 Return New MAPPINGCONDITIONRow(-1) {}
             Else
-                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("FK_MAPPINGCONDITION_RIGHT_FROM")),MAPPINGCONDITIONRow())
+                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("FK_RIGHT_FROM")),MAPPINGCONDITIONRow())
             End If
         End Function
         
         <System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Function GetMAPFROMRows() As MAPFROMRow()
-            If (Me.Table.ChildRelations("FK_MAPFROM_MAPFROMSET") Is Nothing) Then
+            If (Me.Table.ChildRelations("FK_MF_IDIMAPFROMSET") Is Nothing) Then
                 Return New MAPFROMRow(-1) {}
             Else
-                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("FK_MAPFROM_MAPFROMSET")),MAPFROMRow())
+                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("FK_MF_IDIMAPFROMSET")),MAPFROMRow())
             End If
         End Function
         
         <System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Function GetMAPPINGRows() As MAPPINGRow()
-            If (Me.Table.ChildRelations("FK_MAPPING_MAPFROMSET") Is Nothing) Then
+            If (Me.Table.ChildRelations("FK_MAP_IDIMAPFROMSET") Is Nothing) Then
                 Return New MAPPINGRow(-1) {}
             Else
-                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("FK_MAPPING_MAPFROMSET")),MAPPINGRow())
+                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("FK_MAP_IDIMAPFROMSET")),MAPPINGRow())
             End If
         End Function
         

@@ -29,7 +29,7 @@ Partial Public Class Mappings
                     fromTableField = Me.MapFromTblFields(0) 'fields of layout or tables, so evaluations are simple
                     length = IIf(fromMap.Length > 0, fromMap.Length, fromTableField.LENGTH)
                 Else
-                    Throw New Exception(hy.eS)
+                    Throw New Exception(hy.eS3)
                 End If
 
             Else
@@ -53,7 +53,7 @@ Partial Public Class Mappings
                                 length += fromTableField.LENGTH
                             Else
                                 Select Case fromMap.MapFrom.ToString
-                                    Case hy.ee, hy.eF, hy.eG, hy.ef, hy.eg, hy.eH, hy.eh, hy.eI
+                                    Case hy.ee, hy.eF, hy.eG, hy.ef2, hy.eg2, hy.eH, hy.eh2, hy.eI
                                         length += 10
                                     Case Else
                                         length += fromMap.MapFrom.ToString.Length
@@ -67,13 +67,13 @@ Partial Public Class Mappings
             End If
 
             'add field
-            newTable.AddField(hy.eJ, hy.ej, hy.c, hy.c, TBGlobals.DataTypes.String, length, 0, True, 0)
+            newTable.AddField(hy.eJ, hy.ej2, hy.c, hy.c, TBGlobals.DataTypes.String, length, 0, True, 0)
             If Not ToField Is Nothing Then
                 newTable.AddField(hy.eK,
-                                  hy.ek, hy.c, ToField.CurrentFormat.Format, ToField.TypeOfData, ToField.Length, ToField.Decimals, False, 0)
+                                  hy.ek2, hy.c, ToField.CurrentFormat.Format, ToField.TypeOfData, ToField.Length, ToField.Decimals, False, 0)
             Else
                 newTable.AddField(hy.eK,
-                                  hy.ek, hy.c, hy.K, TBGlobals.DataTypes.String, Math.Max(length, 250), 0, False, 0)
+                                  hy.ek2, hy.c, hy.K, TBGlobals.DataTypes.String, Math.Max(length, 250), 0, False, 0)
             End If
 
             newTable.CaseSensitive = True
@@ -195,7 +195,7 @@ Partial Public Class Mappings
             End Set
         End Property
         Public Function MakeReplaceTable(ByVal ToField As Layout.FIELDRow) As UserTables.TABLELAYOUTRow
-            Dim newTable As UserTables.TABLELAYOUTRow = CType(Me.Table.DataSet,Mappings).TBUserTables.TABLELAYOUT.AddTableLayout(Me.SITEID, String.Format(hy.Es,Me.ID), TBGlobals.DataObject.Review, hy.es, 0)
+            Dim newTable As UserTables.TABLELAYOUTRow = CType(Me.Table.DataSet,Mappings).TBUserTables.TABLELAYOUT.AddTableLayout(Me.SITEID, String.Format(hy.Es2,Me.ID), TBGlobals.DataObject.Review, hy.es4, 0)
             Dim fromMap As MAPFROMRow
             Dim fromField As Layout.FIELDRow
             Dim fromTableField As UserTables.TABLEFIELDRow
@@ -210,7 +210,7 @@ Partial Public Class Mappings
                     fromTableField = Me.MapFromTblFields(0) 'fields of layout or tables, so evaluations are simple
                     length = IIf(fromMap.Length > 0, fromMap.Length, fromTableField.LENGTH)
                 Else
-                    Throw New Exception(hy.eS)
+                    Throw New Exception(hy.eS3)
                 End If
 
             Else
@@ -233,7 +233,7 @@ Partial Public Class Mappings
                             length += fromTableField.LENGTH
                         Else
                             Select Case fromMap.MapFrom.ToString
-                                Case hy.ee, hy.eF, hy.eG, hy.ef, hy.eg, hy.eH, hy.eh, hy.eI
+                                Case hy.ee, hy.eF, hy.eG, hy.ef2, hy.eg2, hy.eH, hy.eh2, hy.eI
                                     length += 10
                                 Case Else
                                     length += fromMap.MapFrom.ToString.Length
@@ -244,13 +244,13 @@ Partial Public Class Mappings
             End If
 
             'add field
-            newTable.AddField(hy.eL, hy.el, hy.c, hy.c, TBGlobals.DataTypes.String, length, 0, True, 0)
+            newTable.AddField(hy.eL, hy.el2, hy.c, hy.c, TBGlobals.DataTypes.String, length, 0, True, 0)
            If Not ToField Is Nothing Then
                 newTable.AddField(hy.eM,
-                                  hy.em, hy.c, ToField.CurrentFormat.Format, ToField.TypeOfData, ToField.Length, ToField.Decimals, False, 0)
+                                  hy.em2, hy.c, ToField.CurrentFormat.Format, ToField.TypeOfData, ToField.Length, ToField.Decimals, False, 0)
             Else
                 newTable.AddField(hy.eM,
-                                  hy.em, hy.c, hy.K, TBGlobals.DataTypes.String, Math.Max(length, 250), 0, False, 0)
+                                  hy.em2, hy.c, hy.K, TBGlobals.DataTypes.String, Math.Max(length, 250), 0, False, 0)
             End If
 
             newTable.CaseSensitive = True
@@ -336,7 +336,7 @@ Partial Public Class Mappings
                 Try 
                     Return CType(Me(Me.tableMAPPING.NAMEColumn),String)
                 Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException(hy.eu, e)
+                    Throw New Global.System.Data.StrongTypingException(hy.eu2, e)
                 End Try
             End Get
             Set
@@ -366,7 +366,7 @@ Partial Public Class Mappings
                 Try 
                     Return CType(Me(Me.tableMAPPING.MAPFROMSETIDColumn),Decimal)
                 Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException(hy.ev, e)
+                    Throw New Global.System.Data.StrongTypingException(hy.ev2, e)
                 End Try
             End Get
             Set
@@ -396,7 +396,7 @@ Partial Public Class Mappings
                 Try 
                     Return CType(Me(Me.tableMAPPING.PROPIDColumn),Decimal)
                 Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException(hy.ew, e)
+                    Throw New Global.System.Data.StrongTypingException(hy.ew2, e)
                 End Try
             End Get
             Set
@@ -430,10 +430,10 @@ Partial Public Class Mappings
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Property MAPPROPERTIESRow() As MAPPROPERTIESRow
             Get
-                Return CType(Me.GetParentRow(Me.Table.ParentRelations(hy.bo)),MAPPROPERTIESRow)
+                Return CType(Me.GetParentRow(Me.Table.ParentRelations(hy.bo2)),MAPPROPERTIESRow)
             End Get
             Set
-                Me.SetParentRow(value, Me.Table.ParentRelations(hy.bo))
+                Me.SetParentRow(value, Me.Table.ParentRelations(hy.bo2))
             End Set
         End Property
         
@@ -569,7 +569,7 @@ Partial Public Class Mappings
                     oldReplaceLayout = dsUserTables.TABLELAYOUT.FindByID(oldValue.VALUENUMBER)
                     If Not oldReplaceLayout Is Nothing Then
                         data = dsTableData.TBLDATA.FindByTBLID(oldReplaceLayout.ID)
-                        newLayout = dataMappings.TBUserTables.TABLELAYOUT.AddTableLayoutLike(oldReplaceLayout, data, False, False, String.Format(hy.Es, newSet.ID))
+                        newLayout = dataMappings.TBUserTables.TABLELAYOUT.AddTableLayoutLike(oldReplaceLayout, data, False, False, String.Format(hy.Es2, newSet.ID))
                         newValue = newSet(False).Value(0, MFS_REPLACE_ORDER)
                         If newValue Is Nothing Then
                             newValue = newSet(False).AddNumberValue(oldValue.VALUEINDEX, oldValue.VALUEORDER, newLayout)

@@ -171,7 +171,7 @@ Partial Public Class Mappings
                 If (Not (Me.MAPPROPERTIESRow) Is Nothing) Then
                     Dim Value As MAPVALUERow = Me.MAPPROPERTIESRow.Value(INPUT_ORDER, 0)
                     If ((Not (Value) Is Nothing)  _
-                                AndAlso (Value.NumType = Global.TBGlobals.ValueTypes.vtLayout)) Then
+                                AndAlso (Value.NumType = Global.PELVORIO.TBGlobals.ValueTypes.vtLayout)) Then
                         Return CType(Value.NumberObject,Layout.DATALAYOUTRow)
                     End If
                 End If
@@ -195,7 +195,7 @@ Partial Public Class Mappings
                 If (Not (Me.MAPPROPERTIESRow) Is Nothing) Then
                     Dim Value As MAPVALUERow = Me.MAPPROPERTIESRow.Value(INPUT_ORDER, OUTPUT_ORDER)
                     If ((Not (Value) Is Nothing)  _
-                                AndAlso (Value.NumType = Global.TBGlobals.ValueTypes.vtLayout)) Then
+                                AndAlso (Value.NumType = Global.PELVORIO.TBGlobals.ValueTypes.vtLayout)) Then
                         Return CType(Value.NumberObject,Layout.DATALAYOUTRow)
                     End If
                 End If
@@ -219,7 +219,7 @@ Partial Public Class Mappings
                 If (Not (Me.Properties) Is Nothing) Then
                     Dim Value As MAPVALUERow = Me.Properties.Value(INPUT_ORDER, EDITABLE_ORDER)
                     If ((Not (Value) Is Nothing)  _
-                                AndAlso (Value.NumType = Global.TBGlobals.ValueTypes.vtBoolean)) Then
+                                AndAlso (Value.NumType = Global.PELVORIO.TBGlobals.ValueTypes.vtBoolean)) Then
                         Return CType(Value.NumberObject,Boolean)
                     End If
                 End If
@@ -261,7 +261,7 @@ Partial Public Class Mappings
                 If (Not (Me.Properties) Is Nothing) Then
                     Dim Value As MAPVALUERow = Me.Properties.Value(INPUT_ORDER, HIDDEN_ORDER)
                     If ((Not (Value) Is Nothing)  _
-                                AndAlso (Value.NumType = Global.TBGlobals.ValueTypes.vtBoolean)) Then
+                                AndAlso (Value.NumType = Global.PELVORIO.TBGlobals.ValueTypes.vtBoolean)) Then
                         Return CType(Value.NumberObject,Boolean)
                     End If
                 End If
@@ -283,7 +283,7 @@ Partial Public Class Mappings
         Public Function MappingsInfo() As Mappings
             Dim DS As Mappings = CType(Me.Table.DataSet,Mappings)
             Dim SI As New SiteInfo
-            SI.Merge(New SiteInfo.TBSITERow() {DS.TBSite.CurrentSiteRow})
+            SI.Merge(New SiteInfo.TBSITERow() {DS.TBSite.SiteRow()})
             SI.SetTBLayout(DS.TBLayout,  False)
             Dim mInfo As New Mappings(SI)
             mInfo.EnforceConstraints = false
@@ -329,7 +329,7 @@ Partial Public Class Mappings
             If (Not OutputLayout Is Nothing) AndAlso (OutputLayout.OutputCategory(CatType).Fields.length > 0) Then
                 For Each mpg As MAPPINGGROUPRow In Me.MappingGroups
                     If IncludeDisabled OrElse mpg.Enabled Then
-                        If (mpg.Mappings.Length > 0) AndAlso (Not mpg.Mappings(0).ToField Is Nothing) AndAlso (Not OutputLayout.OutputCategory(CatType).FieldSet(mpg.Mappings(0).ToField.ID) Is Nothing) Then
+                        If (mpg.Mappings.Length > 0) AndAlso (Not mpg.Mappings(0).ToField Is Nothing) AndAlso (Array.IndexOf(OutputLayout.OutputCategory(CatType).Fields, mpg.Mappings(0).ToField) >= 0) Then
                             aMPG.Add(mpg)
                         End If
                     End If
@@ -350,9 +350,9 @@ Partial Public Class Mappings
                 Dim p As MAPPROPERTIESRow = DS.MAPPROPERTIES.NewMAPPROPERTIESRow
                 p.SITEID = SITEID
                 p.ID = 0
-                p.DatasetType = Global.TBGlobals.DatasetTypes.DSMappings
+                p.DatasetType = Global.PELVORIO.TBGlobals.DatasetTypes.DSMappings
                 p.NAME = (Global.StringTable.Texts.PropertiesNamePrefix() & Me.NAME)
-                p.MAPVALUESETRow = DS.MAPVALUESET.AddMAPVALUESETRow(SITEID, 0, Global.TBGlobals.DatasetTypes.DSMappings, (Global.StringTable.Texts.ValueSetNamePrefix() & Me.NAME))
+                p.MAPVALUESETRow = DS.MAPVALUESET.AddMAPVALUESETRow(SITEID, 0, Global.PELVORIO.TBGlobals.DatasetTypes.DSMappings, (Global.StringTable.Texts.ValueSetNamePrefix() & Me.NAME))
                 DS.MAPPROPERTIES.AddMAPPROPERTIESRow(p)
                 Me.MAPPROPERTIESRow = p
             End If

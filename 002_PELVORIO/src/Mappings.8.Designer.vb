@@ -99,10 +99,10 @@ Partial Public Class Mappings
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Property MAPVALUESETRow() As MAPVALUESETRow
             Get
-                Return CType(Me.GetParentRow(Me.Table.ParentRelations("MAPVALUESET_MAPPROPERTIES")),MAPVALUESETRow)
+                Return CType(Me.GetParentRow(Me.Table.ParentRelations("FK_PROP_IDIVALUESET")),MAPVALUESETRow)
             End Get
             Set
-                Me.SetParentRow(value, Me.Table.ParentRelations("MAPVALUESET_MAPPROPERTIES"))
+                Me.SetParentRow(value, Me.Table.ParentRelations("FK_PROP_IDIVALUESET"))
             End Set
         End Property
         
@@ -121,50 +121,50 @@ Partial Public Class Mappings
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Function GetMAPPINGGROUPRows() As MAPPINGGROUPRow()
-            If (Me.Table.ChildRelations("MAPPINGGROUPEDMAPPROP") Is Nothing) Then
+            If (Me.Table.ChildRelations("FK_MG_IDIPROP") Is Nothing) Then
                 Return New MAPPINGGROUPRow(-1) {}
             Else
-                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("MAPPINGGROUPEDMAPPROP")),MAPPINGGROUPRow())
+                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("FK_MG_IDIPROP")),MAPPINGGROUPRow())
             End If
         End Function
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Function GetMAPPINGSETRows() As MAPPINGSETRow()
-            If (Me.Table.ChildRelations("MAPPINGSETMAPPROP") Is Nothing) Then
+            If (Me.Table.ChildRelations("FK_MS_IDIPROP") Is Nothing) Then
                 Return New MAPPINGSETRow(-1) {}
             Else
-                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("MAPPINGSETMAPPROP")),MAPPINGSETRow())
+                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("FK_MS_IDIPROP")),MAPPINGSETRow())
             End If
         End Function
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Function GetMAPFROMSETRows() As MAPFROMSETRow()
-            If (Me.Table.ChildRelations("MAPROPMAPFROMSET") Is Nothing) Then
+            If (Me.Table.ChildRelations("FK_MFS_IDIPROP") Is Nothing) Then
                 Return New MAPFROMSETRow(-1) {}
             Else
-                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("MAPROPMAPFROMSET")),MAPFROMSETRow())
+                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("FK_MFS_IDIPROP")),MAPFROMSETRow())
             End If
         End Function
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Function GetMAPFROMRows() As MAPFROMRow()
-            If (Me.Table.ChildRelations("MAPPROPMAPFROM") Is Nothing) Then
+            If (Me.Table.ChildRelations("FK_MF_IDIPROP") Is Nothing) Then
                 Return New MAPFROMRow(-1) {}
             Else
-                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("MAPPROPMAPFROM")),MAPFROMRow())
+                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("FK_MF_IDIPROP")),MAPFROMRow())
             End If
         End Function
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Function GetMAPPINGRows() As MAPPINGRow()
-            If (Me.Table.ChildRelations("MAPPROPMAPPING") Is Nothing) Then
+            If (Me.Table.ChildRelations("FK_MAP_IDIPROP") Is Nothing) Then
                 Return New MAPPINGRow(-1) {}
             Else
-                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("MAPPROPMAPPING")),MAPPINGRow())
+                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("FK_MAP_IDIPROP")),MAPPINGRow())
             End If
         End Function
         
@@ -464,20 +464,20 @@ Partial Public Class Mappings
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Function GetMAPPROPERTIESRows() As MAPPROPERTIESRow()
-            If (Me.Table.ChildRelations("MAPVALUESET_MAPPROPERTIES") Is Nothing) Then
+            If (Me.Table.ChildRelations("FK_PROP_IDIVALUESET") Is Nothing) Then
                 Return New MAPPROPERTIESRow(-1) {}
             Else
-                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("MAPVALUESET_MAPPROPERTIES")),MAPPROPERTIESRow())
+                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("FK_PROP_IDIVALUESET")),MAPPROPERTIESRow())
             End If
         End Function
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Function GetMAPVALUERows() As MAPVALUERow()
-            If (Me.Table.ChildRelations("MAPVALUESET_MAPVALUE") Is Nothing) Then
+            If (Me.Table.ChildRelations("FK_VALUE_IDIVALUESET") Is Nothing) Then
                 Return New MAPVALUERow(-1) {}
             Else
-                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("MAPVALUESET_MAPVALUE")),MAPVALUERow())
+                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("FK_VALUE_IDIVALUESET")),MAPVALUERow())
             End If
         End Function
         

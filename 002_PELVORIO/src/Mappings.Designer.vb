@@ -4,7 +4,7 @@ Partial Public Class Mappings
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
      Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
     Private Sub InitClass()
-        Me.DataSetName = ha.hy.bt
+        Me.DataSetName = ha.hy.bt2
         Me.Prefix = ha.hy.c
         Me.Namespace = ha.hy.bU
         Me.EnforceConstraints = true
@@ -34,7 +34,7 @@ Partial Public Class Mappings
         fkc.AcceptRejectRule = Global.System.Data.AcceptRejectRule.None
         fkc.DeleteRule = Global.System.Data.Rule.SetNull
         fkc.UpdateRule = Global.System.Data.Rule.Cascade
-        fkc = New Global.System.Data.ForeignKeyConstraint(ha.hy.bp, New Global.System.Data.DataColumn() {Me.tableMAPFROMSET.IDColumn}, New Global.System.Data.DataColumn() {Me.tableMAPFROM.MAPFROMSETIDColumn})
+        fkc = New Global.System.Data.ForeignKeyConstraint(ha.hy.bp2, New Global.System.Data.DataColumn() {Me.tableMAPFROMSET.IDColumn}, New Global.System.Data.DataColumn() {Me.tableMAPFROM.MAPFROMSETIDColumn})
         Me.tableMAPFROM.Constraints.Add(fkc)
         fkc.AcceptRejectRule = Global.System.Data.AcceptRejectRule.None
         fkc.DeleteRule = Global.System.Data.Rule.Cascade
@@ -54,12 +54,12 @@ Partial Public Class Mappings
         fkc.AcceptRejectRule = Global.System.Data.AcceptRejectRule.None
         fkc.DeleteRule = Global.System.Data.Rule.SetNull
         fkc.UpdateRule = Global.System.Data.Rule.Cascade
-        fkc = New Global.System.Data.ForeignKeyConstraint(ha.hy.bo, New Global.System.Data.DataColumn() {Me.tableMAPPROPERTIES.IDColumn}, New Global.System.Data.DataColumn() {Me.tableMAPPING.PROPIDColumn})
+        fkc = New Global.System.Data.ForeignKeyConstraint(ha.hy.bo2, New Global.System.Data.DataColumn() {Me.tableMAPPROPERTIES.IDColumn}, New Global.System.Data.DataColumn() {Me.tableMAPPING.PROPIDColumn})
         Me.tableMAPPING.Constraints.Add(fkc)
         fkc.AcceptRejectRule = Global.System.Data.AcceptRejectRule.None
         fkc.DeleteRule = Global.System.Data.Rule.SetNull
         fkc.UpdateRule = Global.System.Data.Rule.Cascade
-        fkc = New Global.System.Data.ForeignKeyConstraint(ha.hy.bq, New Global.System.Data.DataColumn() {Me.tableMAPPROPERTIES.IDColumn}, New Global.System.Data.DataColumn() {Me.tableMAPPINGSET.PROPIDColumn})
+        fkc = New Global.System.Data.ForeignKeyConstraint(ha.hy.bq2, New Global.System.Data.DataColumn() {Me.tableMAPPROPERTIES.IDColumn}, New Global.System.Data.DataColumn() {Me.tableMAPPINGSET.PROPIDColumn})
         Me.tableMAPPINGSET.Constraints.Add(fkc)
         fkc.AcceptRejectRule = Global.System.Data.AcceptRejectRule.None
         fkc.DeleteRule = Global.System.Data.Rule.SetNull
@@ -79,7 +79,7 @@ Partial Public Class Mappings
         fkc.AcceptRejectRule = Global.System.Data.AcceptRejectRule.None
         fkc.DeleteRule = Global.System.Data.Rule.SetNull
         fkc.UpdateRule = Global.System.Data.Rule.Cascade
-        fkc = New Global.System.Data.ForeignKeyConstraint(ha.hy.br, New Global.System.Data.DataColumn() {Me.tableMAPFROMSET.IDColumn}, New Global.System.Data.DataColumn() {Me.tableMAPPINGCONDITION.RIGHTFROMIDColumn})
+        fkc = New Global.System.Data.ForeignKeyConstraint(ha.hy.br2, New Global.System.Data.DataColumn() {Me.tableMAPFROMSET.IDColumn}, New Global.System.Data.DataColumn() {Me.tableMAPPINGCONDITION.RIGHTFROMIDColumn})
         Me.tableMAPPINGCONDITION.Constraints.Add(fkc)
         fkc.AcceptRejectRule = Global.System.Data.AcceptRejectRule.None
         fkc.DeleteRule = Global.System.Data.Rule.SetNull
@@ -89,7 +89,7 @@ Partial Public Class Mappings
         fkc.AcceptRejectRule = Global.System.Data.AcceptRejectRule.None
         fkc.DeleteRule = Global.System.Data.Rule.Cascade
         fkc.UpdateRule = Global.System.Data.Rule.Cascade
-        fkc = New Global.System.Data.ForeignKeyConstraint(ha.hy.bs, New Global.System.Data.DataColumn() {Me.tableMAPPROPERTIES.IDColumn}, New Global.System.Data.DataColumn() {Me.tableMAPPINGGROUP.PROPIDColumn})
+        fkc = New Global.System.Data.ForeignKeyConstraint(ha.hy.bs2, New Global.System.Data.DataColumn() {Me.tableMAPPROPERTIES.IDColumn}, New Global.System.Data.DataColumn() {Me.tableMAPPINGGROUP.PROPIDColumn})
         Me.tableMAPPINGGROUP.Constraints.Add(fkc)
         fkc.AcceptRejectRule = Global.System.Data.AcceptRejectRule.None
         fkc.DeleteRule = Global.System.Data.Rule.SetNull
@@ -104,27 +104,27 @@ Partial Public Class Mappings
         Me.Relations.Add(Me.relationFK_MAPPINGGROUP_MAPPING)
         relationFK_MAP_IDIMAPFROMSET = New Global.System.Data.DataRelation(ha.hy.bO, New Global.System.Data.DataColumn() {Me.tableMAPFROMSET.IDColumn}, New Global.System.Data.DataColumn() {Me.tableMAPPING.MAPFROMSETIDColumn}, false)
         Me.Relations.Add(Me.relationFK_MAP_IDIMAPFROMSET)
-        relationFK_MAP_IDIPROP = New Global.System.Data.DataRelation(ha.hy.bo, New Global.System.Data.DataColumn() {Me.tableMAPPROPERTIES.IDColumn}, New Global.System.Data.DataColumn() {Me.tableMAPPING.PROPIDColumn}, false)
+        relationFK_MAP_IDIPROP = New Global.System.Data.DataRelation(ha.hy.bo2, New Global.System.Data.DataColumn() {Me.tableMAPPROPERTIES.IDColumn}, New Global.System.Data.DataColumn() {Me.tableMAPPING.PROPIDColumn}, false)
         Me.Relations.Add(Me.relationFK_MAP_IDIPROP)
         relationFK_MF_IDIPROP = New Global.System.Data.DataRelation(ha.hy.bP, New Global.System.Data.DataColumn() {Me.tableMAPPROPERTIES.IDColumn}, New Global.System.Data.DataColumn() {Me.tableMAPFROM.PROPIDColumn}, false)
         Me.Relations.Add(Me.relationFK_MF_IDIPROP)
-        relationFK_MF_IDIMAPFROMSET = New Global.System.Data.DataRelation(ha.hy.bp, New Global.System.Data.DataColumn() {Me.tableMAPFROMSET.IDColumn}, New Global.System.Data.DataColumn() {Me.tableMAPFROM.MAPFROMSETIDColumn}, false)
+        relationFK_MF_IDIMAPFROMSET = New Global.System.Data.DataRelation(ha.hy.bp2, New Global.System.Data.DataColumn() {Me.tableMAPFROMSET.IDColumn}, New Global.System.Data.DataColumn() {Me.tableMAPFROM.MAPFROMSETIDColumn}, false)
         Me.Relations.Add(Me.relationFK_MF_IDIMAPFROMSET)
         relationFK_VALUE_IDIVALUESET = New Global.System.Data.DataRelation(ha.hy.BY, New Global.System.Data.DataColumn() {Me.tableMAPVALUESET.IDColumn}, New Global.System.Data.DataColumn() {Me.tableMAPVALUE.VALUESETIDColumn}, false)
         Me.Relations.Add(Me.relationFK_VALUE_IDIVALUESET)
         relationFK_MFS_IDIPROP = New Global.System.Data.DataRelation(ha.hy.bQ, New Global.System.Data.DataColumn() {Me.tableMAPPROPERTIES.IDColumn}, New Global.System.Data.DataColumn() {Me.tableMAPFROMSET.PROPIDColumn}, false)
         Me.Relations.Add(Me.relationFK_MFS_IDIPROP)
-        relationFK_MS_IDIPROP = New Global.System.Data.DataRelation(ha.hy.bq, New Global.System.Data.DataColumn() {Me.tableMAPPROPERTIES.IDColumn}, New Global.System.Data.DataColumn() {Me.tableMAPPINGSET.PROPIDColumn}, false)
+        relationFK_MS_IDIPROP = New Global.System.Data.DataRelation(ha.hy.bq2, New Global.System.Data.DataColumn() {Me.tableMAPPROPERTIES.IDColumn}, New Global.System.Data.DataColumn() {Me.tableMAPPINGSET.PROPIDColumn}, false)
         Me.Relations.Add(Me.relationFK_MS_IDIPROP)
         relationFK_PROP_IDIVALUESET = New Global.System.Data.DataRelation(ha.hy.be, New Global.System.Data.DataColumn() {Me.tableMAPVALUESET.IDColumn}, New Global.System.Data.DataColumn() {Me.tableMAPPROPERTIES.VALUESETIDColumn}, false)
         Me.Relations.Add(Me.relationFK_PROP_IDIVALUESET)
         relationFK_LEFT_FROM = New Global.System.Data.DataRelation(ha.hy.bR, New Global.System.Data.DataColumn() {Me.tableMAPFROMSET.IDColumn}, New Global.System.Data.DataColumn() {Me.tableMAPPINGCONDITION.LEFTFROMIDColumn}, false)
         Me.Relations.Add(Me.relationFK_LEFT_FROM)
-        relationFK_RIGHT_FROM = New Global.System.Data.DataRelation(ha.hy.br, New Global.System.Data.DataColumn() {Me.tableMAPFROMSET.IDColumn}, New Global.System.Data.DataColumn() {Me.tableMAPPINGCONDITION.RIGHTFROMIDColumn}, false)
+        relationFK_RIGHT_FROM = New Global.System.Data.DataRelation(ha.hy.br2, New Global.System.Data.DataColumn() {Me.tableMAPFROMSET.IDColumn}, New Global.System.Data.DataColumn() {Me.tableMAPPINGCONDITION.RIGHTFROMIDColumn}, false)
         Me.Relations.Add(Me.relationFK_RIGHT_FROM)
         relationFK_IDIMAPPINGCONDITION_IDIMAPPINGGROUP = New Global.System.Data.DataRelation(ha.hy.bS, New Global.System.Data.DataColumn() {Me.tableMAPPINGGROUP.IDColumn}, New Global.System.Data.DataColumn() {Me.tableMAPPINGCONDITION.MAPPINGGROUPIDColumn}, false)
         Me.Relations.Add(Me.relationFK_IDIMAPPINGCONDITION_IDIMAPPINGGROUP)
-        relationFK_MG_IDIPROP = New Global.System.Data.DataRelation(ha.hy.bs, New Global.System.Data.DataColumn() {Me.tableMAPPROPERTIES.IDColumn}, New Global.System.Data.DataColumn() {Me.tableMAPPINGGROUP.PROPIDColumn}, false)
+        relationFK_MG_IDIPROP = New Global.System.Data.DataRelation(ha.hy.bs2, New Global.System.Data.DataColumn() {Me.tableMAPPROPERTIES.IDColumn}, New Global.System.Data.DataColumn() {Me.tableMAPPINGGROUP.PROPIDColumn}, false)
         Me.Relations.Add(Me.relationFK_MG_IDIPROP)
         relationFK_MAPPINGSET_IDIMAPPINGGROUP = New Global.System.Data.DataRelation(ha.hy.bT, New Global.System.Data.DataColumn() {Me.tableMAPPINGSET.IDColumn}, New Global.System.Data.DataColumn() {Me.tableMAPPINGGROUP.MAPPINGSETIDColumn}, false)
         Me.Relations.Add(Me.relationFK_MAPPINGSET_IDIMAPPINGGROUP)
@@ -287,9 +287,9 @@ Partial Public Class Mappings
     Public Function AddMappingSet(Optional InLayout As Layout.DATALAYOUTRow = Nothing, Optional OutLayout As Layout.DATALAYOUTRow = Nothing) As MAPPINGSETRow
         Dim MapSet = MAPPINGSET.NewMAPPINGSETRow
         With MapSet
-            .SITEID = TBSite.GetSiteRow.SITEID
+            .SITEID = TBSite.SiteRow().SITEID
             .ID = 0
-            .NAME = ha.hy.bu
+            .NAME = ha.hy.bu2
             .Editable = True
             If Not InLayout Is Nothing Then .InputLayout = InLayout
             If Not OutLayout Is Nothing Then .OutputLayout = OutLayout
@@ -308,7 +308,7 @@ Partial Public Class Mappings
         If Not MapSet Is Nothing Then
             rMapSet = MAPPINGSET.NewMAPPINGSETRow
             rMapSet.ID = 0
-            rMapSet.SITEID = TBSite.GetSiteRow.SITEID
+            rMapSet.SITEID = TBSite.SiteRow().SITEID
             If Not MapSet.IsNAMENull Then rMapSet.NAME = MapSet.NAME
             rMapSet.MakePropertiesLike(MapSet.Properties)
             If Not MapSet.Properties Is Nothing Then

@@ -336,7 +336,7 @@ Partial Public Class RTScripts
             Dim DS As RTScripts = DirectCast(Me.DataSet, RTScripts)
             ' SITEID is always overwritten with the current site, even if the caller set it. This
             ' is how copies from another site end up owned by this one.
-            Group.SITEID = DS.TBSite.TBSITE.SITEID
+            Group.SITEID = DS.TBSite.SiteRow.SITEID
             ' Defaults are applied before the row is added because ID becomes read-only once the
             ' row is in the table.
             If Group.IsNull(StringTable.ColID) Then
@@ -378,7 +378,7 @@ Partial Public Class RTScripts
             ' Naming rule for copies: a source from this site, or one whose name is already used
             ' here, gets the copy prefix; otherwise the name is kept. For example, copying "Main"
             ' within the site gives the prefix followed by "Main".
-            If Group.SITEID = DirectCast(Me.DataSet, RTScripts).TBSite.TBSITE.SITEID Then
+            If Group.SITEID = DirectCast(Me.DataSet, RTScripts).TBSite.SiteRow.SITEID Then
                 newGroup.NAME = StringTable.CopyPrefix & Group.NAME
             ElseIf FindByName(Group.NAME) IsNot Nothing Then
                 newGroup.NAME = StringTable.CopyPrefix & Group.NAME
@@ -437,7 +437,7 @@ Partial Public Class RTScripts
                     ' call and locked again straight after. Once a row is in the table, any other
                     ' write to ID throws.
                     Me.IDColumn.ReadOnly = False
-                    TBGlobals.SetID(DirectCast(Me.DataSet, RTScripts).TBSite.TBSITE, e.Row, DS.TBSite(TBGlobals.TableIDs.idRUNTIMESCRIPTGROUP))
+                    TBGlobals.SetID(DirectCast(Me.DataSet, RTScripts).TBSite.SiteRow, e.Row, DS.TBSite(TBGlobals.TableIDs.idRUNTIMESCRIPTGROUP))
                     Me.IDColumn.ReadOnly = True
                 End If
                 ' The added event is raised for every added row, whether its ID was assigned here
@@ -451,8 +451,8 @@ Partial Public Class RTScripts
             If _DS.TBSite IsNot Nothing Then
                 ' The site's reference to this group is cleared before deletion completes, so the
                 ' site does not keep pointing at a deleted row.
-                If _DS.TBSite.TBSITE.CapacityScriptGroup Is e.Row Then
-                    _DS.TBSite.TBSITE.CapacityScriptGroup = Nothing
+                If _DS.TBSite.SiteRow.CapacityScriptGroup Is e.Row Then
+                    _DS.TBSite.SiteRow.CapacityScriptGroup = Nothing
                 End If
             End If
             ' This drops the copy mapping recorded by SetAddLikeObject for this row's site and ID.

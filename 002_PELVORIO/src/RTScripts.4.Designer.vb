@@ -309,10 +309,10 @@ Partial Public Class RTScripts
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>
         Public Property RTPROPERTIESRow() As RTPROPERTIESRow
             Get
-                Return CType(Me.GetParentRow(Me.Table.ParentRelations("FK_RTPROPERTIES_RUNTIMESCRIPTGROUP")), RTPROPERTIESRow)
+                Return CType(Me.GetParentRow(Me.Table.ParentRelations("FK_RTSG_IDIPROP")), RTPROPERTIESRow)
             End Get
             Set(ByVal value As RTPROPERTIESRow)
-                Me.SetParentRow(value, Me.Table.ParentRelations("FK_RTPROPERTIES_RUNTIMESCRIPTGROUP"))
+                Me.SetParentRow(value, Me.Table.ParentRelations("FK_RTSG_IDIPROP"))
             End Set
         End Property
 
@@ -377,7 +377,7 @@ Partial Public Class RTScripts
         Public Function ScriptInfo() As RTScripts
             Dim orig As RTScripts = Me.Table.DataSet
             Dim si As New SiteInfo
-            si.Merge(New SiteInfo.TBSITERow() {orig.TBSite.siteinfo})
+            si.Merge(New SiteInfo.TBSITERow() {orig.TBSite.SiteRow})
             Dim dsscri As New RTScripts(si)
             dsscri.EnforceConstraints = False
 
@@ -405,7 +405,7 @@ Partial Public Class RTScripts
         End Function
 
         Public Function Scripts(Optional SortBy As RUNTIMESCRIPTRow.RUNTIMESCRIPTSorts = RUNTIMESCRIPTRow.RUNTIMESCRIPTSorts.None) As RUNTIMESCRIPTRow()
-            Dim af As RUNTIMESCRIPTRow() = DirectCast(CType(Me.Table.DataSet, RTScripts).RUNTIMESCRIPT.Select(String.Format("SCRIPTGROUPID = {0}", Me.ID), TB_EMPTY_STRING, System.Data.DataViewRowState.CurrentRows), RUNTIMESCRIPTRow())
+            Dim af As RUNTIMESCRIPTRow() = DirectCast(CType(Me.Table.DataSet, RTScripts).RUNTIMESCRIPT.Select(String.Format("GROUPID = {0}", Me.ID), TB_EMPTY_STRING, System.Data.DataViewRowState.CurrentRows), RUNTIMESCRIPTRow())
 
             Select Case SortBy
                 Case RUNTIMESCRIPTRow.RUNTIMESCRIPTSorts.ByName

@@ -105,10 +105,10 @@ Partial Class RTScripts
      System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")> _
     Public Property RUNTIMESCRIPTGROUPRow() As RUNTIMESCRIPTGROUPRow
       Get
-        Return CType(Me.GetParentRow(Me.Table.ParentRelations("RUNTIMESCRIPTGROUP_RUNTIMESCRIPT")), RUNTIMESCRIPTGROUPRow)
+        Return CType(Me.GetParentRow(Me.Table.ParentRelations("FK_RTSGR_IDIRTSCRIPT")), RUNTIMESCRIPTGROUPRow)
       End Get
       Set(ByVal value As RUNTIMESCRIPTGROUPRow)
-        Me.SetParentRow(value, Me.Table.ParentRelations("RUNTIMESCRIPTGROUP_RUNTIMESCRIPT"))
+        Me.SetParentRow(value, Me.Table.ParentRelations("FK_RTSGR_IDIRTSCRIPT"))
       End Set
     End Property
 
@@ -116,10 +116,10 @@ Partial Class RTScripts
      System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")> _
     Public Property RTPROPERTIESRow() As RTPROPERTIESRow
       Get
-        Return CType(Me.GetParentRow(Me.Table.ParentRelations("RTPROPERTIES_RUNTIMESCRIPT")), RTPROPERTIESRow)
+        Return CType(Me.GetParentRow(Me.Table.ParentRelations("FK_RTS_IDIPROP")), RTPROPERTIESRow)
       End Get
       Set(ByVal value As RTPROPERTIESRow)
-        Me.SetParentRow(value, Me.Table.ParentRelations("RTPROPERTIES_RUNTIMESCRIPT"))
+        Me.SetParentRow(value, Me.Table.ParentRelations("FK_RTS_IDIPROP"))
       End Set
     End Property
 
@@ -162,10 +162,10 @@ Partial Class RTScripts
     <System.Diagnostics.DebuggerNonUserCodeAttribute(), _
      System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")> _
     Public Function GetRUNTIMESCRIPTITEMRows() As RUNTIMESCRIPTITEMRow()
-      If (Me.Table.ChildRelations("RUNTIMESCRIPT_RUNTIMESCRIPTITEM") Is Nothing) Then
+      If (Me.Table.ChildRelations("FK_RTSI_IDIRTSCRIPT") Is Nothing) Then
         Return New RUNTIMESCRIPTITEMRow(-1) {}
       Else
-        Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("RUNTIMESCRIPT_RUNTIMESCRIPTITEM")), RUNTIMESCRIPTITEMRow())
+        Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("FK_RTSI_IDIRTSCRIPT")), RUNTIMESCRIPTITEMRow())
       End If
     End Function
 
@@ -204,7 +204,7 @@ Partial Class RTScripts
     ''' Returns Nothing when no row exists for this UI type, or for a UI type other than ASP or
     ''' Windows.
     ''' </summary>
-    Default Public Property Source(ByVal UIType As UserInterfaceTypes) As String
+    Public Property Source(ByVal UIType As UserInterfaceTypes) As String
       Get
         Dim result As String = Nothing
         Dim MasterData As RTScripts = CType(Table.DataSet, RTScripts)
@@ -402,7 +402,7 @@ Partial Class RTScripts
 
       ' Copies every object-info row for this script's ID whose type is in the fixed list. Rows of
       ' other types with the same ID stay behind.
-      scriptMD.Merge(parentMD.RTOBJECTINFO.Select(String.Format("OBJTYPEID IN (8, 9, 11, 14, 15, 16, 19, 41, 42) AND OBJID = {0}", ID), String.Empty))
+      scriptMD.Merge(parentMD.RTOBJECTINFO.Select(String.Format("OBJTYPE IN (8, 9, 11, 14, 15, 16, 19, 41, 42) AND OBJID = {0}", ID), String.Empty))
 
       ' Disabled items are copied too, and each item contributes its own related rows.
       Dim rtsiRows As RUNTIMESCRIPTITEMRow() = ScriptItems(True, True)
@@ -481,7 +481,7 @@ Partial Class RTScripts
       Dim rtsiList As RUNTIMESCRIPTITEMRow() = ScriptItems(IncludeDisabled, Sorted)
 
       For Each rtsiRow In rtsiList
-        If rtsiRow.Type = RTScriptItemTypes.NoOperation Then
+        If rtsiRow.Type = RTScriptItemTypes.NoOp Then
           rtsiRows.Add(rtsiRow)
         End If
       Next

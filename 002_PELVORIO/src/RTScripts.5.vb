@@ -573,7 +573,7 @@ Partial Public Class RTScripts
 			If newOp.Operation = TBGlobals.RTScriptItemOps.Exec Then
 				Dim copprops = CType(newOp.OpProperties, CScriptExecOpProperties)
 				Dim coporigprops = CType(Op.OpProperties, CScriptExecOpProperties)
-				If coporigprops.CodeType = CScriptExecOpProperties.CodeTypes.Inline AndAlso Not String.IsNullOrEmpty(coporigprops.Code) Then
+				If coporigprops.CodeType = CScriptExecOpProperties.CodeTypes.Code AndAlso Not String.IsNullOrEmpty(coporigprops.Code) Then
 					Dim OrigCodeID As String = TBGlobals.TBCompiler.MakeValidName(String.Format(TBGlobals._NewScriptItemGenerateID, Op.ID))
 					Dim NewCodeID As String = TBGlobals.TBCompiler.MakeValidName(String.Format(TBGlobals._NewScriptItemGenerateID, newOp.ID))
 					copprops.Code = coporigprops.Code.Replace(OrigCodeID, NewCodeID)
@@ -662,7 +662,7 @@ Partial Public Class RTScripts
 
 										' Formats are matched by format text on the destination
 										' field. With no match, nothing is added for that field.
-										For Each format In CopyField.Formats
+										For Each format As Layout.FORMATRow In CopyField.Formats
 											If format.Format = CopyFormat.Format Then
 												NewFormat = format
 												Exit For

@@ -259,13 +259,13 @@ Partial Public Class RTScripts
                     ' Source counts as present only if the object-info row exists, its OBJDATA is
                     ' not null, and it is non-empty. The key depends on the operation: map code
                     ' for Map, function code for Read and Write, C++ code for inline Exec.
-                    Return di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TBCMAPCODE, ID) IsNot Nothing AndAlso Not di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TBCMAPCODE, ID).IsOBJDATANull AndAlso di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TBCMAPCODE, ID).OBJDATA.Length > 0
+                    Return di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.MappingSource, ID) IsNot Nothing AndAlso Not di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.MappingSource, ID).IsOBJDATANull AndAlso di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.MappingSource, ID).OBJDATA.Length > 0
                 Case TBGlobals.RTScriptItemOps.Read, TBGlobals.RTScriptItemOps.Write
-                    Return di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TBCFUNCTIONCODE, ID) IsNot Nothing AndAlso Not di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TBCFUNCTIONCODE, ID).IsOBJDATANull AndAlso di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TBCFUNCTIONCODE, ID).OBJDATA.Length > 0
+                    Return di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.DevTypeIOSource, ID) IsNot Nothing AndAlso Not di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.DevTypeIOSource, ID).IsOBJDATANull AndAlso di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.DevTypeIOSource, ID).OBJDATA.Length > 0
                 Case TBGlobals.RTScriptItemOps.Exec
                     Dim pe As CScriptExecOpProperties = OpProperties()
-                    If pe.CodeType = CScriptExecOpProperties.CodeTypes.Inline Then
-                        Return di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TBCCPPCODE, ID) IsNot Nothing AndAlso Not di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TBCCPPCODE, ID).IsOBJDATANull AndAlso di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TBCCPPCODE, ID).OBJDATA.Length > 0
+                    If pe.CodeType = CScriptExecOpProperties.CodeTypes.Code Then
+                        Return di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.ExecCodeBlock, ID) IsNot Nothing AndAlso Not di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.ExecCodeBlock, ID).IsOBJDATANull AndAlso di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.ExecCodeBlock, ID).OBJDATA.Length > 0
                     End If
             End Select
             ' Library Exec, and any operation not listed, never report stored source.
@@ -279,13 +279,13 @@ Partial Public Class RTScripts
                 Dim dro As RTOBJECTINFORow = Nothing
                 Select Case Operation
                     Case TBGlobals.RTScriptItemOps.Map
-                        dro = di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TBCMAPCODE, ID)
+                        dro = di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.MappingSource, ID)
                     Case TBGlobals.RTScriptItemOps.Read, TBGlobals.RTScriptItemOps.Write
-                        dro = di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TBCFUNCTIONCODE, ID)
+                        dro = di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.DevTypeIOSource, ID)
                     Case TBGlobals.RTScriptItemOps.Exec
                         Dim pe As CScriptExecOpProperties = OpProperties()
-                        If pe.CodeType = CScriptExecOpProperties.CodeTypes.Inline Then
-                            dro = di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TBCCPPCODE, ID)
+                        If pe.CodeType = CScriptExecOpProperties.CodeTypes.Code Then
+                            dro = di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.ExecCodeBlock, ID)
                         End If
                 End Select
                 ' No matching object-info row, including library Exec, gives Nothing rather than
@@ -302,7 +302,7 @@ Partial Public Class RTScripts
             ' Only Read and Write operations carry ASM code. All others report False.
             If Operation = TBGlobals.RTScriptItemOps.Read OrElse Operation = TBGlobals.RTScriptItemOps.Write Then
                 Dim di As RTScripts = Me.Table.DataSet
-                Return di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TBASMCODE, ID) IsNot Nothing AndAlso Not di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TBASMCODE, ID).IsOBJDATANull AndAlso di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TBASMCODE, ID).OBJDATA.Length > 0
+                Return di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.DevTypeIOASM, ID) IsNot Nothing AndAlso Not di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.DevTypeIOASM, ID).IsOBJDATANull AndAlso di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.DevTypeIOASM, ID).OBJDATA.Length > 0
             Else
                 Return False
             End If
@@ -312,7 +312,7 @@ Partial Public Class RTScripts
             Get
                 Dim asmData As Byte() = Nothing
                 If Operation = TBGlobals.RTScriptItemOps.Read OrElse Operation = TBGlobals.RTScriptItemOps.Write Then
-                    Dim rtse As RTScripts.RTOBJECTINFORow = CType(Me.Table.DataSet, RTScripts).RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TBASMCODE, ID)
+                    Dim rtse As RTScripts.RTOBJECTINFORow = CType(Me.Table.DataSet, RTScripts).RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.DevTypeIOASM, ID)
                     If rtse IsNot Nothing Then
                         asmData = rtse.ASM
                     End If
@@ -328,14 +328,14 @@ Partial Public Class RTScripts
 
                 Dim asmData As Byte() = value
                 Dim di As RTScripts = Me.Table.DataSet
-                Dim dro As RTOBJECTINFORow = di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TBASMCODE, ID)
+                Dim dro As RTOBJECTINFORow = di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.DevTypeIOASM, ID)
 
                 ' A non-empty array creates the (TBASMCODE, ID) row if it is missing. Nothing or
                 ' an empty array nulls OBJDATA but keeps the row, so HasASM then reports False.
                 If asmData IsNot Nothing AndAlso asmData.Length > 0 Then
                     If dro Is Nothing Then
                         ' The new row takes this op's SITEID and ID as its key parts.
-                        dro = di.RTOBJECTINFO.AddRTOBJECTINFORow(SITEID, TBGlobals.ObjectTypes.TBASMCODE, ID, Nothing, TBGlobals.DatasetTypes.DSRTScripts)
+                        dro = di.RTOBJECTINFO.AddRTOBJECTINFORow(SITEID, TBGlobals.ObjectTypes.DevTypeIOASM, ID, Nothing, TBGlobals.DatasetTypes.DSRTScripts)
                     End If
                     dro.ASM = asmData
                 Else
@@ -754,7 +754,7 @@ Partial Public Class RTScripts
         Public Function ScriptInfo() As RTScripts
             Dim rt As RTScripts = Me.Table.DataSet
             Dim sinfo As New SiteInfo
-            sinfo.Merge(New SiteInfo.TBSITERow() {rt.TBSite.Release()})
+            sinfo.Merge(New SiteInfo.TBSITERow() {rt.TBSite.SiteRow()})
             Dim si As New RTScripts(sinfo)
             ' Constraints are off because rows such as this op are merged without their parent
             ' script item. With constraints on, Merge would fail on the missing parent.
@@ -834,7 +834,7 @@ Partial Public Class RTScripts
                     .NAME = My.Resources.hy.dz & Operation.ToString
                     ' The value set is created and added in one step, then linked to the new
                     ' properties row before that row is added.
-                    .RTVALUESETRow = di.RTVALUESET.AddRTVALUESETRow(SITEID, 0, TBGlobals.ValueTypes.vtValueSet, My.Resources.hy.EA & Operation.ToString)
+                    .RTVALUESETRow = di.RTVALUESET.AddRTVALUESETRow(SITEID, 0, TBGlobals.DatasetTypes.DSRTScripts, My.Resources.hy.EA & Operation.ToString)
                 End With
                 ' The properties row is added to its table before this op is linked to it as a
                 ' parent.

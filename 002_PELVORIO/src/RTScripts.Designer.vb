@@ -306,7 +306,7 @@ Partial Public Class RTScripts
         End Function
         
         Public Sub GenerateCode()
-            If (Me.Type <> TBGlobals.RTScriptItemTypes.rtOperations) Then
+            If (Me.Type <> TBGlobals.RTScriptItemTypes.NoOp) Then
                 Dim Ops As RUNTIMESCRIPTOPRow() = Me.Ops(False)
                 Dim Op As RUNTIMESCRIPTOPRow
                 For Each Op In Ops
@@ -318,7 +318,7 @@ Partial Public Class RTScripts
         Public Function ScriptInfo() As RTScripts
             Dim Ds As RTScripts = Me.Table.DataSet
             Dim SiteData As New SiteInfo
-            SiteData.Merge(New SiteInfo.TBSITERow() {Ds.TBSite.CurrentSite()})
+            SiteData.Merge(New SiteInfo.TBSITERow() {Ds.TBSite.SiteRow()})
             Dim Info As New RTScripts(SiteData)
             Info.EnforceConstraints = false
             Info.Merge(New RUNTIMESCRIPTITEMRow() {Me})

@@ -677,10 +677,10 @@ Public Class SiteInfo
 #Region " IDMaint "
 
     Private m_bLockedForUpdate As Boolean = False
-    Private m_Sequences(TBGlobals.TableIDs.idTBUsersClass) As Integer
+    Private m_Sequences(TBGlobals.TableIDs.idLastIndex) As Integer
 
     Friend Sub InitIDMaint()
-        For TableID As TBGlobals.TableIDs = TBGlobals.TableIDs.idTBSITE To TBGlobals.TableIDs.idTBUsersClass
+        For TableID As TBGlobals.TableIDs = TBGlobals.TableIDs.idTBSITE To TBGlobals.TableIDs.idLastIndex
             m_Sequences(TableID) = 0
         Next
     End Sub
@@ -695,17 +695,17 @@ Public Class SiteInfo
     End Property
 
     Public Sub SyncIDMaint(ByVal TBSite As SiteInfo)
-        For TableID As TBGlobals.TableIDs = TBGlobals.TableIDs.idTBSITE To TBGlobals.TableIDs.idTBUsersClass
+        For TableID As TBGlobals.TableIDs = TBGlobals.TableIDs.idTBSITE To TBGlobals.TableIDs.idLastIndex
             Me.IDSequence(TableID) = TBSite.IDSequence(TableID)
         Next
     End Sub
 
     Public Property UpdateSequence() As Integer
         Get
-            Return m_Sequences(TBGlobals.TableIDs.idTBUpdate)
+            Return m_Sequences(TBGlobals.TableIDs.idUPDATE)
         End Get
         Set(ByVal value As Integer)
-            m_Sequences(TBGlobals.TableIDs.idTBUpdate) = value
+            m_Sequences(TBGlobals.TableIDs.idUPDATE) = value
         End Set
     End Property
 
@@ -865,7 +865,7 @@ Public Class SiteInfo
 
                 'Find all tables for site and add to add-like objects table.
 
-                For Each TBLayout As UserTables.TABLELAYOUTRow In DupSite.TBUserTables.TableLayouts(False, False)
+                For Each TBLayout As UserTables.TABLELAYOUTRow In DupSite.TBUserTables.AllTables()
                     TBGlobals.SetAddLikeObject(TBLayout.SITEID, TBLayout.ID, TBLayout)
                 Next
 
@@ -931,7 +931,7 @@ Public Class SiteInfo
             If IncludeUsers Then
                 For Each User As TBUsers.TBUSERRow In Me.TBUsers.TBUSER
                     If Not User.ID = TBGlobals.SuperUserID(User.SITEID) AndAlso
-                        Not User.ID = TBGlobals.IDIUserID(User.SITEID) AndAlso
+                        Not User.ID = TBGlobals.SELVOLINUserID(User.SITEID) AndAlso
                         Not User.ID = TBGlobals.RuntimeUserID(User.SITEID) Then
                         Dim NewUser As TBUsers.TBUSERRow = DupSite.TBUsers.TBUSER.AddTBUSERRow(SiteID, CDec(String.Format(ResStrings.strIDFormatString, Fix(User.ID), SiteID)), User.NAME, User.USERNAME, User.GetPassword, User.INTEGRATED, User.ADMIN, User.DISABLED)
                         NewUser.SetPassword(NewUser.PASSWORD)

@@ -33,31 +33,31 @@ Namespace Global
         End Function
 
         Public Shared Function ColACTIVESCRIPTID() As String
-            Return "ColACTIVESCRIPTID"
+            Return "ACTIVESCRIPTID"
         End Function
 
         Public Shared Function ColALIAS() As String
-            Return "ColALIAS"
+            Return "ALIAS"
         End Function
 
         Public Shared Function ColID() As String
-            Return "ColID"
+            Return "ID"
         End Function
 
         Public Shared Function ColLIBID() As String
-            Return "ColLIBID"
+            Return "LIBID"
         End Function
 
         Public Shared Function ColNAME() As String
-            Return "ColNAME"
+            Return "NAME"
         End Function
 
         Public Shared Function ColPROPID() As String
-            Return "ColPROPID"
+            Return "PROPID"
         End Function
 
         Public Shared Function ColSITEID() As String
-            Return "ColSITEID"
+            Return "SITEID"
         End Function
 
         Public Shared Function CopyPrefix() As String
@@ -73,7 +73,7 @@ Namespace Global
         End Function
 
         Public Shared Function DsTypeColumnName() As String
-            Return "DsTypeColumnName"
+            Return "DSTYPE"
         End Function
 
         Public Shared Function IDConstraintName() As String
@@ -81,15 +81,15 @@ Namespace Global
         End Function
 
         Public Shared Function IdColumnName() As String
-            Return "IdColumnName"
+            Return "ID"
         End Function
 
         Public Shared Function LeftFromIdColumnName() As String
-            Return "LeftFromIdColumnName"
+            Return "LEFTFROMID"
         End Function
 
         Public Shared Function MapValueFilterFormat() As String
-            Return "MapValueFilterFormat"
+            Return "SITEID = {0} AND VALUETYPE % {1} = {2} AND VALUENUMBER = {3}"
         End Function
 
         Public Shared Function MapValueKeyName() As String
@@ -101,15 +101,15 @@ Namespace Global
         End Function
 
         Public Shared Function MappingConditionTableName() As String
-            Return "MappingConditionTableName"
+            Return "MAPPINGCONDITION"
         End Function
 
         Public Shared Function MappingGroupIdColumnName() As String
-            Return "MappingGroupIdColumnName"
+            Return "MAPPINGGROUPID"
         End Function
 
         Public Shared Function NameFilter() As String
-            Return "NameFilter"
+            Return "NAME = '{0}'"
         End Function
 
         Public Shared Function NamespaceAttributeName() As String
@@ -117,19 +117,19 @@ Namespace Global
         End Function
 
         Public Shared Function NumValueFilter() As String
-            Return "NumValueFilter"
+            Return "SITEID = {0} AND VALUETYPE % {1} = {2} AND VALUENUMBER = {3}"
         End Function
 
         Public Shared Function ObjDataColumnName() As String
-            Return "ObjDataColumnName"
+            Return "OBJDATA"
         End Function
 
         Public Shared Function ObjIdColumnName() As String
-            Return "ObjIdColumnName"
+            Return "OBJID"
         End Function
 
         Public Shared Function ObjTypeColumnName() As String
-            Return "ObjTypeColumnName"
+            Return "OBJTYPE"
         End Function
 
         Public Shared Function ObjectInfoConstraintName() As String
@@ -137,7 +137,7 @@ Namespace Global
         End Function
 
         Public Shared Function ObjectInfoTableName() As String
-            Return "ObjectInfoTableName"
+            Return "TBLOBJECTINFO"
         End Function
 
         Public Shared Function ObjectInfoTableTypeName() As String
@@ -145,19 +145,19 @@ Namespace Global
         End Function
 
         Public Shared Function OperatorColumnName() As String
-            Return "OperatorColumnName"
+            Return "OPERATOR"
         End Function
 
         Public Shared Function RightFromIdColumnName() As String
-            Return "RightFromIdColumnName"
+            Return "RIGHTFROMID"
         End Function
 
         Public Shared Function SecondNameFilter() As String
-            Return "SecondNameFilter"
+            Return "ALIAS = '{0}'"
         End Function
 
         Public Shared Function SiteIdColumnName() As String
-            Return "SiteIdColumnName"
+            Return "SITEID"
         End Function
 
         Public Shared Function TableTypeAttributeName() As String
@@ -169,35 +169,35 @@ Namespace Global
         End Function
 
         Public Shared Function ValueIndexColumnName() As String
-            Return "ValueIndexColumnName"
+            Return "VALUEINDEX"
         End Function
 
         Public Shared Function ValueNumberColumnName() As String
-            Return "ValueNumberColumnName"
+            Return "VALUENUMBER"
         End Function
 
         Public Shared Function ValueOrderColumnName() As String
-            Return "ValueOrderColumnName"
+            Return "VALUEORDER"
         End Function
 
         Public Shared Function ValueSetIdColumnName() As String
-            Return "ValueSetIdColumnName"
+            Return "MAPVALUESETID"
         End Function
 
         Public Shared Function ValueTextColumnName() As String
-            Return "ValueTextColumnName"
+            Return "VALUETEXT"
         End Function
 
         Public Shared Function ValueTypeColumnName() As String
-            Return "ValueTypeColumnName"
+            Return "VALUETYPE"
         End Function
 
         Public Shared Function ValueViewExpression() As String
-            Return "ValueViewExpression"
+            Return ""
         End Function
 
         Public Shared Function ViewFilterText() As String
-            Return "ViewFilterText"
+            Return ""
         End Function
 
         Public Shared Function XmlSchemaNamespace() As String
@@ -211,11 +211,11 @@ Namespace Global
             End Function
 
             Public Shared Function MappingGroupsRelationName() As String
-                Return "MappingGroupsRelationName"
+                Return "FK_MAPPINGSET_IDIMAPPINGGROUP"
             End Function
 
             Public Shared Function MappingSetFilterFormat() As String
-                Return "MappingSetFilterFormat"
+                Return "MAPPINGSETID = {0}"
             End Function
 
             Public Shared Function NameNullMessage() As String
@@ -231,11 +231,11 @@ Namespace Global
             End Function
 
             Public Shared Function PropertiesRelationName() As String
-                Return "PropertiesRelationName"
+                Return "FK_MS_IDIPROP"
             End Function
 
             Public Shared Function SequenceSortOrder() As String
-                Return "SequenceSortOrder"
+                Return "SEQUENCE"
             End Function
 
             Public Shared Function ValueSetNamePrefix() As String

@@ -33,7 +33,7 @@ Public Class TBException
     Public Overrides Function ToString() As String
         Dim objStrBldr As New StringBuilder(1024)
         objStrBldr.AppendLine("")
-        objStrBldr.AppendFormat("", m_Severity.ToString.ToUpper).AppendLine.AppendLine()
+        objStrBldr.AppendFormat("{0}", m_Severity.ToString.ToUpper).AppendLine.AppendLine()
         ' The headline uses the inner exception's message when there is one, otherwise this
         ' exception's own message.
         If InnerException IsNot Nothing Then
@@ -45,7 +45,7 @@ Public Class TBException
         objStrBldr.AppendLine("")
         objStrBldr.AppendLine(MyBase.Message)
         If MyBase.Source IsNot Nothing Then
-            objStrBldr.AppendFormat("", MyBase.Source).AppendLine()
+            objStrBldr.AppendFormat("{0}", MyBase.Source).AppendLine()
         End If
         If MyBase.StackTrace IsNot Nothing Then
             objStrBldr.AppendLine(MyBase.StackTrace)
@@ -55,9 +55,9 @@ Public Class TBException
         ' Follows the whole InnerException chain down to the innermost cause.
         Do While objInnException IsNot Nothing
             objStrBldr.AppendLine("")
-            objStrBldr.AppendFormat("", objInnException.Message).AppendLine()
+            objStrBldr.AppendFormat("{0}", objInnException.Message).AppendLine()
             If objInnException.Source IsNot Nothing Then
-                objStrBldr.AppendFormat("", objInnException.Source).AppendLine()
+                objStrBldr.AppendFormat("{0}", objInnException.Source).AppendLine()
             End If
             If objInnException.StackTrace IsNot Nothing Then
                 objStrBldr.AppendLine(objInnException.StackTrace)

@@ -91,10 +91,107 @@ Public Module TBGlobals
 #Region " Property encoding constants "
     Public Const CONDITION_ITEMS_DELIMITER As String = "||"
 #End Region
+#Region " Script item and op constants "
+    ' Columns checked for DBNull before a script item's properties are made.
+    Public Const _CINT As String = "SITEID"
+    Public Const _ENABLED As String = "SEQ"
+    Public Const _ID As String = "ID"
+    Public Const _MapItem As String = "RTPROPERTIES_ITEM"
+    Public Const _MapItemValueSet As String = "RTVALUESET_ITEM"
+    Public Const _CopyPrefix As String = "Copy of "
+    Public Const _NewCodeExecOpAlias As String = "Code"
+    Public Const _NewCopyCodeExecOpAlias As String = "Copy of Code"
+    Public Const _NewTableLoadOpAlias As String = "Load"
+    Public Const _NewCopyTableLoadOpAlias As String = "Copy of Load"
+    Public Const _NewMapOpAlias As String = "Map"
+    Public Const _NewCopyMapOpAlias As String = "Copy of Map"
+    Public Const _NewDataReadOpAlias As String = "Read"
+    Public Const _NewCopyDataReadOpAlias As String = "Copy of Read"
+    Public Const _NewDataWriteOpAlias As String = "Write"
+    Public Const _NewCopyDataWriteOpAlias As String = "Copy of Write"
+    Public Const _NewScriptItemGenerateID As String = "{0}"
+    ' The separator that the map op settings join table IDs with.
+    Friend ReadOnly Property _DefaultMapBoundaryDelimiter As String
+        Get
+            Return My.Resources.SEPARATOR
+        End Get
+    End Property
+#End Region
+#Region " DB names "
+    Public Const DBPrefix As String = ""
+    Public Const DBTBSiteTable As String = "TBSITE"
+    Public Const DBAppSettingsTable As String = "APPSETTINGS"
+    Public Const DBCodeLibraryTable As String = "CODELIBRARY"
+    Public Const DBDataLayoutTable As String = "DATALAYOUT"
+    Public Const DBFieldTable As String = "FIELD"
+    Public Const DBFieldListTable As String = "FIELDLIST"
+    Public Const DBPropertiesTable As String = "PROPERTIES"
+    Public Const DBRecordListTable As String = "RECORDLIST"
+    Public Const DBRecordSetTable As String = "RECORDSET"
+    Public Const DBReportSetTable As String = "TBREPORT"
+    Public Const DBRunDataTable As String = "RUNDATA"
+    Public Const DBRunDefsTable As String = "RUNINFO"
+    Public Const DBTableLayoutTable As String = "TABLELAYOUT"
+    Public Const DBUsersTable As String = "TBUSER"
+    Public Const DBValueTable As String = "VALUE"
+    Public Const DBSiteIDColumn As String = "SITEID"
+    Public Const DBIDColumn As String = "ID"
+    Public Const DBNameColumn As String = "OBJID"
+    Public Const DBObjectColumn As String = "VALUENUMBER"
+    Public Const DBValuesColumn As String = "VALUETEXT"
+    Public Const DBTIDColumn As String = "VALUESETID"
+    Public Const DBPropertiesColumn As String = "PROPID"
+    Public Const DBParentColumn As String = "PARENTID"
+    Public Const DBTBColumn As String = "TBLID"
+    Public Const DBTableIDColumn As String = "TABLEID"
+    Public Const DBTypeIDColumn As String = "OBJTYPE"
+    Public Const DBLayoutEvent As String = "{0}{1}"
+    Public Const DBRecordEvent As String = "{0}{1}"
+    Public Const DBExecCodeBlockEvent As String = "{0}"
+    Public Class TBDBMisc
+        Public Const TBDBFlags As String = "VALUETYPE"
+    End Class
+    Public Class ColumnNames
+        Public Const ID As String = "ID"
+    End Class
+    Public Class DBTable
+        Public Class ColumnNames
+            Inherits TBGlobals.ColumnNames
+        End Class
+    End Class
+    Public Enum DataObject
+        Data = UserTableTypes.Translation
+        Review = UserTableTypes.Replace
+    End Enum
+    Public Enum PropertyIDs
+        idDLPOSTREAD = 20
+        idDLPREMAP
+        idDLPOSTMAP
+        idDLPREWRITE
+    End Enum
+    Public Class Enum_Def
+        Public Class TypeCode_Def
+            Public Const sCONFIGSTRING As String = "sCONFIGSTRING"
+        End Class
+    End Class
+    Public Class LanguageManager
+        Public Shared Function GetString(Key As String) As String
+            Return Key
+        End Function
+    End Class
+    Public Const ExtPropPrefix As String = "ExtPropPrefix"
+    Public Const ExtPropDefPrefix As String = "ExtPropDefPrefix"
+    Public Const SQLFilterForMapFromSet As String = "MAPFROMSETID={0}"
+    Public Const SQLSortMapSeq As String = "SEQUENCE"
+    Public Const USERTABLE_FROM_FORMAT As String = "USERTABLE_FROM_FORMAT{0}"
+    Public Const USERTABLE_REPLACEFROM_FORMAT As String = "USERTABLE_REPLACEFROM_FORMAT{0}"
+    Public Const ALL_TXT As String = "ALL_TXT"
+    Public Const NA_TXT As String = "NA_TXT"
+#End Region
 #Region " TBCompiler defs "
     Private m_Compiler As CTBCompiler = Nothing
     Private m_LockID As New Object
-    Public Const ROW_IDENTIFIER_NAME As String = "RowIdentifier"
+    Public Const ROW_IDENTIFIER_NAME As String = "ID"
 
     Public Sub SetID(TBSite As SiteInfo.TBSITERow, Row As System.Data.DataRow, ByRef Sequence As Integer)
         SyncLock m_LockID
@@ -472,6 +569,7 @@ retry:
         DevTypeIOASM = 40
         RuntimeASMASP
         RuntimeASMWin
+        PROPERTIES = 12
     End Enum
 
     Public Enum RTScriptItemTypes
@@ -484,6 +582,7 @@ retry:
         Map
         Write
         Exec
+        Ranges
     End Enum
     Public Enum UserInterfaceTypes
         Unknown
@@ -536,6 +635,7 @@ retry:
         FieldAttribute
         RecordAttribute
         RecordValue
+        Header
     End Enum
 
     Public Enum TextEncodings
@@ -556,6 +656,9 @@ retry:
         Warning
         [Error] = 99
         LinkTimeOut = 110
+        FAILURE_Previous = 120
+        SUCCESS_Custom_First = 200
+        SUCCESS_Custom_Last = 255
     End Enum
     Public Enum FileTypes
         SaveOnly
@@ -867,7 +970,7 @@ retry:
                         Else
                             frac = String.Empty
                         End If
-                        Fmt = String.Format("{0}0,{1}", whole, frac)
+                        Fmt = String.Format("{0}0;-{1}0", whole, frac)
                     Case DataTypes.Decimal
                         If Decimals > 0 Then
                             If Length > Decimals + 2 Then
@@ -881,7 +984,7 @@ retry:
                                 frac = String.Empty
                             End If
                             fracPart = String.Format(".{0}", StrDup(Decimals, "0"c))
-                            Fmt = String.Format("{0}0,{1}0{2}", whole, frac, fracPart)
+                            Fmt = String.Format("{0}0{2};-{1}0{2}", whole, frac, fracPart)
                         Else
                             If Length > 1 Then
                                 whole = StrDup(Length - 1, "#"c)
@@ -893,13 +996,13 @@ retry:
                             Else
                                 frac = String.Empty
                             End If
-                            Fmt = String.Format("{0}0,{1}", whole, frac)
+                            Fmt = String.Format("{0}0;-{1}0", whole, frac)
                         End If
                     Case DataTypes.Date
                         If Length = 6 Then
                             Fmt = "hhmmss"
                         ElseIf Length = 8 Then
-                            Fmt = "BasicDate"
+                            Fmt = "yyyyMMdd"
                         ElseIf Length = 10 Then
                             Fmt = "BasicDateSecs"
                         Else
@@ -916,7 +1019,7 @@ retry:
                             Fmt = String.Empty
                         End If
                     Case DataTypes.Boolean
-                        Fmt = "Yes,No"
+                        Fmt = "Yes;No"
                 End Select
             End If
             Return Fmt
@@ -952,7 +1055,7 @@ retry:
             If String.IsNullOrEmpty(Data) Then
                 Return Data
             End If
-            Dim Password As String = String.Format("V{0:000000}", SiteID)
+            Dim Password As String = String.Format("V{0:000000000000000}", SiteID)
             Dim Salt As String = Fix(ID Mod 100000000).ToString("00000000")
             Dim TripleDESCrypto As New SolvoLor.TBTripleDes(Password, Salt)
             Try
@@ -970,7 +1073,7 @@ retry:
             If Data Is Nothing OrElse Data.Length = 0 Then
                 Return Data
             End If
-            Dim Password As String = String.Format("V{0:000000}", SiteID)
+            Dim Password As String = String.Format("V{0:000000000000000}", SiteID)
             Dim Salt As String = Fix(ID Mod 100000000).ToString("00000000")
             Dim TripleDESCrypto As New SolvoLor.TBTripleDes(Password, Salt)
             Try
@@ -989,7 +1092,7 @@ retry:
                 If String.IsNullOrEmpty(Data) Then
                     Return Data
                 End If
-                Dim Password As String = String.Format("V{0:000000}", SiteID)
+                Dim Password As String = String.Format("V{0:000000000000000}", SiteID)
                 Dim Salt As String = Fix(ID Mod 100000000).ToString("00000000")
                 Dim TripleDESCrypto As New SolvoLor.TBTripleDes(Password, Salt)
                 Try
@@ -1003,7 +1106,7 @@ retry:
                 If String.IsNullOrEmpty(Data) Then
                     Return Data
                 End If
-                Dim Password As String = String.Format("V{0:000000}", SiteID)
+                Dim Password As String = String.Format("V{0:000000000000000}", SiteID)
                 Dim Salt As String = Fix(ID Mod 100000000).ToString("00000000")
                 Dim TripleDESCrypto As New SolvoLor.TBTripleDes(Password, Salt)
                 Try
@@ -1024,7 +1127,7 @@ retry:
                 If Data Is Nothing OrElse Data.Length = 0 Then
                     Return Data
                 End If
-                Dim Password As String = String.Format("V{0:000000}", SiteID)
+                Dim Password As String = String.Format("V{0:000000000000000}", SiteID)
                 Dim Salt As String = Fix(ID Mod 100000000).ToString("00000000")
                 Dim TripleDESCrypto As New SolvoLor.TBTripleDes(Password, Salt)
                 Try
@@ -1038,7 +1141,7 @@ retry:
                 If Data Is Nothing OrElse Data.Length = 0 Then
                     Return Data
                 End If
-                Dim Password As String = String.Format("V{0:000000}", SiteID)
+                Dim Password As String = String.Format("V{0:000000000000000}", SiteID)
                 Dim Salt As String = Fix(ID Mod 100000000).ToString("00000000")
                 Dim TripleDESCrypto As New SolvoLor.TBTripleDes(Password, Salt)
                 Try
@@ -1055,8 +1158,8 @@ retry:
             If String.IsNullOrEmpty(Data) Then
                 Return Data
             End If
-            Dim Password As String = $"V{SiteID}"
-            Dim Salt As String = $"V{Fix(ID Mod 100000000)}"
+            Dim Password As String = $"V{SiteID:000000000000000}"
+            Dim Salt As String = $"V{Fix(ID Mod 100000000):000000000000000;-00000000000000}"
             Dim AesCrypto As New SolvoLor.TBAes(Password, Salt)
             Try
                 Return AesCrypto.Encrypt(Data)
@@ -1071,8 +1174,8 @@ retry:
             If Data Is Nothing OrElse Data.Length = 0 Then
                 Return Data
             End If
-            Dim Password As String = $"V{SiteID}"
-            Dim Salt As String = $"V{Fix(ID Mod 100000000)}"
+            Dim Password As String = $"V{SiteID:000000000000000}"
+            Dim Salt As String = $"V{Fix(ID Mod 100000000):000000000000000;-00000000000000}"
             Dim AesCrypto As New SolvoLor.TBAes(Password, Salt)
             Try
                 Return AesCrypto.Encrypt(Data)
@@ -1087,8 +1190,8 @@ retry:
             If String.IsNullOrEmpty(Data) Then
                 Return Data
             End If
-            Dim Password As String = $"V{SiteID}"
-            Dim Salt As String = $"V{Fix(ID Mod 100000000)}"
+            Dim Password As String = $"V{SiteID:000000000000000}"
+            Dim Salt As String = $"V{Fix(ID Mod 100000000):000000000000000;-00000000000000}"
             Dim AesCrypto As New SolvoLor.TBAes(Password, Salt)
             Try
                 Return AesCrypto.Decrypt(Data)
@@ -1105,8 +1208,8 @@ retry:
             If Data Is Nothing OrElse Data.Length = 0 Then
                 Return Data
             End If
-            Dim Password As String = $"V{SiteID}"
-            Dim Salt As String = $"V{Fix(ID Mod 100000000)}"
+            Dim Password As String = $"V{SiteID:000000000000000}"
+            Dim Salt As String = $"V{Fix(ID Mod 100000000):000000000000000;-00000000000000}"
             Dim AesCrypto As New SolvoLor.TBAes(Password, Salt)
             Try
                 Return AesCrypto.Decrypt(Data)
@@ -1194,7 +1297,7 @@ retry:
                     End Using
 
                     Return MS.ToArray()
-                Catch ex As InvalidDataException
+                Catch ex As Exception When TypeOf ex Is InvalidDataException OrElse TypeOf ex Is IOException
                     Return Data
                 Catch ex As Exception
                     Throw ex
@@ -1214,7 +1317,7 @@ retry:
     ''' <param name="Data">Data - the byte array to be interrogated</param>
     ''' <returns>Boolean</returns>
     Public Function IsCompressed(ByVal Data As Byte()) As Boolean
-        Dim ZipHeader As Byte() = {31, 139, 8, 0, 0, 0, 0, 0, 4, 0}
+        Dim ZipHeader As Byte() = {31, 139, 8}
         SyncLock m_LockCompressCheck
             If Data IsNot Nothing AndAlso Data.Length >= ZipHeader.Length Then
                 For Position As Integer = 0 To ZipHeader.GetUpperBound(0)
@@ -1229,7 +1332,7 @@ retry:
     End Function
 
     Public Function IsCompressed(ByVal Data As String) As Boolean
-        Dim ZipHeader As Byte() = {31, 139, 8, 0, 0, 0, 0, 0, 4, 0}
+        Dim ZipHeader As Byte() = {31, 139, 8}
         SyncLock m_LockCompressCheck
             If Not String.IsNullOrEmpty(Data) AndAlso Data.Length >= 10 Then
                 Dim DataHeader As Byte() = System.Text.Encoding.ASCII.GetBytes(Data.Substring(0, 10))
@@ -1608,13 +1711,13 @@ retry:
                         End If
                         If Not NameCol Is Nothing Then
                             BaseObject = Copy
-                            ObjType = BaseObject.TableID
+                            ObjType = BaseObject.OBJTYPE
                             If ObjType = TBGlobals.ObjectTypes.DataLayoutSchema OrElse ObjType = TBGlobals.ObjectTypes.TableLayoutSchema Then
-                                ActualBase = CType(BaseObject.DATALAYOUTDS, DataSet)
+                                ActualBase = CType(BaseObject.Schema, DataSet)
                             ElseIf ObjType = TBGlobals.ObjectTypes.DataLayoutDSSource OrElse ObjType = TBGlobals.ObjectTypes.TableLayoutDSSource Then
-                                SourceCode = CStr(BaseObject.SOURCECODE)
+                                SourceCode = CStr(BaseObject.DSSource)
                             ElseIf ObjType = TBGlobals.ObjectTypes.TableLayoutMethods Then
-                                SourceCode = CStr(BaseObject.SOURCECODE)
+                                SourceCode = CStr(BaseObject.Source)
                             ElseIf ObjType = TBGlobals.ObjectTypes.MappingSource OrElse ObjType = TBGlobals.ObjectTypes.DevTypeIOSource OrElse _
                                             ObjType = TBGlobals.ObjectTypes.RuntimeSourceASP OrElse ObjType = TBGlobals.ObjectTypes.RuntimeSourceWin Then
                                 SourceCode = CStr(BaseObject.SOURCE)
@@ -1622,29 +1725,29 @@ retry:
                                 ObjType = TBGlobals.ObjectTypes.LayoutPreWriteScript OrElse ObjType = TBGlobals.ObjectTypes.RecPostReadScript OrElse ObjType = TBGlobals.ObjectTypes.RecPreMapScript OrElse _
                                 ObjType = TBGlobals.ObjectTypes.RecPostMapScript OrElse ObjType = TBGlobals.ObjectTypes.RecPreWriteScript Then
                                 SourceCode = CStr(BaseObject.SOURCE)
-                                ObjID = BaseObject.TableID
+                                ObjID = BaseObject.OBJTYPE
                                 If ObjID = TBGlobals.ObjectTypes.LayoutPostReadScript Then
-                                    baseName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBLayoutEvent, BaseObject.NAME, "PostRead"))
+                                    baseName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBLayoutEvent, BaseObject.OBJID, "PostRead"))
                                 ElseIf ObjID = TBGlobals.ObjectTypes.LayoutPreMapScript Then
-                                    baseName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBLayoutEvent, BaseObject.NAME, "PreMap"))
+                                    baseName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBLayoutEvent, BaseObject.OBJID, "PreMap"))
                                 ElseIf ObjID = TBGlobals.ObjectTypes.LayoutPostMapScript Then
-                                    baseName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBLayoutEvent, BaseObject.NAME, "PostMap"))
+                                    baseName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBLayoutEvent, BaseObject.OBJID, "PostMap"))
                                 ElseIf ObjID = TBGlobals.ObjectTypes.LayoutPreWriteScript Then
-                                    baseName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBLayoutEvent, BaseObject.NAME, "PreWrite"))
+                                    baseName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBLayoutEvent, BaseObject.OBJID, "PreWrite"))
                                 ElseIf ObjID = TBGlobals.ObjectTypes.RecPostReadScript Then
-                                    baseName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBRecordEvent, BaseObject.NAME, "PostRead"))
+                                    baseName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBRecordEvent, BaseObject.OBJID, "PostRead"))
                                 ElseIf ObjID = TBGlobals.ObjectTypes.RecPreMapScript Then
-                                    baseName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBRecordEvent, BaseObject.NAME, "PreMap"))
+                                    baseName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBRecordEvent, BaseObject.OBJID, "PreMap"))
                                 ElseIf ObjID = TBGlobals.ObjectTypes.RecPostMapScript Then
-                                    baseName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBRecordEvent, BaseObject.NAME, "PostMap"))
+                                    baseName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBRecordEvent, BaseObject.OBJID, "PostMap"))
                                 ElseIf ObjID = TBGlobals.ObjectTypes.RecPreWriteScript Then
-                                    baseName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBRecordEvent, BaseObject.NAME, "PreWrite"))
+                                    baseName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBRecordEvent, BaseObject.OBJID, "PreWrite"))
                                 End If
                             ElseIf ObjType = TBGlobals.ObjectTypes.ExecCodeBlock Then
                                 SourceCode = CStr(BaseObject.SOURCE)
-                                baseName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBExecCodeBlockEvent, BaseObject.NAME))
+                                baseName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBExecCodeBlockEvent, BaseObject.OBJID))
                             ElseIf ObjType = TBGlobals.ObjectTypes.DevTypeIOASM OrElse ObjType = TBGlobals.ObjectTypes.RuntimeASMASP OrElse ObjType = TBGlobals.ObjectTypes.RuntimeASMWin Then
-                                Dim AsmExec As Byte() = CType(BaseObject.ASMEXECBYTES, Byte())
+                                Dim AsmExec As Byte() = CType(BaseObject.ASM, Byte())
                             End If
                         End If
                         If Not ParentCol Is Nothing Then
@@ -1669,37 +1772,37 @@ retry:
                         End If
                         If Not NameCol Is Nothing AndAlso Not Copy.IsNull(NameCol) Then
                             BaseObject = Copy
-                            BaseObject.NAME = CDec(String.Format(REIDFORMAT, Fix(Copy(NameCol)), NewID))
-                            ObjType = BaseObject.TableID
+                            BaseObject.OBJID = CDec(String.Format(REIDFORMAT, Fix(Copy(NameCol)), NewID))
+                            ObjType = BaseObject.OBJTYPE
 
                             If ObjType = TBGlobals.ObjectTypes.DataLayoutSchema OrElse ObjType = TBGlobals.ObjectTypes.TableLayoutSchema Then
-                                BaseObject.DATALAYOUTDS = ActualBase
+                                BaseObject.Schema = ActualBase
                             ElseIf ObjType = TBGlobals.ObjectTypes.DataLayoutDSSource OrElse ObjType = TBGlobals.ObjectTypes.TableLayoutDSSource Then
-                                BaseObject.SOURCECODE = SourceCode
+                                BaseObject.DSSource = SourceCode
                             ElseIf ObjType = TBGlobals.ObjectTypes.TableLayoutMethods Then
-                                BaseObject.SOURCECODE = SourceCode
+                                BaseObject.Source = SourceCode
                             ElseIf ObjType = TBGlobals.ObjectTypes.MappingSource OrElse ObjType = TBGlobals.ObjectTypes.DevTypeIOSource OrElse ObjType = TBGlobals.ObjectTypes.RuntimeSourceASP OrElse ObjType = TBGlobals.ObjectTypes.RuntimeSourceWin Then
                                 BaseObject.SOURCE = Nothing
                             ElseIf ObjType = TBGlobals.ObjectTypes.LayoutPostReadScript OrElse ObjType = TBGlobals.ObjectTypes.LayoutPreMapScript OrElse ObjType = TBGlobals.ObjectTypes.LayoutPostMapScript OrElse _
                                 ObjType = TBGlobals.ObjectTypes.LayoutPreWriteScript OrElse ObjType = TBGlobals.ObjectTypes.RecPostReadScript OrElse ObjType = TBGlobals.ObjectTypes.RecPreMapScript OrElse _
                                 ObjType = TBGlobals.ObjectTypes.RecPostMapScript OrElse ObjType = TBGlobals.ObjectTypes.RecPreWriteScript Then
-                                ObjID = BaseObject.TableID
+                                ObjID = BaseObject.OBJTYPE
                                 If ObjID = TBGlobals.ObjectTypes.LayoutPostReadScript Then
-                                    NewName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBLayoutEvent, BaseObject.NAME, "PostRead"))
+                                    NewName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBLayoutEvent, BaseObject.OBJID, "PostRead"))
                                 ElseIf ObjID = TBGlobals.ObjectTypes.LayoutPreMapScript Then
-                                    NewName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBLayoutEvent, BaseObject.NAME, "PreMap"))
+                                    NewName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBLayoutEvent, BaseObject.OBJID, "PreMap"))
                                 ElseIf ObjID = TBGlobals.ObjectTypes.LayoutPostMapScript Then
-                                    NewName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBLayoutEvent, BaseObject.NAME, "PostMap"))
+                                    NewName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBLayoutEvent, BaseObject.OBJID, "PostMap"))
                                 ElseIf ObjID = TBGlobals.ObjectTypes.LayoutPreWriteScript Then
-                                    NewName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBLayoutEvent, BaseObject.NAME, "PreWrite"))
+                                    NewName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBLayoutEvent, BaseObject.OBJID, "PreWrite"))
                                 ElseIf ObjID = TBGlobals.ObjectTypes.RecPostReadScript Then
-                                    NewName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBRecordEvent, BaseObject.NAME, "PostRead"))
+                                    NewName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBRecordEvent, BaseObject.OBJID, "PostRead"))
                                 ElseIf ObjID = TBGlobals.ObjectTypes.RecPreMapScript Then
-                                    NewName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBRecordEvent, BaseObject.NAME, "PreMap"))
+                                    NewName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBRecordEvent, BaseObject.OBJID, "PreMap"))
                                 ElseIf ObjID = TBGlobals.ObjectTypes.RecPostMapScript Then
-                                    NewName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBRecordEvent, BaseObject.NAME, "PostMap"))
+                                    NewName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBRecordEvent, BaseObject.OBJID, "PostMap"))
                                 ElseIf ObjID = TBGlobals.ObjectTypes.RecPreWriteScript Then
-                                    NewName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBRecordEvent, BaseObject.NAME, "PreWrite"))
+                                    NewName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBRecordEvent, BaseObject.OBJID, "PreWrite"))
                                 End If
                                 If SourceCode Is Nothing OrElse SourceCode = String.Empty Then
                                     BaseObject.SOURCE = Nothing
@@ -1707,14 +1810,14 @@ retry:
                                     BaseObject.SOURCE = SourceCode.Replace(baseName, NewName)
                                 End If
                             ElseIf ObjType = TBGlobals.ObjectTypes.ExecCodeBlock Then
-                                NewName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBExecCodeBlockEvent, BaseObject.NAME))
+                                NewName = TBGlobals.TBCompiler.MakeValidName(String.Format(DBExecCodeBlockEvent, BaseObject.OBJID))
                                 If SourceCode Is Nothing OrElse SourceCode = String.Empty Then
                                     BaseObject.SOURCE = Nothing
                                 Else
                                     BaseObject.SOURCE = SourceCode.Replace(baseName, NewName)
                                 End If
                             ElseIf ObjType = TBGlobals.ObjectTypes.DevTypeIOASM OrElse ObjType = TBGlobals.ObjectTypes.RuntimeASMASP OrElse ObjType = TBGlobals.ObjectTypes.RuntimeASMWin Then
-                                BaseObject.ASMEXECBYTES = Nothing
+                                BaseObject.ASM = Nothing
                             End If
                         End If
                         If Not ParentCol Is Nothing Then

@@ -88,9 +88,9 @@ Imports System.Xml
             Dim objMgr As New XmlNamespaceManager(objLayDoc.NameTable)
             Dim objStack As New Stack(Of XmlNode)
 
-            objMgr.AddNamespace("", "")
-            objMgr.AddNamespace("", "")
-            objMgr.AddNamespace("", Lay.Namespace)
+            objMgr.AddNamespace("diffgr", "urn:schemas-microsoft-com:xml-diffgram-v1")
+            objMgr.AddNamespace("msdata", "urn:schemas-microsoft-com:xml-msdata")
+            objMgr.AddNamespace("ds", Lay.Namespace)
 
             objStream = New MemoryStream(LayoutDiff)
             ' A Nothing resolver stops DTDs and external entities from being fetched while the
@@ -101,12 +101,12 @@ Imports System.Xml
             objTSStream.Close()
             objTSStream = Nothing
 
-            Dim objLayoutNode As XmlNode = objLayDoc.SelectSingleNode("", objMgr)
+            Dim objLayoutNode As XmlNode = objLayDoc.SelectSingleNode("/diffgr:diffgram/*", objMgr)
             If objLayoutNode Is Nothing Then Exit Try
 
             ' All matches are collected before any is removed, so removing nodes cannot disturb
             ' the enumeration of the selection.
-            For Each objNode As XmlNode In objLayoutNode.SelectNodes(String.Format("", 0, 10), objMgr)
+            For Each objNode As XmlNode In objLayoutNode.SelectNodes(String.Format("ds:LAYOBJECTINFO[ds:OBJTYPE={0} or ds:OBJTYPE={1}]", 0, 10), objMgr)
                 objStack.Push(objNode)
             Next
             Do While objStack.Count > 0
@@ -145,9 +145,9 @@ Imports System.Xml
             Dim objMgr As New XmlNamespaceManager(objTblDoc.NameTable)
             Dim objStack As New Stack(Of XmlNode)
 
-            objMgr.AddNamespace("", "")
-            objMgr.AddNamespace("", "")
-            objMgr.AddNamespace("", Tbl.Namespace)
+            objMgr.AddNamespace("diffgr", "urn:schemas-microsoft-com:xml-diffgram-v1")
+            objMgr.AddNamespace("msdata", "urn:schemas-microsoft-com:xml-msdata")
+            objMgr.AddNamespace("ds", Tbl.Namespace)
 
             objStream = New MemoryStream(UserTablesDiff)
             objTSStream = New XmlTextReader(objStream) With {.XmlResolver = Nothing}
@@ -156,10 +156,10 @@ Imports System.Xml
             objTSStream.Close()
             objTSStream = Nothing
 
-            Dim objTablesNode As XmlNode = objTblDoc.SelectSingleNode("", objMgr)
+            Dim objTablesNode As XmlNode = objTblDoc.SelectSingleNode("/diffgr:diffgram/*", objMgr)
             If objTablesNode Is Nothing Then Exit Try
 
-            For Each objNode As XmlNode In objTablesNode.SelectNodes(String.Format("", 1, 11, 16), objMgr)
+            For Each objNode As XmlNode In objTablesNode.SelectNodes(String.Format("ds:TBLOBJECTINFO[ds:OBJTYPE={0} or ds:OBJTYPE={1} or ds:OBJTYPE={2}]", 1, 11, 16), objMgr)
                 objStack.Push(objNode)
             Next
             Do While objStack.Count > 0
@@ -196,9 +196,9 @@ Imports System.Xml
             Dim objMgr As New XmlNamespaceManager(objScrDoc.NameTable)
             Dim objStack As New Stack(Of XmlNode)
 
-            objMgr.AddNamespace("", "")
-            objMgr.AddNamespace("", "")
-            objMgr.AddNamespace("", Scr.Namespace)
+            objMgr.AddNamespace("diffgr", "urn:schemas-microsoft-com:xml-diffgram-v1")
+            objMgr.AddNamespace("msdata", "urn:schemas-microsoft-com:xml-msdata")
+            objMgr.AddNamespace("ds", Scr.Namespace)
 
             objStream = New MemoryStream(ScriptsDiff)
             objTSStream = New XmlTextReader(objStream) With {.XmlResolver = Nothing}
@@ -207,10 +207,10 @@ Imports System.Xml
             objTSStream.Close()
             objTSStream = Nothing
 
-            Dim objScriptsNode As XmlNode = objScrDoc.SelectSingleNode("", objMgr)
+            Dim objScriptsNode As XmlNode = objScrDoc.SelectSingleNode("/diffgr:diffgram/*", objMgr)
             If objScriptsNode Is Nothing Then Exit Try
 
-            For Each objNode As XmlNode In objScriptsNode.SelectNodes(String.Format("", 12, 13, 14, 15, 40,
+            For Each objNode As XmlNode In objScriptsNode.SelectNodes(String.Format("ds:RTOBJECTINFO[ds:OBJTYPE={0} or ds:OBJTYPE={1} or ds:OBJTYPE={2} or ds:OBJTYPE={3} or ds:OBJTYPE={4} or ds:OBJTYPE={5} or ds:OBJTYPE={6}]", 12, 13, 14, 15, 40,
                                                                                     41, 42), objMgr)
                 objStack.Push(objNode)
             Next

@@ -289,10 +289,10 @@ Partial Public Class UserTables
          System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Function GetTABLEPROPERTIESRows() As TABLEPROPERTIESRow()
             ' Without the relation this returns an empty array, never Nothing.
-            If (Me.Table.ChildRelations("TABLESET_TABLEPROPERTIES") Is Nothing) Then
+            If (Me.Table.ChildRelations("merge_TABLEPROPERTIES_TABLEVALUESET") Is Nothing) Then
                 Return New TABLEPROPERTIESRow(-1) {}
             Else
-                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("TABLESET_TABLEPROPERTIES")),TABLEPROPERTIESRow())
+                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("merge_TABLEPROPERTIES_TABLEVALUESET")),TABLEPROPERTIESRow())
             End If
         End Function
         

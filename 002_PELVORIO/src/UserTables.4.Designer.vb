@@ -178,7 +178,7 @@ Partial Public Class UserTables
         End Function
 
         Public Sub GenerateCode()
-            If Me.Type = Global.TBGlobals.UserTableTypes.Translation OrElse Me.Type = Global.TBGlobals.UserTableTypes.Replace Then
+            If Me.Type = TBGlobals.UserTableTypes.Translation OrElse Me.Type = TBGlobals.UserTableTypes.Replace Then
                 If Me.Fields(False).Count = 0 Then
                     Me.Delete()
                     Exit Sub
@@ -254,18 +254,18 @@ Partial Public Class UserTables
 
         Public Property Type() As UserTableTypes
             Get
-                Return CType(Me.TABLETYPE, Global.TBGlobals.UserTableTypes)
+                Return CType(Me.TABLETYPE, TBGlobals.UserTableTypes)
             End Get
-            Set(ByVal value As Global.TBGlobals.UserTableTypes)
+            Set(ByVal value As TBGlobals.UserTableTypes)
                 Dim dsData As UserTables = Me.Table.DataSet
 
-                If value = Global.TBGlobals.UserTableTypes.Globals AndAlso dsData.Globals() IsNot Nothing AndAlso dsData.Globals() IsNot Me Then
+                If value = TBGlobals.UserTableTypes.Globals AndAlso dsData.Globals() IsNot Nothing AndAlso dsData.Globals() IsNot Me Then
                     Throw New ApplicationException(ResourceText.DuplicateGlobalsMessage())
                 End If
-                If value = Global.TBGlobals.UserTableTypes.RunToRuns AndAlso dsData.RunToRuns() IsNot Nothing AndAlso dsData.RunToRuns() IsNot Me Then
+                If value = TBGlobals.UserTableTypes.RunToRuns AndAlso dsData.RunToRuns() IsNot Nothing AndAlso dsData.RunToRuns() IsNot Me Then
                     Throw New ApplicationException(ResourceText.DuplicateRunToRunsMessage())
                 End If
-                If value = Global.TBGlobals.UserTableTypes.MasterData AndAlso dsData.MasterData() IsNot Nothing AndAlso dsData.MasterData() IsNot Me Then
+                If value = TBGlobals.UserTableTypes.MasterData AndAlso dsData.MasterData() IsNot Nothing AndAlso dsData.MasterData() IsNot Me Then
                     Throw New ApplicationException(ResourceText.DuplicateMasterDataMessage())
                 End If
                 Me.TABLETYPE = CInt(value)
@@ -597,15 +597,15 @@ Partial Public Class UserTables
 		Public Function HasSchema() As Boolean
 			Dim dsData As UserTables = Me.Table.DataSet
 
-			Return dsData.TBLOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TableSchema, Me.ID) IsNot Nothing AndAlso _
-			  Not dsData.TBLOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TableSchema, Me.ID).IsOBJDATANull AndAlso _
-			  dsData.TBLOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TableSchema, Me.ID).OBJDATA.Length > 0
+			Return dsData.TBLOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TableLayoutSchema, Me.ID) IsNot Nothing AndAlso _
+			  Not dsData.TBLOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TableLayoutSchema, Me.ID).IsOBJDATANull AndAlso _
+			  dsData.TBLOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TableLayoutSchema, Me.ID).OBJDATA.Length > 0
 		End Function
 
 		Public Property Schema() As DataSet
 			Get
 				Dim CurrentSchema As DataSet = Nothing
-				Dim Current As TBLOBJECTINFORow = CType(Me.Table.DataSet, UserTables).TBLOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TableSchema, Me.ID)
+				Dim Current As TBLOBJECTINFORow = CType(Me.Table.DataSet, UserTables).TBLOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TableLayoutSchema, Me.ID)
 
 				If Current IsNot Nothing Then CurrentSchema = Current.Schema
 
@@ -613,10 +613,10 @@ Partial Public Class UserTables
 			End Get
 			Set(ByVal value As DataSet)
 				Dim dsData As UserTables = Me.Table.DataSet
-				Dim oiData As TBLOBJECTINFORow = dsData.TBLOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TableSchema, Me.ID)
+				Dim oiData As TBLOBJECTINFORow = dsData.TBLOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TableLayoutSchema, Me.ID)
 
 				If value IsNot Nothing Then
-					If oiData Is Nothing Then oiData = dsData.TBLOBJECTINFO.AddTBLOBJECTINFORow(Me.SITEID, TBGlobals.ObjectTypes.TableSchema, Me.ID, Nothing, 1)
+					If oiData Is Nothing Then oiData = dsData.TBLOBJECTINFO.AddTBLOBJECTINFORow(Me.SITEID, TBGlobals.ObjectTypes.TableLayoutSchema, Me.ID, Nothing, 1)
 
 					oiData.Schema = value
 
@@ -642,15 +642,15 @@ Partial Public Class UserTables
 		Public Function HasDSSource() As Boolean
 			Dim dsData As UserTables = Me.Table.DataSet
 
-			Return dsData.TBLOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TableDSDesignerSource, Me.ID) IsNot Nothing AndAlso _
-			  Not dsData.TBLOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TableDSDesignerSource, Me.ID).IsOBJDATANull AndAlso _
-			  dsData.TBLOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TableDSDesignerSource, Me.ID).OBJDATA.Length > 0
+			Return dsData.TBLOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TableLayoutDSSource, Me.ID) IsNot Nothing AndAlso _
+			  Not dsData.TBLOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TableLayoutDSSource, Me.ID).IsOBJDATANull AndAlso _
+			  dsData.TBLOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TableLayoutDSSource, Me.ID).OBJDATA.Length > 0
 		End Function
 
 		Public Property DSSource() As String
 			Get
 				Dim CurrentData As String = Nothing
-				Dim Source As TBLOBJECTINFORow = CType(Me.Table.DataSet, UserTables).TBLOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TableDSDesignerSource, Me.ID)
+				Dim Source As TBLOBJECTINFORow = CType(Me.Table.DataSet, UserTables).TBLOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TableLayoutDSSource, Me.ID)
 
 				If Source IsNot Nothing Then CurrentData = Source.DSSource
 
@@ -658,10 +658,10 @@ Partial Public Class UserTables
 			End Get
 			Set(ByVal value As String)
 				Dim dsData As UserTables = Me.Table.DataSet
-				Dim oiData As TBLOBJECTINFORow = dsData.TBLOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TableDSDesignerSource, Me.ID)
+				Dim oiData As TBLOBJECTINFORow = dsData.TBLOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TableLayoutDSSource, Me.ID)
 
 				If Not String.IsNullOrEmpty(value) Then
-					If oiData Is Nothing Then oiData = dsData.TBLOBJECTINFO.AddTBLOBJECTINFORow(Me.SITEID, TBGlobals.ObjectTypes.TableDSDesignerSource, Me.ID, Nothing, 1)
+					If oiData Is Nothing Then oiData = dsData.TBLOBJECTINFO.AddTBLOBJECTINFORow(Me.SITEID, TBGlobals.ObjectTypes.TableLayoutDSSource, Me.ID, Nothing, 1)
 
 					If oiData.DSSource <> value Then oiData.DSSource = value
 				Else
@@ -675,15 +675,15 @@ Partial Public Class UserTables
 		Public Function HasTblMethods() As Boolean
 			Dim dsData As UserTables = Me.Table.DataSet
 
-			Return dsData.TBLOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TableMethodsSource, Me.ID) IsNot Nothing AndAlso _
-			  Not dsData.TBLOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TableMethodsSource, Me.ID).IsOBJDATANull AndAlso _
-			  dsData.TBLOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TableMethodsSource, Me.ID).OBJDATA.Length > 0
+			Return dsData.TBLOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TableLayoutMethods, Me.ID) IsNot Nothing AndAlso _
+			  Not dsData.TBLOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TableLayoutMethods, Me.ID).IsOBJDATANull AndAlso _
+			  dsData.TBLOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TableLayoutMethods, Me.ID).OBJDATA.Length > 0
 		End Function
 
 		Public Property TblMethods() As String
 			Get
 				Dim CurrentData As String = Nothing
-				Dim Source As TBLOBJECTINFORow = CType(Me.Table.DataSet, UserTables).TBLOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TableMethodsSource, Me.ID)
+				Dim Source As TBLOBJECTINFORow = CType(Me.Table.DataSet, UserTables).TBLOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TableLayoutMethods, Me.ID)
 
 				If Source IsNot Nothing Then CurrentData = Source.DSSource
 
@@ -691,10 +691,10 @@ Partial Public Class UserTables
 			End Get
 			Set(ByVal value As String)
 				Dim dsData As UserTables = Me.Table.DataSet
-				Dim oiData As TBLOBJECTINFORow = dsData.TBLOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TableMethodsSource, Me.ID)
+				Dim oiData As TBLOBJECTINFORow = dsData.TBLOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.TableLayoutMethods, Me.ID)
 
 				If Not String.IsNullOrEmpty(value) Then
-					If oiData Is Nothing Then oiData = dsData.TBLOBJECTINFO.AddTBLOBJECTINFORow(Me.SITEID, TBGlobals.ObjectTypes.TableMethodsSource, Me.ID, Nothing, 1)
+					If oiData Is Nothing Then oiData = dsData.TBLOBJECTINFO.AddTBLOBJECTINFORow(Me.SITEID, TBGlobals.ObjectTypes.TableLayoutMethods, Me.ID, Nothing, 1)
 
 					If oiData.DSSource <> value Then oiData.DSSource = value
 				Else
@@ -710,7 +710,7 @@ Partial Public Class UserTables
 			Return Field
 		End Function
 
-		Public Function AddField(ByVal Name As String, ByVal [Alias] As String, ByVal [Default] As Object, ByVal Format As String, ByVal DataType As Global.TBGlobals.DataTypes,
+		Public Function AddField(ByVal Name As String, ByVal [Alias] As String, ByVal [Default] As Object, ByVal Format As String, ByVal DataType As TBGlobals.DataTypes,
 		  ByVal Length As Integer, ByVal Decimals As Integer, ByVal Required As Boolean, ByVal Sequence As Integer) As TABLEFIELDRow
 			Dim newData As TABLEFIELDRow = CType(Me.Table.DataSet, UserTables).TABLEFIELD.NewTABLEFIELDRow
 

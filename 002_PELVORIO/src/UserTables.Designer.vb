@@ -517,7 +517,7 @@ Partial Public Class UserTables
     Public Function Globals() As UserTables.TABLELAYOUTRow
         'Returns reference to row containing the Globals LayoutProperties
         'NOTE: TABLEPROPERTY must be correctly initialized
-        Dim sFilter As String = String.Format("RunType = {0}", CInt(eRTType.Global))
+        Dim sFilter As String = String.Format("TABLETYPE = {0}", CInt(UserTableTypes.Globals))
         Dim oRows() As UserTables.TABLELAYOUTRow = TABLELAYOUT.Select(sFilter, String.Empty,
                                                                        DataViewRowState.CurrentRows)
         If oRows.Length > 1 Then
@@ -531,7 +531,7 @@ Partial Public Class UserTables
     Public Function RunToRuns() As UserTables.TABLELAYOUTRow
         'Returns reference to row containing the RunToRuns LayoutProperties
         'NOTE: TABLEPROPERTY must be correctly initialized
-        Dim sFilter As String = String.Format("RunType = {0}", CInt(eRTType.RunToRuns))
+        Dim sFilter As String = String.Format("TABLETYPE = {0}", CInt(UserTableTypes.RunToRuns))
         Dim oRows() As UserTables.TABLELAYOUTRow = TABLELAYOUT.Select(sFilter, String.Empty,
                                                                        DataViewRowState.CurrentRows)
         If oRows.Length > 1 Then
@@ -545,7 +545,7 @@ Partial Public Class UserTables
     Public Function MasterData() As UserTables.TABLELAYOUTRow
         'Returns reference to row containing the MasterData LayoutProperties
         'NOTE: TABLEPROPERTY must be correctly initialized
-        Dim sFilter As String = String.Format("RunType = {0}", CInt(eRTType.MasterData))
+        Dim sFilter As String = String.Format("TABLETYPE = {0}", CInt(UserTableTypes.MasterData))
         Dim oRows() As UserTables.TABLELAYOUTRow = TABLELAYOUT.Select(sFilter, String.Empty,
                                                                        DataViewRowState.CurrentRows)
         If oRows.Length > 1 Then
@@ -569,9 +569,9 @@ Partial Public Class UserTables
         'NOTE: TABLEPROPERTY must be correctly initialized
         Dim sFilter As String
         If IncludeHidden = True Then
-            sFilter = String.Format("SuperType = {0} or SuperType = {1}", CInt(eTableSuperType.Hidden), CInt(eTableSuperType.User))
+            sFilter = String.Format("TABLETYPE = {0} or TABLETYPE = {1}", CInt(UserTableTypes.Hidden), CInt(UserTableTypes.Table))
         Else
-            sFilter = String.Format("SuperType = {0}", CInt(eTableSuperType.User))
+            sFilter = String.Format("TABLETYPE = {0}", CInt(UserTableTypes.Table))
         End If
         Dim oRows() As UserTables.TABLELAYOUTRow
         If Sorted Then

@@ -459,7 +459,7 @@ Inherits Global.System.Data.DataSet
             Dim SiteInfo As SiteInfo
             Info = CType(Me.Table.DataSet, UserTables)
             SiteInfo = New SiteInfo
-            SiteInfo.Merge({Info.TBSite.Current})
+            SiteInfo.Merge({Info.TBSite.SiteRow})
 
             LayoutInfo = New UserTables(SiteInfo)
 

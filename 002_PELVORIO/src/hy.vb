@@ -5,91 +5,127 @@ Namespace ha
     Public Class hy
 
         Public Shared Function at() As String
-            Return "at"
+            Return "DATATYPE"
         End Function
 
         Public Shared Function bb() As String
-            Return "bb"
+            Return "FK_PROPERTIES_DATALAYOUT"
         End Function
 
         Public Shared Function bC() As String
-            Return "bC"
+            Return "FK_DL_IDIINCATSET"
+        End Function
+
+        Public Shared Function bC2() As String
+            Return "FK_DL_IDIRECORDSET"
         End Function
 
         Public Shared Function bD() As String
-            Return "bD"
+            Return "FK_DL_IDIOUTCATSET"
         End Function
 
         Public Shared Function bE() As String
-            Return "bE"
+            Return "FK_PROP_IDIVALUESET"
+        End Function
+
+        Public Shared Function bE2() As String
+            Return "FK_REC_IDIPROP"
         End Function
 
         Public Shared Function bF() As String
-            Return "bF"
+            Return "FK_CATLIST_IDICATSET"
         End Function
 
         Public Shared Function bG() As String
-            Return "bG"
+            Return "FK_CATLIST_IDIPROP"
         End Function
 
         Public Shared Function bn() As String
-            Return "bn"
+            Return "FK_MAPPINGGROUP_MAPPING"
         End Function
 
         Public Shared Function bO() As String
-            Return "bO"
+            Return "FK_MAP_IDIMAPFROMSET"
+        End Function
+
+        Public Shared Function bo2() As String
+            Return "FK_MAP_IDIPROP"
         End Function
 
         Public Shared Function bP() As String
-            Return "bP"
+            Return "FK_MF_IDIPROP"
+        End Function
+
+        Public Shared Function bp2() As String
+            Return "FK_MF_IDIMAPFROMSET"
         End Function
 
         Public Shared Function bQ() As String
-            Return "bQ"
+            Return "FK_MFS_IDIPROP"
+        End Function
+
+        Public Shared Function bq2() As String
+            Return "FK_MS_IDIPROP"
         End Function
 
         Public Shared Function bR() As String
-            Return "bR"
+            Return "FK_LEFT_FROM"
+        End Function
+
+        Public Shared Function br2() As String
+            Return "FK_RIGHT_FROM"
         End Function
 
         Public Shared Function bS() As String
-            Return "bS"
+            Return "FK_IDIMAPPINGCONDITION_IDIMAPPINGGROUP"
+        End Function
+
+        Public Shared Function bs2() As String
+            Return "FK_MG_IDIPROP"
         End Function
 
         Public Shared Function bT() As String
-            Return "bT"
+            Return "FK_MAPPINGSET_IDIMAPPINGGROUP"
+        End Function
+
+        Public Shared Function bt2() As String
+            Return "bt2"
         End Function
 
         Public Shared Function bU() As String
             Return "bU"
         End Function
 
+        Public Shared Function bu2() As String
+            Return "bu2"
+        End Function
+
         Public Shared Function BY() As String
-            Return "BY"
+            Return "FK_VALUE_IDIVALUESET"
         End Function
 
         Public Shared Function BZ() As String
-            Return "BZ"
+            Return "FK_FIELD_IDIPROP"
         End Function
 
         Public Shared Function c() As String
-            Return "c"
+            Return ""
         End Function
 
         Public Shared Function Ce() As String
-            Return "Ce"
+            Return "FK_RTSO_IDIRTSCRIPTITEM"
         End Function
 
         Public Shared Function CF() As String
-            Return "CF"
+            Return "FK_RTPROPERTIES_RUNTIMESCRIPTOP"
         End Function
 
         Public Shared Function cG() As String
-            Return "cG"
+            Return "LENGTH"
         End Function
 
         Public Shared Function CI() As String
-            Return "CI"
+            Return "SEQ"
         End Function
 
         Public Shared Function Cj() As String
@@ -97,7 +133,7 @@ Namespace ha
         End Function
 
         Public Shared Function cM() As String
-            Return "cM"
+            Return "LIBID"
         End Function
 
         Public Shared Function cN() As String
@@ -109,11 +145,11 @@ Namespace ha
         End Function
 
         Public Shared Function CX() As String
-            Return "CX"
+            Return "TABLELAYOUT"
         End Function
 
         Public Shared Function d() As String
-            Return "d"
+            Return "NAME"
         End Function
 
         Public Shared Function dB() As String
@@ -124,16 +160,24 @@ Namespace ha
             Return "dC"
         End Function
 
+        Public Shared Function db2() As String
+            Return "db2"
+        End Function
+
+        Public Shared Function dc2() As String
+            Return "dc2"
+        End Function
+
         Public Shared Function dD() As String
             Return "dD"
         End Function
 
         Public Shared Function DY() As String
-            Return "DY"
+            Return "ALIAS"
         End Function
 
         Public Shared Function Dz() As String
-            Return "Dz"
+            Return "PROPID"
         End Function
 
         Public Shared Function EA() As String
@@ -193,7 +237,59 @@ Namespace ha
         End Function
 
         Public Shared Function ES() As String
-            Return "ES"
+            Return "ES{0}"
+        End Function
+
+        Public Shared Function Es2() As String
+            Return "Es2{0}"
+        End Function
+
+        Public Shared Function eS3() As String
+            Return "eS3"
+        End Function
+
+        Public Shared Function es4() As String
+            Return "es4"
+        End Function
+
+        Public Shared Function ef2() As String
+            Return "ef2"
+        End Function
+
+        Public Shared Function eg2() As String
+            Return "eg2"
+        End Function
+
+        Public Shared Function eh2() As String
+            Return "eh2"
+        End Function
+
+        Public Shared Function ej2() As String
+            Return "ej2"
+        End Function
+
+        Public Shared Function ek2() As String
+            Return "ek2"
+        End Function
+
+        Public Shared Function el2() As String
+            Return "el2"
+        End Function
+
+        Public Shared Function em2() As String
+            Return "em2"
+        End Function
+
+        Public Shared Function eu2() As String
+            Return "eu2"
+        End Function
+
+        Public Shared Function ev2() As String
+            Return "ev2"
+        End Function
+
+        Public Shared Function ew2() As String
+            Return "ew2"
         End Function
 
         Public Shared Function eU() As String
@@ -213,7 +309,7 @@ Namespace ha
         End Function
 
         Public Shared Function gs() As String
-            Return "gs"
+            Return "TABLETYPE"
         End Function
 
         Public Shared Function K() As String
@@ -221,11 +317,11 @@ Namespace ha
         End Function
 
         Public Shared Function r() As String
-            Return "r"
+            Return "ID"
         End Function
 
         Public Shared Function W() As String
-            Return "W"
+            Return "SITEID"
         End Function
 
     End Class

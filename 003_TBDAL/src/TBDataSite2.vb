@@ -14,7 +14,7 @@ Public Class TBDataSite2
         Next
     End Sub
 
-    Public Overloads Function TBSite(Optional SetAdded As Boolean = False) As Object
+    Public Overrides Function TBSite(Optional SetAdded As Boolean = False) As Object
         Dim Site As Object
         Site = MyBase.TBSite(SetAdded)
         ' Puts the saved counters back after the base class rebuilds the site.

@@ -26,7 +26,7 @@ Public Class CFieldFormat
                     Return ParseDate(Format, Data)
                 Case PELVORIO.TBGlobals.DataTypes.Decimal
                     Return ParseDecimal(Format, Data)
-                Case PELVORIO.TBGlobals.DataTypes.Int32
+                Case PELVORIO.TBGlobals.DataTypes.[Integer]
                     Return ParseInteger(Format, Data)
                 Case PELVORIO.TBGlobals.DataTypes.String
                     Return ParseString(Format, Length, Data)
@@ -51,7 +51,7 @@ Public Class CFieldFormat
                     Return FormatDate(Format, Length, CDate(Data))
                 Case PELVORIO.TBGlobals.DataTypes.Decimal
                     Return FormatDecimal(Format, Length, Decimals, CDec(Data))
-                Case PELVORIO.TBGlobals.DataTypes.Int32
+                Case PELVORIO.TBGlobals.DataTypes.[Integer]
                     Return FormatInteger(Format, Length, CInt(Data))
                 Case PELVORIO.TBGlobals.DataTypes.String
                     Return FormatString(Format, Length, CStr(Data))
@@ -223,7 +223,7 @@ Public Class CFieldFormat
         Else
             Try
                 ' A Nothing provider means the current culture's date symbols are used.
-                Return Date.ParseExact(Data, Format, Nothing)
+                Return Date.ParseExact(Data.TrimEnd(), Format, Nothing)
             Catch ex As FormatException
                 ' On a mismatch the data is parsed loosely, then formatted and re-parsed
                 ' through the mask. This drops any component the mask does not carry.
@@ -368,7 +368,7 @@ Public Class CFieldFormat
                             ' data. After another token it takes exactly the last two
                             ' characters, left-padded with "0". Non-numeric text makes CInt
                             ' throw.
-                            If i = 0 Then
+                            If i = 0 OrElse fmt.Substring(0, i).ToUpper = "{ZFILL}" Then
                                 LastValue = CInt(Data)
                                 Data = ""
                             ElseIf fmt(i - 1) <> "}"c Then
@@ -1333,6 +1333,7 @@ Public Class CFieldFormat
         Dim fmtParts() As String = Format.Split(";"c)
         Dim tChar As String = If(fmtParts.Length >= 1, fmtParts(0), "1")
         Dim fChar As String = If(fmtParts.Length >= 2, fmtParts(1), "0")
+        Data = Data.TrimEnd()
 
         ' Do it
         If Not String.IsNullOrEmpty(tChar) AndAlso
@@ -1347,13 +1348,13 @@ Public Class CFieldFormat
                 Throw New Exception("Invalid data converting to Boolean (" & Data & ")")
             End If
         ElseIf Not String.IsNullOrEmpty(tChar) Then
-            If Data.ToUpper = fChar.ToUpper Then
+            If Data.ToUpper <> tChar.ToUpper Then
                 Return CStr(False)
             Else
                 Return CStr(True)
             End If
         Else
-            If Data.ToUpper = tChar.ToUpper Then
+            If Data.ToUpper <> fChar.ToUpper Then
                 Return CStr(True)
             Else
                 Return CStr(False)

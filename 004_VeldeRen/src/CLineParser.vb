@@ -26,6 +26,9 @@ Public Class CLineParser
             ' delimiter, so a lone delimiter inside it is kept; "a,b",c gives index 4, EndPos
             ' 5, token a,b and remainder c.
             EndPos = Line.IndexOf(Enclosure + Delimiter, Enclosure.Length)
+            While EndPos >= Enclosure.Length AndAlso IsEscaped(Line, EndPos, Enclosure)
+                EndPos = Line.IndexOf(Enclosure + Delimiter, EndPos + Enclosure.Length)
+            End While
             If EndPos >= Enclosure.Length Then
                 EndPos += Enclosure.Length
                 Token = Line.Substring(0, EndPos)
@@ -33,7 +36,7 @@ Public Class CLineParser
                 EndPos = Line.Length
                 Token = Line
             End If
-            Token = Token.Trim(Enclosure.ToCharArray())
+            If Token.Length >= 2 * Enclosure.Length AndAlso Token.EndsWith(Enclosure) Then Token = Token.Substring(Enclosure.Length, Token.Length - 2 * Enclosure.Length) Else Token = Token.Substring(Enclosure.Length)
         Else
             EndPos = Line.IndexOf(Delimiter)
             If EndPos = -1 Then
@@ -56,6 +59,19 @@ Public Class CLineParser
             Token = Token.Replace(Enclosure + Enclosure, Enclosure)
         End If
         Return Token
+    End Function
+
+    ''' <summary>
+    ''' True when the enclosure at Pos ends an even run of enclosures after the opening one, so
+    ''' it is the second half of a doubled (escaped) enclosure, not the field's end.
+    ''' </summary>
+    Private Function IsEscaped(ByVal Line As String, ByVal Pos As Integer, ByVal Enclosure As String) As Boolean
+        Dim Count As Integer = 0
+        While Pos >= Enclosure.Length AndAlso String.CompareOrdinal(Line, Pos, Enclosure, 0, Enclosure.Length) = 0
+            Count += 1
+            Pos -= Enclosure.Length
+        End While
+        Return Count Mod 2 = 0
     End Function
 
 End Class

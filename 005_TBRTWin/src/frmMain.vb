@@ -115,20 +115,20 @@ Public Class frmMain
 
             ' Run script
             If Not m_SilentMode Then StatusMsg.Text = "Running Script"
-            m_RunInfo.RunStatus = RuntimeStatus.Executing
+            m_RunInfo.RunStatus = RuntimeStatus.Running
             If m_UseHost Then
                 m_AcsSvc.PutProcessRunInfo(m_RunInfo.SITEID, m_RunInfo.ID, New TBDAL.TBRunData(m_Site.TBRunInfo))
             Else
-                m_Svc.TBSvcMethod(TBSvcMethodIds.PutTBRunProcessInfo, BuildTBSvcPacket(TBSvcMethodIds.PutTBRunProcessInfo, {m_TBRunInfo, New TBDAL.TBRunData(m_Site.TBRunInfo)}))
+                m_Svc.TBSvcMethod(TBSvcMethodIds.TBSvcSaveRunInfo, BuildTBSvcPacket(TBSvcMethodIds.TBSvcSaveRunInfo, {m_TBRunInfo, New TBDAL.TBRunData(m_Site.TBRunInfo)}))
             End If
             m_Site.TBRunInfo.AcceptChanges()
             My.Application.DoEvents()
             Ret = Script.Main()
             Select Case Ret
-                Case ReturnCodes.SUCCESS_General ' SUCCESS
+                Case ReturnCodes.OK ' SUCCESS
                     If Not m_SilentMode Then StatusMsg.Text = "Script finished successfully"
                     m_RunInfo.Log().AppendLog("Script finished successfully")
-                Case ReturnCodes.FAILURE_General
+                Case ReturnCodes.Error
                     If Not m_SilentMode Then StatusMsg.Text = "Error while running Script"
                     m_RunInfo.Log().AppendLog("Script Aborted.")
                 Case ReturnCodes.FAILURE_Previous To ReturnCodes.SUCCESS_Custom_Last
@@ -136,7 +136,7 @@ Public Class frmMain
                     m_RunInfo.Log().AppendLog("Script finished successfully.")
                 Case Else  ' FAILED
                     If Not m_SilentMode Then StatusMsg.Text = "Error while running Script"
-                    m_RunInfo.Log(RunDataTypes.Error).AppendLog("Error while running Script " & Ret.ToString)
+                    m_RunInfo.Log(RunDataTypes.ErrorLog).AppendLog("Error while running Script " & Ret.ToString)
                     m_RunInfo.Log().AppendLog("Script Aborted.")
             End Select
 
@@ -147,7 +147,7 @@ Public Class frmMain
         Catch ex As TBException
             ErrMsg = ex.ToString
             If Not m_RunInfo Is Nothing Then
-                m_RunInfo.Log(RunDataTypes.Error).AppendLog(ErrMsg)
+                m_RunInfo.Log(RunDataTypes.ErrorLog).AppendLog(ErrMsg)
                 m_RunInfo.ERRORLEVEL = ex.Severity
                 If ex.Severity >= ReturnCodes.FAILURE_Previous AndAlso ex.Severity < ReturnCodes.SUCCESS_Custom_First Then
                     m_RunInfo.Log().AppendLog("Script did not run.")
@@ -164,13 +164,13 @@ Public Class frmMain
             Dim tmpEx As Exception = ex
             Dim TBRunErrMsg As New System.Text.StringBuilder("Run-time Script encounterd one or more Errors")
             Do While Not tmpEx Is Nothing
-                If Not m_RunInfo Is Nothing Then m_RunInfo.Log(RunDataTypes.Error).AppendLog(tmpEx.Message)
+                If Not m_RunInfo Is Nothing Then m_RunInfo.Log(RunDataTypes.ErrorLog).AppendLog(tmpEx.Message)
                 TBRunErrMsg.Append(tmpEx.Message & vbCrLf)
                 tmpEx = tmpEx.InnerException
             Loop
             ErrMsg = TBRunErrMsg.ToString
             If Not m_RunInfo Is Nothing Then
-                m_RunInfo.ERRORLEVEL = ReturnCodes.FAILURE_General
+                m_RunInfo.ERRORLEVEL = ReturnCodes.Error
                 m_RunInfo.Log().AppendLog("Script Aborted.")
             End If
             TBWinEventLog.WriteEntry(ErrMsg, EventLogEntryType.Error, 100)
@@ -179,7 +179,7 @@ Public Class frmMain
 
         Finally
             If Not m_RunInfo Is Nothing Then
-                m_RunInfo.RunStatus = RuntimeStatus.Saving
+                m_RunInfo.RunStatus = RuntimeStatus.Finalizing
                 If m_UseHost Then
                     If m_Site.TBTableData.HasChanges() Then
                         Try
@@ -198,7 +198,7 @@ Public Class frmMain
                         m_AcsSvc.SaveTableInfo(m_SiteID, New TBDAL.TBDataSite2(m_Site, False, False))
                         m_Site.TBTableData.AcceptChanges()
                     End If
-                    m_RunInfo.RunStatus = RuntimeStatus.Completed
+                    m_RunInfo.RunStatus = RuntimeStatus.Done
                     m_RunInfo.STOPTIME = Now()
                     Try
                         m_AcsSvc.PutProcessRunInfo(m_SiteID, m_RunInfo.ID, New TBDAL.TBRunData(m_Site.TBRunInfo))
@@ -215,14 +215,14 @@ Public Class frmMain
                     m_Site.TBRunInfo.AcceptChanges()
                 Else
                     If m_Site.TBTableData.HasChanges() Then
-                        m_Svc.TBSvcMethod(TBSvcMethodIds.PutTBRunProcessInfo, BuildTBSvcPacket(TBSvcMethodIds.PutTBRunProcessInfo, {m_TBRunInfo, New TBDAL.TBRunData(m_Site.TBRunInfo)}))
-                        m_Svc.TBSvcMethod(TBSvcMethodIds.PutTBSites2, BuildTBSvcPacket(TBSvcMethodIds.PutTBSites2, {m_TBInfo, New TBDAL.TBDataSite(m_Site, False, False)}))
+                        m_Svc.TBSvcMethod(TBSvcMethodIds.TBSvcSaveRunInfo, BuildTBSvcPacket(TBSvcMethodIds.TBSvcSaveRunInfo, {m_TBRunInfo, New TBDAL.TBRunData(m_Site.TBRunInfo)}))
+                        m_Svc.TBSvcMethod(TBSvcMethodIds.TBSvcSaveTableInfo, BuildTBSvcPacket(TBSvcMethodIds.TBSvcSaveTableInfo, {m_TBInfo, New TBDAL.TBDataSite(m_Site, False, False)}))
                         m_Site.TBRunInfo.AcceptChanges()
                         m_Site.TBTableData.AcceptChanges()
                     End If
-                    m_RunInfo.RunStatus = RuntimeStatus.Completed
+                    m_RunInfo.RunStatus = RuntimeStatus.Done
                     m_RunInfo.STOPTIME = Now()
-                    m_Svc.TBSvcMethod(TBSvcMethodIds.PutTBRunProcessInfo, BuildTBSvcPacket(TBSvcMethodIds.PutTBRunProcessInfo, {m_TBRunInfo, New TBDAL.TBRunData(m_Site.TBRunInfo)}))
+                    m_Svc.TBSvcMethod(TBSvcMethodIds.TBSvcSaveRunInfo, BuildTBSvcPacket(TBSvcMethodIds.TBSvcSaveRunInfo, {m_TBRunInfo, New TBDAL.TBRunData(m_Site.TBRunInfo)}))
                     m_Site.TBRunInfo.AcceptChanges()
                 End If
             End If
@@ -269,22 +269,22 @@ Public Class frmMain
                         Throw New Exception(String.Format("RunScript.exe - unrecognized option ""{0}""", arg))
                     End If
                 ElseIf arg.ToUpper.StartsWith("/SVC:") Then
-                    If arg.Length > 6 Then
-                        m_TBSvcAddress = arg.Substring(6)
+                    If arg.Length > 5 Then
+                        m_TBSvcAddress = arg.Substring(5)
                     Else
                         Throw New Exception(String.Format("RunScript.exe - unrecognized option ""{0}""", arg))
                     End If
                 ElseIf arg.ToUpper.StartsWith("/HOST:") Then
-                    If arg.Length > 10 Then
-                        m_HostAddress = arg.Substring(10)
+                    If arg.Length > 6 Then
+                        m_HostAddress = arg.Substring(6)
                     Else
                         Throw New Exception(String.Format("RunScript.exe - unrecognized option ""{0}""", arg))
                     End If
                 ElseIf arg.ToUpper.StartsWith("/USEHOST") Then
                     m_UseHost = True
                 ElseIf arg.ToUpper.StartsWith("/DBINSTANCE:") Then
-                    If arg.Length > 8 Then
-                        m_DBInstance = arg.Substring(8)
+                    If arg.Length > 12 Then
+                        m_DBInstance = arg.Substring(12)
                     Else
                         Throw New Exception(String.Format("RunScript.exe - unrecognized option ""{0}""", arg))
                     End If
@@ -301,8 +301,8 @@ Public Class frmMain
                         Throw New Exception(String.Format("RunScript.exe - unrecognized option ""{0}""", arg))
                     End If
                 ElseIf arg.ToUpper.StartsWith("/SCRIPTID:") Then
-                    If arg.Length > 8 AndAlso IsNumeric(arg.Substring(8)) Then
-                        m_ScriptID = arg.Substring(8)
+                    If arg.Length > 10 AndAlso IsNumeric(arg.Substring(10)) Then
+                        m_ScriptID = arg.Substring(10)
                     Else
                         Throw New Exception(String.Format("RunScript.exe - unrecognized option ""{0}""", arg))
                     End If
@@ -338,14 +338,14 @@ Public Class frmMain
             ' check for site id
             If m_SiteID = 0 Then Throw New Exception("A SiteID is needed to run this script.")
             Dim packet As Byte()
-            packet = m_Svc.TBSvcMethod(TBSvcMethodIds.GetTBInfos, BuildTBSvcPacket(TBSvcMethodIds.GetTBInfos, {m_DBInstance}))
-            Dim Infos As TBDAL.TBInfo() = RetrieveTBSvcPacket(TBSvcMethodIds.GetTBInfos, packet)
+            packet = m_Svc.TBSvcMethod(TBSvcMethodIds.TBSvcSiteList, BuildTBSvcPacket(TBSvcMethodIds.TBSvcSiteList, {m_DBInstance}))
+            Dim Infos As TBDAL.TBInfo() = RetrieveTBSvcPacket(TBSvcMethodIds.TBSvcSiteList, packet)
             m_TBInfo = Infos.FirstOrDefault(Function(i) (i.SiteID = m_SiteID))
             If m_TBInfo Is Nothing Then Throw New Exception("Site with ID " & m_SiteID & " Was not found in the system.")
 
             ' Get the Site information
-            packet = m_Svc.TBSvcMethod(TBSvcMethodIds.GetTBDataSites2, BuildTBSvcPacket(TBSvcMethodIds.GetTBDataSites2, {m_TBInfo, m_TBInfo.Schema}))
-            Dim TBSite As TBDAL.TBDataSite = RetrieveTBSvcPacket(TBSvcMethodIds.GetTBDataSites2, packet)
+            packet = m_Svc.TBSvcMethod(TBSvcMethodIds.TBSvcLoadSite, BuildTBSvcPacket(TBSvcMethodIds.TBSvcLoadSite, {m_TBInfo, m_TBInfo.Schema}))
+            Dim TBSite As TBDAL.TBDataSite = RetrieveTBSvcPacket(TBSvcMethodIds.TBSvcLoadSite, packet)
             Dim Site As SiteInfo = TBSite.TBSite(False)
 
             ' Set the User Password for SQL 
@@ -361,8 +361,8 @@ Public Class frmMain
             End If
 
             ' Get the Site information
-            packet = m_Svc.TBSvcMethod(TBSvcMethodIds.GetTBSites, BuildTBSvcPacket(TBSvcMethodIds.GetTBSites, {m_TBInfo}))
-            TBSite = RetrieveTBSvcPacket(TBSvcMethodIds.GetTBSites, packet)
+            packet = m_Svc.TBSvcMethod(TBSvcMethodIds.TBSvcLoadConfig, BuildTBSvcPacket(TBSvcMethodIds.TBSvcLoadConfig, {m_TBInfo}))
+            TBSite = RetrieveTBSvcPacket(TBSvcMethodIds.TBSvcLoadConfig, packet)
             m_Site = TBSite.TBSite(False)
 
             ' Check For Script ID or Viewset Name and get the corresponding information
@@ -388,25 +388,25 @@ Public Class frmMain
             m_Site.SetTBRunInfo(New RTInfo())
             m_RunInfo = m_Site.TBRunInfo.NewRun(m_Script.ID)
             m_TBRunInfo = New TBDAL.TBRunInfo(m_SiteID, m_RunInfo.ID, m_TBInfo.Schema, m_TBInfo.ConnectionString)
-            m_Svc.TBSvcMethod(PELVORIO.TBGlobals.TBSvcMethodIds.PutTBRunProcessInfo, BuildTBSvcPacket(PELVORIO.TBGlobals.TBSvcMethodIds.PutTBRunProcessInfo, {m_TBRunInfo, New TBDAL.TBRunData(m_Site.TBRunInfo)}))
+            m_Svc.TBSvcMethod(PELVORIO.TBGlobals.TBSvcMethodIds.TBSvcSaveRunInfo, BuildTBSvcPacket(PELVORIO.TBGlobals.TBSvcMethodIds.TBSvcSaveRunInfo, {m_TBRunInfo, New TBDAL.TBRunData(m_Site.TBRunInfo)}))
             m_Site.TBRunInfo.AcceptChanges()
 
             ' Eliminate extra runs
-            packet = m_Svc.TBSvcMethod(TBSvcMethodIds.GetTBRunProcessInfos, BuildTBSvcPacket(TBSvcMethodIds.GetTBRunProcessInfos, {m_TBInfo}))
-            Dim RunInfos As TBDAL.TBRunInfo() = RetrieveTBSvcPacket(TBSvcMethodIds.GetTBRunProcessInfos, packet)
-            If RunInfos.Count > m_Site.SiteInfo.RunInfoRetention Then
+            packet = m_Svc.TBSvcMethod(TBSvcMethodIds.TBSvcRunListAll, BuildTBSvcPacket(TBSvcMethodIds.TBSvcRunListAll, {m_TBInfo}))
+            Dim RunInfos As TBDAL.TBRunInfo() = RetrieveTBSvcPacket(TBSvcMethodIds.TBSvcRunListAll, packet)
+            If RunInfos.Count > m_Site.SiteRow().RunInfoRetention Then
                 RunInfos = RunInfos.OrderByDescending(Function(i) i.StartTime).ToArray
                 Dim SkipInfos As New List(Of TBDAL.TBRunInfo)
-                SkipInfos.AddRange(RunInfos.Skip(m_Site.SiteInfo.RunInfoRetention))
+                SkipInfos.AddRange(RunInfos.Skip(m_Site.SiteRow().RunInfoRetention))
                 Dim DelData As Object = SkipInfos.ToArray
-                m_Svc.TBSvcMethod(PELVORIO.TBGlobals.TBSvcMethodIds.DeleteTBRunProcessInfos, BuildTBSvcPacket(PELVORIO.TBGlobals.TBSvcMethodIds.DeleteTBRunProcessInfos, {DelData}))
+                m_Svc.TBSvcMethod(PELVORIO.TBGlobals.TBSvcMethodIds.TBSvcRemoveRunInfos, BuildTBSvcPacket(PELVORIO.TBGlobals.TBSvcMethodIds.TBSvcRemoveRunInfos, {DelData}))
             End If
 
             ' Check code availability
-            If Not m_Script.HasASM(UserInterfaceTypes.WinRT) Then Throw New Exception("Runtime Code was not compiled")
+            If Not m_Script.HasASM(UserInterfaceTypes.Windows) Then Throw New Exception("Runtime Code was not compiled")
 
             Dim ASM As System.Reflection.Assembly
-            ASM = Reflection.Assembly.Load(m_Script.ASM(UserInterfaceTypes.WinRT))
+            ASM = Reflection.Assembly.Load(m_Script.ASM(UserInterfaceTypes.Windows))
             Dim RTClass As String = Nothing
             For Each asmType As Type In ASM.GetTypes
                 If asmType.BaseType Is GetType(CRuntimeScript) Then
@@ -482,10 +482,10 @@ Public Class frmMain
             m_RunInfo = m_Site.TBRunInfo.RUNINFO.FindByID(ProcessInfo.RunID)
 
             ' Check code availability
-            If Not m_Script.HasASM(UserInterfaceTypes.WinRT) Then Throw New Exception("Runtime Code was not compiled")
+            If Not m_Script.HasASM(UserInterfaceTypes.Windows) Then Throw New Exception("Runtime Code was not compiled")
 
             Dim ASM As System.Reflection.Assembly
-            ASM = Reflection.Assembly.Load(m_Script.ASM(UserInterfaceTypes.WinRT))
+            ASM = Reflection.Assembly.Load(m_Script.ASM(UserInterfaceTypes.Windows))
             Dim RTClass As String = Nothing
             For Each asmType As Type In ASM.GetTypes
                 If asmType.BaseType Is GetType(CRuntimeScript) Then

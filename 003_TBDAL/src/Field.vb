@@ -1,0 +1,5 @@
+''' <summary>
+''' An entry of Table.Fields. Serializable because Table is.
+''' </summary>
+<Serializable()> Public Class Field
+End Class

@@ -1,0 +1,5 @@
+''' <summary>
+''' An entry of SiteLibraryHistory.LibraryItems. Serializable because the history is.
+''' </summary>
+<Serializable()> Public Class LibraryItem
+End Class
