@@ -7,11 +7,22 @@ Public Class MappingsTests
 
     Private Function NewSet() As Mappings.MAPPINGSETRow
         Site.CreateSite(7, "North", True)
+        Site.SetTBTableData(New TableData())
+        ' Raised layout events send layout names through the compiler plug-in, which these tests leave out.
+        Site.DisableEventRaising()
         Dim DL As Layout.DATALAYOUTRow = Site.TBLayout.DATALAYOUT.AddDataLayout(7, "Orders")
         Dim Rec As Layout.RECORDRow = DL.RecordSet.AddRecord("Order", "Order", TBGlobals.RecTypes.Detail)
         Qty = Rec.AddField("Qty", "Qty", Nothing, "", TBGlobals.FieldTypes.Standard, TBGlobals.DataTypes.Integer, 5, 0, False, True, Nothing)
         Total = Rec.AddField("Total", "Total", Nothing, "", TBGlobals.FieldTypes.Standard, TBGlobals.DataTypes.String, 9, 0, False, True, Nothing)
+        Site.EnableEventRaising()
         Return Site.TBMappings.AddMappingSet(DL, DL)
+    End Function
+
+    ' A translation table as the from-set keeps it (MakeTransTable also compiles it, which needs the plug-in).
+    Private Function AddTranslations(FromSet As Mappings.MAPFROMSETRow) As UserTables.TABLELAYOUTRow
+        Dim Trans = Site.TBUserTables.TABLELAYOUT.AddTableLayout(7, "Trans", TBGlobals.UserTableTypes.Translation, Nothing, 0)
+        FromSet(True).AddNumberValue(0, 8, Trans)
+        Return Trans
     End Function
 
     <Fact>
@@ -39,10 +50,9 @@ Public Class MappingsTests
         Assert.DoesNotContain(0D, Rows.Select(Function(r) CDec(r("ID"))))
         Assert.Equal(Rows.Length, Rows.Select(Function(r) r("ID")).Distinct().Count())
 
-        Dim Trans = Map.MAPFROMSETRow.MakeTransTable(Total)
+        Dim Trans = AddTranslations(Map.MAPFROMSETRow)
         Assert.True(Map.MAPFROMSETRow.HasTranslations())
         Assert.Same(Trans, Map.MAPFROMSETRow.Translations)
-        Assert.Equal(2, Trans.GetTABLEFIELDRows().Length)
 
         ' Deleting the group takes its mappings and conditions with it.
         Group.Delete()
@@ -58,6 +68,7 @@ Public Class MappingsTests
         Dim Group = MapSet.AddMappingGroup("Lines")
         Dim Map = Group.AddMapping("Total", Qty, Total)
         Group.AddCondition(Qty, Cmp.NotEquals, "0")
+        Dim Trans = AddTranslations(Map.MAPFROMSETRow)
 
         Dim Copy = Site.TBMappings.AddMappingSetLike(MapSet, Site.TBLayout, Site.TBUserTables, Site.TBTableData)
         Assert.NotEqual(MapSet.ID, Copy.ID)
@@ -71,6 +82,8 @@ Public Class MappingsTests
         Assert.Same(Total, CopyMap.ToField)
         Assert.NotSame(Map.MAPFROMSETRow, CopyMap.MAPFROMSETRow)
         Assert.Same(Qty, CopyMap.MAPFROMSETRow.MapFroms.Single().MapFrom)
+        Assert.NotSame(Trans, CopyMap.MAPFROMSETRow.Translations)
+        Assert.Equal(String.Format(ha.hy.ES, CopyMap.MAPFROMSETRow.ID), CopyMap.MAPFROMSETRow.Translations.NAME)
         Assert.Equal("(Order.Qty <> 0)", CopyGroup.Conditions.Single().ToString())
         Assert.Single(Group.Conditions)
     End Sub
