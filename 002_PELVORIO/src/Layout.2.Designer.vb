@@ -465,7 +465,7 @@ Partial Public Class Layout
                 Dim PROPTY As PROPERTIESRow
 
                 'Delete all associated LAYOBJECTINFO
-                For Each Row As LAYOBJECTINFORow In .LAYOBJECTINFO.Select("RECORDLISTID < 0 AND DATALAYOUTID=" & DLID, "")
+                For Each Row As LAYOBJECTINFORow In .LAYOBJECTINFO.Select("OBJID=" & DLID, "")
                     Row.Delete()
                 Next Row
 

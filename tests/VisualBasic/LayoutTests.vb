@@ -166,4 +166,15 @@ Public Class LayoutTests
         Assert.Contains("list Items", Told.Skip(5))
         Assert.Equal({Note, Qty}, Line.Fields().Take(2))
     End Sub
+    <Fact>
+    Public Sub DeletedLayoutTakesItsRecordSetAndObjects()
+        NewLayout()
+        Site.EnableEventRaising()
+        DL.Schema = New DataSet("Orders")
+        Assert.Equal("Orders", DL.Schema.DataSetName)
+        Dim RS = DL.RecordSet
+        DL.Delete()
+        Assert.Empty(Site.TBLayout.LAYOBJECTINFO.Select())
+        Assert.Equal(DataRowState.Detached, RS.RowState)
+    End Sub
 End Class

@@ -89,6 +89,19 @@ Public Class MappingsTests
     End Sub
 
     <Fact>
+    Public Sub SetTravelsInASerializedPayload()
+        Dim MapSet = NewSet()
+        Dim Group = MapSet.AddMappingGroup("Lines")
+        Group.AddMapping("Total", Qty, Total)
+        Dim Back = CType(TBGlobals.Deserialize(TBGlobals.Serialize(Site.TBMappings)), Mappings)
+        Assert.Equal(Site.TBMappings.Relations.Count, Back.Relations.Count)
+        Dim BackGroup = Back.MAPPINGGROUP.FindByID(Group.ID)
+        Assert.Equal(MapSet.ID, BackGroup.MAPPINGSETRow.ID)
+        Assert.Equal("Total", BackGroup.GetMAPPINGRows().Single().NAME)
+        Assert.Equal(Total.ID, BackGroup.GetMAPPINGRows().Single().MAPTOID)
+    End Sub
+
+    <Fact>
     Public Sub OperatorTextReadsBackAsItsOperator()
         Dim Group = NewSet().AddMappingGroup()
         For Each Op As Cmp In [Enum].GetValues(GetType(Cmp))
