@@ -88,6 +88,23 @@ Public Module TBGlobals
     Public Const LASTRUN_STOPDATETIME As String = "(:(:LASTRUN_STOPDATETIME:):)"
 
 #End Region
+#Region " Transfer program constants "
+    Public Const ProductName As String = "Toolbox"
+    Public Const MESSAGE_TITLE As String = "{0} {1}"
+    Public Const MSG_SERVICE_INIT_FAILED As String = "The transfer service could not start:"
+    Public Const MSG_READY As String = "Ready"
+    Public Const NIL_GUID As String = "00000000-0000-0000-0000-000000000000"
+    Public Const TBOPublicService_KEY As String = "TBOPublicService"
+    Public Const MSG_CONNECTING_TBO_SERVICE As String = "Connecting to the run-time service at "
+    Public Const MSG_CONNECT_TB_SERVICE_STATUS As String = "Run-time service connection: "
+    Public Const ENVMSG_CONNECT_SUCCESS As String = "succeeded"
+    Public Const ENVMSG_CONNECT_FAILED As String = "failed"
+    Public Const MSG_CONNECT_TB_SERVICE_FAILED As String = "Could not connect to the run-time service: "
+    Public Const CONNECT_ICON As String = "Connect.ico"
+    Public Const CONNECT_UPDATE_ICON As String = "ConnectUpdate.ico"
+    Public Const CONNECT_ERROR_ICON As String = "ConnectError.ico"
+    Public Const CONNECT_WARN_ICON As String = "ConnectWarn.ico"
+#End Region
 #Region " Property encoding constants "
     Public Const CONDITION_ITEMS_DELIMITER As String = "||"
 #End Region

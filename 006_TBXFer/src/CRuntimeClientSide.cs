@@ -69,6 +69,8 @@ namespace TBXFer
             return _dictUserTables[TableName];
         }
 
+        object PELVORIO.IRuntimeScript.this[string TableName] { get { return get_UserTable(TableName); } }
+
         public void SetUserTable(string TableName, DataSet Data)
         {
             _dictUserTables[TableName] = Data;

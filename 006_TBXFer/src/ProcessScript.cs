@@ -13,7 +13,6 @@ using System.Text;
 using System.Timers;
 using PELVORIO;
 using TBDAL;
-using WHTBWebService;
 using BA;
 
 namespace TBXFer

@@ -1,0 +1,7 @@
+namespace TBXFer
+{
+    internal static class NativeConstants
+    {
+        public const int CS_NOCLOSE = 0x0200;
+    }
+}

@@ -1,0 +1,4 @@
+using System.Runtime.CompilerServices;
+
+[assembly: InternalsVisibleTo("StandIn")]
+[assembly: InternalsVisibleTo("Tests.CSharp")]
