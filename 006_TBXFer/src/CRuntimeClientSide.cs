@@ -64,9 +64,9 @@ namespace TBXFer
             get { return null; }
         }
 
-        public object get_UserTable(string TableName)
+        public DataSet get_UserTable(string TableName)
         {
-            return _dictUserTables[TableName];
+            return (DataSet)_dictUserTables[TableName];
         }
 
         object PELVORIO.IRuntimeScript.this[string TableName] { get { return get_UserTable(TableName); } }
@@ -78,7 +78,7 @@ namespace TBXFer
 
         public PELVORIO.TBGlobals.ReturnCodes Main()
         {
-            return TBGlobals.ReturnCodes.Failed;
+            return TBGlobals.ReturnCodes.Error;
         }
 
 

@@ -98,7 +98,7 @@ namespace TBXFer
 
                 Program.frmMain.ShowMainMessage(ba.be.ag(), true, frmMessage.AppStates.OK);
 
-                return null;
+                return new HttpResponseMessage(HttpStatusCode.OK);
             }
             // decode json into conInfo
 
@@ -194,6 +194,10 @@ namespace TBXFer
                     default:
                         throw new HttpResponseException(HttpStatusCode.BadRequest);
                 }
+            }
+            catch (HttpResponseException)
+            {
+                throw;
             }
             catch (Exception ex)
             {

@@ -59,7 +59,7 @@ namespace TBXFer
             TBORuntimeService tbRun = null;
             TBRunData tbRunData;
             TBDataSite2 tbSite;
-            SiteInfo siteInfo = null;
+            PELVORIO.SiteInfo siteInfo = null;
             RTInfo.RUNDATARow tbRunDataRow;
             Assembly asmDevTypes = null;
             CRuntimeClientSide clientSide;
@@ -110,16 +110,16 @@ namespace TBXFer
                 if (Program.versionNum != null)
                 {
                     String VersionMessage = String.Format(HH.GetString00322("ProcessScript3"), Program.versionNum);
-                    _RunInfo.Log(TBGlobals.RunDataTypes.Alerts).AppendLog(VersionMessage);
+                    _RunInfo.Log(TBGlobals.RunDataTypes.RunLog).AppendLog(VersionMessage);
 
                     if (Program.frmMain.UpdateAvailable)
                     {
-                        _RunInfo.Log(TBGlobals.RunDataTypes.Alerts).AppendLog(HH.GetString00322("ProcessScript4") + Program.versionNum + HH.GetString00322("ProcessScript27"));
+                        _RunInfo.Log(TBGlobals.RunDataTypes.RunLog).AppendLog(HH.GetString00322("ProcessScript4") + Program.versionNum + HH.GetString00322("ProcessScript27"));
                     }
                 }
                 else
                 {
-                    _RunInfo.Log(TBGlobals.RunDataTypes.Alerts).AppendLog(HH.GetString00322("ProcessScript5"));
+                    _RunInfo.Log(TBGlobals.RunDataTypes.RunLog).AppendLog(HH.GetString00322("ProcessScript5"));
                 }
 
                 Program.frmMain.ShowStatusMessage(HH.GetString00322("ProcessScript6"));
@@ -214,7 +214,7 @@ namespace TBXFer
                         dataObject.AcceptChanges();
                     }
 
-                    siteInfo = (SiteInfo)tbSite.TBSite(false);
+                    siteInfo = (PELVORIO.SiteInfo)tbSite.TBSite(false);
 
                     if (clientSide.TBSite == null)
                     {
@@ -318,7 +318,7 @@ namespace TBXFer
 
                 if (_RunInfo != null)
                 {
-                    _RunInfo.RunStatus = TBGlobals.RuntimeStatus.Complete;
+                    _RunInfo.RunStatus = TBGlobals.RuntimeStatus.Done;
                 }
 
                 if (tbRun != null)
@@ -446,7 +446,7 @@ namespace TBXFer
 
             System.Reflection.EventInfo logMessage = null;
             System.Delegate handlerDelegate = null;
-            TBGlobals.ReturnCodes ret = TBGlobals.ReturnCodes.Normal;
+            TBGlobals.ReturnCodes ret = TBGlobals.ReturnCodes.OK;
 
             try
             {
@@ -516,7 +516,7 @@ namespace TBXFer
         private TBGlobals.ReturnCodes RunOutput(CDeviceTypeOutput DevType, RTInfo.RUNDATARow RunDataRow)
         {
             DataSet Dataoutput;
-            TBGlobals.ReturnCodes ret = TBGlobals.ReturnCodes.Normal;
+            TBGlobals.ReturnCodes ret = TBGlobals.ReturnCodes.OK;
 
             try
             {
