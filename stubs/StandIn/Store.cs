@@ -1,0 +1,43 @@
+// Stand-in for the product's server-side store: sites and their runs, kept in memory.
+// A run's payloads are coded with the id of the user who started it.
+using System;
+using System.Collections.Generic;
+using System.Linq;
+using PELVORIO;
+
+namespace StandIn
+{
+    public static class Store
+    {
+        public class Run
+        {
+            public int SiteId;
+            public decimal RunId;
+            public Guid UserId;
+            public RTInfo Info;
+            public int Percent;
+            public DateTime LastSeen;
+        }
+
+        public static readonly object Lock = new object();
+        public static readonly Dictionary<int, SiteInfo> Sites = new Dictionary<int, SiteInfo>();
+        public static readonly List<Run> Runs = new List<Run>();
+
+        public static Run FindRun(int siteId, decimal runId)
+        {
+            lock (Lock) return Runs.FirstOrDefault(r => r.SiteId == siteId && r.RunId == runId);
+        }
+
+        public static Guid[] UserIds()
+        {
+            lock (Lock) return Runs.Select(r => r.UserId).Distinct().ToArray();
+        }
+
+        public static Run AddRun(int siteId, decimal runId, Guid userId, RTInfo info)
+        {
+            Run run = new Run { SiteId = siteId, RunId = runId, UserId = userId, Info = info, LastSeen = DateTime.Now };
+            lock (Lock) Runs.Add(run);
+            return run;
+        }
+    }
+}
