@@ -293,7 +293,14 @@ Partial Public Class RTScripts
                 Return If(dro Is Nothing, Nothing, dro.Source)
             End Get
             Set(ByVal Value As String)
-
+                ' GenerateCode stores the generated source where the getter reads it.
+                If Not RequiresSource() Then Return
+                Dim di As RTScripts = Me.Table.DataSet
+                Dim ot As TBGlobals.ObjectTypes = If(Operation = TBGlobals.RTScriptItemOps.Map, TBGlobals.ObjectTypes.MappingSource, TBGlobals.ObjectTypes.DevTypeIOSource)
+                Dim dro As RTOBJECTINFORow = di.RTOBJECTINFO.FindByOBJTYPEOBJID(ot, ID)
+                If dro Is Nothing AndAlso String.IsNullOrEmpty(Value) Then Return
+                If dro Is Nothing Then dro = di.RTOBJECTINFO.AddRTOBJECTINFORow(SITEID, ot, ID, Nothing, TBGlobals.DatasetTypes.DSRTScripts)
+                dro.Source = Value
             End Set
         End Property
 

@@ -7,7 +7,7 @@ Imports System.Text
 ''' The compiler plug-in that PELVORIO loads by name (TBGlobals.TBCompiler): valid names, the schemas
 ''' of data layouts and user tables, and the Visual Basic source of their typed DataSets.
 ''' </summary>
-Public Class CTBCompilerVB
+Partial Public Class CTBCompilerVB
     Inherits CTBCompiler
 
     Private Const LayoutPrefix As String = "DL_"
@@ -181,16 +181,5 @@ Public Class CTBCompilerVB
     End Function
 
     ' [COMPILER-IO] and [COMPILER-MAP] fill these in.
-    Public Overrides Function GenerateReadSource(ByVal ReadOp As CScriptReadOpProperties) As String
-        Throw New NotImplementedException()
-    End Function
-
-    Public Overrides Function GenerateWriteSource(ByVal WriteOp As CScriptWriteOpProperties) As String
-        Throw New NotImplementedException()
-    End Function
-
-    Public Overrides Function GenerateMappingSource(ByVal MapOp As CScriptMapOpProperties) As String
-        Throw New NotImplementedException()
-    End Function
 
 End Class

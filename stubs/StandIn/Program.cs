@@ -14,6 +14,7 @@ namespace StandIn
         static void Main(string[] args)
         {
             Open(typeof(RuntimeService), typeof(TBXFer.TBRTService.ITBRTService), "TBRTService");
+            RunScriptSite.Start(args.Length > 0 ? args[0] : typeof(Program).Assembly.Location + ".config");
             Console.WriteLine("Stand-in listening on " + BaseAddress);
             Thread.Sleep(Timeout.Infinite);
         }

@@ -70,6 +70,8 @@ Public Class MappingsTests
         Group.AddCondition(Qty, Cmp.NotEquals, "0")
         Dim Trans = AddTranslations(Map.MAPFROMSETRow)
 
+        ' Copies are tracked by old ID process-wide; a copy starts with a clean list, as SiteInfo's own copy does.
+        Site.StartTrackingAddLikeIDs()
         Dim Copy = Site.TBMappings.AddMappingSetLike(MapSet, Site.TBLayout, Site.TBUserTables, Site.TBTableData)
         Assert.NotEqual(MapSet.ID, Copy.ID)
         Assert.Equal("Invoices", Copy.NAME)

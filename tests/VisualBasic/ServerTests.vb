@@ -1,0 +1,78 @@
+Imports System.IO
+Imports StandIn
+
+' RunScript against the stand-in server (stubs/StandIn), hosted in this process: the TB and access
+' services on ports of their own, the membership service on RunScript's configured port.
+Public Class ServerTests
+
+    Private Const TBService As String = "http://127.0.0.1:8741/TBService"
+    Private Const Access As String = "http://127.0.0.1:8742/TBAccess"
+
+    ' Starts the stand-in with a three-line input file, runs RunScript with each argument line as a
+    ' user would (README) and returns the exit codes; the event log goes to logDir.
+    Private Shared Function Run(ByVal logDir As String, ParamArray argLines() As String) As Integer()
+        Directory.CreateDirectory(logDir)
+        Dim input As String = Path.Combine(logDir, "input.txt")
+        File.WriteAllLines(input, {"a", "b", "c"})
+        Dim hosts As IDisposable() = RunScriptSite.Start(input, TBService, Access)
+        Try
+            Return argLines.Select(Function(args) RunScript(logDir, args)).ToArray()
+        Finally
+            For Each host As IDisposable In hosts.Where(Function(h) h IsNot Nothing)
+                host.Dispose()
+            Next
+        End Try
+    End Function
+
+    Private Shared Function RunScript(ByVal logDir As String, ByVal args As String) As Integer
+        Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "RunScript.exe")
+        Dim psi As New Diagnostics.ProcessStartInfo("mono", """" & exe & """ " & args)
+        psi.UseShellExecute = False
+        psi.EnvironmentVariables("LANG") = "C.UTF-8"
+        psi.EnvironmentVariables("MONO_IOMAP") = "all"
+        psi.EnvironmentVariables("MONO_EVENTLOG_TYPE") = "local:" & logDir
+        Using p As Diagnostics.Process = Diagnostics.Process.Start(psi)
+            Assert.True(p.WaitForExit(120000))
+            Return p.ExitCode
+        End Using
+    End Function
+
+    ' The stand-in's only run of the site: finished, with the script's count in its log.
+    Private Shared Sub AssertRunDone()
+        Dim stored As Store.Run = Assert.Single(Store.Runs.Where(Function(r) r.SiteId = RunScriptSite.SiteId))
+        Dim row As RTInfo.RUNINFORow = stored.Info.RUNINFO.FindByID(stored.RunId)
+        Assert.Equal(TBGlobals.RuntimeStatus.Done, row.RunStatus)
+        Dim log As String = Text.Encoding.UTF8.GetString(row.Log().DATAVALUE)
+        Assert.Contains("3 lines", log)
+        Assert.Contains("Script finished successfully", log)
+    End Sub
+
+    <Fact>
+    Public Sub ServiceModeRunsTheScriptByLinkAndFailsOnUnknownScript()
+        Dim logDir As String = Path.Combine(Path.GetTempPath(), "ServerTests" & Guid.NewGuid().ToString("N"))
+        Try
+            Dim codes As Integer() = Run(logDir,
+                "/SITEID:2 /LINK:LineCount /USER:runner /SVC:" & TBService,
+                "/M:S /SITEID:2 /SCRIPTID:1 /USER:runner /SVC:" & TBService)
+            Assert.Equal(0, codes(0))
+            AssertRunDone()
+            Assert.NotEqual(0, codes(1))
+            Dim entries = Directory.GetFiles(logDir, "*.log", SearchOption.AllDirectories).Select(Function(f) File.ReadAllText(f))
+            Assert.Contains(entries, Function(t) t.Contains("Source: TBWinRuntime") AndAlso t.Contains("EntryType: 1"))
+        Finally
+            If Directory.Exists(logDir) Then Directory.Delete(logDir, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub HostModeRunsTheScriptThroughAccessAndMembershipServices()
+        Dim logDir As String = Path.Combine(Path.GetTempPath(), "ServerTests" & Guid.NewGuid().ToString("N"))
+        Try
+            Assert.Equal(0, Run(logDir, "/M:S /SITEID:2 /LINK:LineCount /USER:runner /USEHOST /HOST:" & Access)(0))
+            AssertRunDone()
+        Finally
+            If Directory.Exists(logDir) Then Directory.Delete(logDir, True)
+        End Try
+    End Sub
+
+End Class
