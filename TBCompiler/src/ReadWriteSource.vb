@@ -431,7 +431,7 @@ Partial Public Class CTBCompilerVB
         Dim Table As UserTables.TABLELAYOUTRow = WriteOp.DestinationTable
         If Table Is Nothing Then Return ""
         Dim Src As New StringBuilder()
-        Src.AppendFormat("        Dim Dest As System.Data.DataSet = CObj(m_script).UserTable({0})", Literal(Table.NAME)).AppendLine()
+        Src.AppendFormat("        Dim Dest As System.Data.DataSet = CType(m_script, PELVORIO.IRuntimeScript).UserTable({0})", Literal(Table.NAME)).AppendLine()
         Src.AppendLine("        Dim DestRow As System.Data.DataRow = Nothing")
         Src.AppendLine("        For Each Candidate As System.Data.DataRow In Dest.Tables(0).Select()")
         Dim FilterFld As Layout.FIELDRow = WriteOp.DestTableFilterField
