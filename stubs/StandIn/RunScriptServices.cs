@@ -43,6 +43,7 @@ namespace StandIn
             setting.Setting = inputFile;
             site.AcceptChanges();
             ScriptId = script.ID;
+            Console.WriteLine("Site {0}, user {1}, script /LINK:{2} or /SCRIPTID:{3}, counts the lines of {4}", SiteId, UserName, LinkName, ScriptId, inputFile);
             lock (Store.Lock)
             {
                 Store.Sites[SiteId] = site;

@@ -8,15 +8,15 @@ Public Class ServerTests
     Private Const TBService As String = "http://127.0.0.1:8741/TBService"
     Private Const Access As String = "http://127.0.0.1:8742/TBAccess"
 
-    ' Starts the stand-in with a three-line input file, runs RunScript with each argument line as a
-    ' user would (README) and returns the exit codes; the event log goes to logDir.
+    ' Starts the stand-in with a three-line input file, runs RunScript with each argument line ({0}:
+    ' the site's script ID) as a user would (README) and returns the exit codes; event log in logDir.
     Private Shared Function Run(ByVal logDir As String, ParamArray argLines() As String) As Integer()
         Directory.CreateDirectory(logDir)
         Dim input As String = Path.Combine(logDir, "input.txt")
         File.WriteAllLines(input, {"a", "b", "c"})
         Dim hosts As IDisposable() = RunScriptSite.Start(input, TBService, Access)
         Try
-            Return argLines.Select(Function(args) RunScript(logDir, args)).ToArray()
+            Return argLines.Select(Function(args) RunScript(logDir, String.Format(args, RunScriptSite.ScriptId))).ToArray()
         Finally
             For Each host As IDisposable In hosts.Where(Function(h) h IsNot Nothing)
                 host.Dispose()
@@ -31,8 +31,13 @@ Public Class ServerTests
         psi.EnvironmentVariables("LANG") = "C.UTF-8"
         psi.EnvironmentVariables("MONO_IOMAP") = "all"
         psi.EnvironmentVariables("MONO_EVENTLOG_TYPE") = "local:" & logDir
+        psi.RedirectStandardOutput = True
+        psi.RedirectStandardError = True
         Using p As Diagnostics.Process = Diagnostics.Process.Start(psi)
-            Assert.True(p.WaitForExit(120000))
+            Dim output = p.StandardOutput.ReadToEndAsync()
+            Dim errors = p.StandardError.ReadToEndAsync()
+            If Not p.WaitForExit(60000) Then p.Kill()
+            Assert.True(p.HasExited AndAlso p.WaitForExit(5000), output.Result & errors.Result)
             Return p.ExitCode
         End Using
     End Function
@@ -68,7 +73,7 @@ Public Class ServerTests
     Public Sub HostModeRunsTheScriptThroughAccessAndMembershipServices()
         Dim logDir As String = Path.Combine(Path.GetTempPath(), "ServerTests" & Guid.NewGuid().ToString("N"))
         Try
-            Assert.Equal(0, Run(logDir, "/M:S /SITEID:2 /LINK:LineCount /USER:runner /USEHOST /HOST:" & Access)(0))
+            Assert.Equal(0, Run(logDir, "/M:S /SITEID:2 /SCRIPTID:{0} /USER:runner /USEHOST /HOST:" & Access)(0))
             AssertRunDone()
         Finally
             If Directory.Exists(logDir) Then Directory.Delete(logDir, True)
