@@ -24,18 +24,20 @@ namespace Tests.CSharp
 
         static Process StartMono(string exe)
         {
-            var info = new ProcessStartInfo("mono", "\"" + Path.Combine(Bin, exe) + "\"") { UseShellExecute = false, RedirectStandardOutput = true, RedirectStandardError = true, WorkingDirectory = Bin };
+            var info = new ProcessStartInfo("mono", "\"" + Path.Combine(Bin, exe) + "\"") { UseShellExecute = false, WorkingDirectory = Bin };
             info.EnvironmentVariables["LANG"] = "C.UTF-8";
             return Process.Start(info);
         }
 
+        // Starts the stand-in and waits until its run-time service answers.
         static Process StartStandIn()
         {
             Process standIn = StartMono("StandIn.exe");
-            string line;
-            while ((line = standIn.StandardOutput.ReadLine()) != null && !line.StartsWith("Stand-in listening")) { }
-            Assert.True(line != null, standIn.StandardError.ReadToEnd());
-            return standIn;
+            for (int i = 0; ; i++)
+            {
+                try { using (new System.Net.Sockets.TcpClient("127.0.0.1", 8731)) return standIn; }
+                catch (System.Net.Sockets.SocketException) when (i < 120 && !standIn.HasExited) { Thread.Sleep(250); }
+            }
         }
 
         static void Stop(Process process)
