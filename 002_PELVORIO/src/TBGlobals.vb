@@ -710,6 +710,7 @@ retry:
         RunLog
         ErrorLog
         SQLLog
+        Alerts
         DataStore = 10
         Statistics = 20
     End Enum

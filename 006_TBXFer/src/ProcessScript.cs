@@ -110,16 +110,16 @@ namespace TBXFer
                 if (Program.versionNum != null)
                 {
                     String VersionMessage = String.Format(HH.GetString00322("ProcessScript3"), Program.versionNum);
-                    _RunInfo.Log(TBGlobals.RunDataTypes.RunLog).AppendLog(VersionMessage);
+                    _RunInfo.Log(TBGlobals.RunDataTypes.Alerts).AppendLog(VersionMessage);
 
                     if (Program.frmMain.UpdateAvailable)
                     {
-                        _RunInfo.Log(TBGlobals.RunDataTypes.RunLog).AppendLog(HH.GetString00322("ProcessScript4") + Program.versionNum + HH.GetString00322("ProcessScript27"));
+                        _RunInfo.Log(TBGlobals.RunDataTypes.Alerts).AppendLog(HH.GetString00322("ProcessScript4") + Program.versionNum + HH.GetString00322("ProcessScript27"));
                     }
                 }
                 else
                 {
-                    _RunInfo.Log(TBGlobals.RunDataTypes.RunLog).AppendLog(HH.GetString00322("ProcessScript5"));
+                    _RunInfo.Log(TBGlobals.RunDataTypes.Alerts).AppendLog(HH.GetString00322("ProcessScript5"));
                 }
 
                 Program.frmMain.ShowStatusMessage(HH.GetString00322("ProcessScript6"));
