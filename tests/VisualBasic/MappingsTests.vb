@@ -8,21 +8,11 @@ Public Class MappingsTests
     Private Function NewSet() As Mappings.MAPPINGSETRow
         Site.CreateSite(7, "North", True)
         Site.SetTBTableData(New TableData())
-        ' Raised layout events send layout names through the compiler plug-in, which these tests leave out.
-        Site.DisableEventRaising()
         Dim DL As Layout.DATALAYOUTRow = Site.TBLayout.DATALAYOUT.AddDataLayout(7, "Orders")
         Dim Rec As Layout.RECORDRow = DL.RecordSet.AddRecord("Order", "Order", TBGlobals.RecTypes.Detail)
         Qty = Rec.AddField("Qty", "Qty", Nothing, "", TBGlobals.FieldTypes.Standard, TBGlobals.DataTypes.Integer, 5, 0, False, True, Nothing)
         Total = Rec.AddField("Total", "Total", Nothing, "", TBGlobals.FieldTypes.Standard, TBGlobals.DataTypes.String, 9, 0, False, True, Nothing)
-        Site.EnableEventRaising()
         Return Site.TBMappings.AddMappingSet(DL, DL)
-    End Function
-
-    ' A translation table as the from-set keeps it (MakeTransTable also compiles it, which needs the plug-in).
-    Private Function AddTranslations(FromSet As Mappings.MAPFROMSETRow) As UserTables.TABLELAYOUTRow
-        Dim Trans = Site.TBUserTables.TABLELAYOUT.AddTableLayout(7, "Trans", TBGlobals.UserTableTypes.Translation, Nothing, 0)
-        FromSet(True).AddNumberValue(0, 8, Trans)
-        Return Trans
     End Function
 
     <Fact>
@@ -50,9 +40,11 @@ Public Class MappingsTests
         Assert.DoesNotContain(0D, Rows.Select(Function(r) CDec(r("ID"))))
         Assert.Equal(Rows.Length, Rows.Select(Function(r) r("ID")).Distinct().Count())
 
-        Dim Trans = AddTranslations(Map.MAPFROMSETRow)
+        Dim Trans = Map.MAPFROMSETRow.MakeTransTable(Total)
         Assert.True(Map.MAPFROMSETRow.HasTranslations())
         Assert.Same(Trans, Map.MAPFROMSETRow.Translations)
+        Assert.Equal(String.Format(ha.hy.ES, Map.MAPFROMSETRow.ID), Trans.NAME)
+        Assert.True(Trans.HasSchema())
 
         ' Deleting the group takes its mappings and conditions with it.
         Group.Delete()
@@ -68,7 +60,7 @@ Public Class MappingsTests
         Dim Group = MapSet.AddMappingGroup("Lines")
         Dim Map = Group.AddMapping("Total", Qty, Total)
         Group.AddCondition(Qty, Cmp.NotEquals, "0")
-        Dim Trans = AddTranslations(Map.MAPFROMSETRow)
+        Dim Trans = Map.MAPFROMSETRow.MakeTransTable(Total)
 
         ' Copies are tracked by old ID process-wide; a copy starts with a clean list, as SiteInfo's own copy does.
         Site.StartTrackingAddLikeIDs()
