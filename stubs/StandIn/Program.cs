@@ -15,6 +15,7 @@ namespace StandIn
         {
             Open(typeof(RuntimeService), typeof(TBXFer.TBRTService.ITBRTService), "TBRTService");
             RunScriptSite.Start(args.Length > 0 ? args[0] : typeof(Program).Assembly.Location + ".config");
+            XferRuns.Start(args.Length > 1 ? args[1] : Environment.CurrentDirectory);
             Console.WriteLine("Stand-in listening on " + BaseAddress);
             Thread.Sleep(Timeout.Infinite);
         }

@@ -1,0 +1,136 @@
+// Stand-in for the product's designer and server side behind the transfer program's Read and Write:
+// a site whose script item has a layout with a delimited read step and write step. The steps' device
+// classes come from the project's compiler and are compiled with the layout's typed DataSet, as the
+// designer would; a run holds, per operation key, the device arguments (DevTypeArgs) and the compiled
+// assembly. Read puts its data in the run's data store; Write takes it from there.
+using System;
+using System.Collections.Generic;
+using System.Globalization;
+using System.IO;
+using System.Linq;
+using System.Reflection;
+using System.Text;
+using Microsoft.CodeAnalysis;
+using Microsoft.CodeAnalysis.VisualBasic;
+using Newtonsoft.Json;
+using PELVORIO;
+using TBXFer;
+
+namespace StandIn
+{
+    public static class XferRuns
+    {
+        public const int SiteId = 9;
+        public const string DataKey = "Data";
+        public static readonly Guid UserId = new Guid("9a0f3d52-6c1e-4b7a-8d2f-0e5b7c1a2f39");
+
+        static SiteInfo site;
+        static RTScripts.RUNTIMESCRIPTRow script;
+        static RTScripts.RUNTIMESCRIPTOPRow readOp, writeOp;
+        static byte[] assembly;
+
+        // The site with its layout (a header and detail lines), its read and write steps and their compiled classes.
+        public static void Build()
+        {
+            if (site != null) return;
+            SiteInfo s = new SiteInfo();
+            s.CreateSite(SiteId, "Transfer site", true);
+            s.DisableEventRaising();
+            Layout.DATALAYOUTRow layout = s.TBLayout.DATALAYOUT.AddDataLayout(SiteId, "Orders");
+            Layout.RECORDRow head = layout.RecordSet.AddRecord("Head", null, TBGlobals.RecTypes.Header);
+            head.AddField("Type", null, "H", "", TBGlobals.FieldTypes.Standard, TBGlobals.DataTypes.String, 1, 0, true, true, TBGlobals.BreakTypes.Accumulate);
+            head.AddField("Batch", null, null, "", TBGlobals.FieldTypes.Standard, TBGlobals.DataTypes.String, 6, 0, false, true, TBGlobals.BreakTypes.Accumulate);
+            Layout.RECORDRow line = layout.RecordSet.AddRecord("Line", null, TBGlobals.RecTypes.Detail);
+            line.AddField("Type", null, "L", "", TBGlobals.FieldTypes.Standard, TBGlobals.DataTypes.String, 1, 0, true, true, TBGlobals.BreakTypes.Accumulate);
+            line.AddField("Qty", null, null, "", TBGlobals.FieldTypes.Standard, TBGlobals.DataTypes.Integer, 4, 0, false, true, TBGlobals.BreakTypes.Accumulate);
+            line.AddField("Name", null, null, "", TBGlobals.FieldTypes.Standard, TBGlobals.DataTypes.String, 5, 0, false, true, TBGlobals.BreakTypes.Accumulate);
+            layout.GenerateCode();
+
+            script = s.TBScripts.RUNTIMESCRIPTGROUP.AddScriptGroup("Transfer").AddScript("Orders");
+            RTScripts.RUNTIMESCRIPTITEMRow item = script.AddScriptItem(TBGlobals.RTScriptItemTypes.Data);
+            item.Layout = layout;
+            readOp = item.AddScriptOp(TBGlobals.RTScriptItemOps.Read);
+            ((CScriptReadOpProperties)readOp.OpProperties()).DeviceType = TBGlobals.DevTypes.DelimFile;
+            writeOp = item.AddScriptOp(TBGlobals.RTScriptItemOps.Write);
+            ((CScriptWriteOpProperties)writeOp.OpProperties()).DeviceType = TBGlobals.DevTypes.DelimFile;
+            readOp.GenerateCode();
+            writeOp.GenerateCode();
+            assembly = Compile(layout.DSSource, readOp.Source, writeOp.Source);
+            s.AcceptChanges();
+            lock (Store.Lock) Store.Sites[SiteId] = s;
+            site = s;
+        }
+
+        static byte[] Compile(params string[] sources)
+        {
+            IEnumerable<MetadataReference> refs = new[] { "mscorlib", "System", "System.Core", "System.Data", "System.Data.DataSetExtensions", "System.Xml", "System.Runtime.Serialization", "System.ServiceModel", "Microsoft.VisualBasic" }
+                .Select(n => Assembly.Load(n + ", Version=" + (n == "Microsoft.VisualBasic" ? "10.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a" : "4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089")))
+                .Concat(new[] { typeof(TBGlobals).Assembly })
+                .Select(a => (MetadataReference)MetadataReference.CreateFromFile(a.Location));
+            VisualBasicCompilation compilation = VisualBasicCompilation.Create("XferDevices" + Guid.NewGuid().ToString("N"),
+                sources.Select(src => VisualBasicSyntaxTree.ParseText(src)), refs, new VisualBasicCompilationOptions(OutputKind.DynamicallyLinkedLibrary));
+            using (MemoryStream stream = new MemoryStream())
+            {
+                var result = compilation.Emit(stream);
+                if (!result.Success) throw new InvalidOperationException(string.Join("\n", result.Diagnostics.Where(d => d.Severity == DiagnosticSeverity.Error)));
+                return stream.ToArray();
+            }
+        }
+
+        // A run of the site's script: per operation key its device arguments (the class to create, the
+        // data-store key of the data, the file) and the compiled assembly under the class's name.
+        public static decimal NewRun(string readFile, string writeFile)
+        {
+            Build();
+            lock (Store.Lock)
+            {
+                RTInfo info = new RTInfo();
+                site.SetTBRunInfo(info);
+                RTInfo.RUNINFORow run = info.NewRun(script.ID);
+                Args(run, OpTypes.Read, readOp, readFile);
+                Args(run, OpTypes.Write, writeOp, writeFile);
+                site.SetTBRunInfo(null);
+                info.AcceptChanges();
+                site.SiteRow().RUNSEQ += 1;
+                Store.AddRun(SiteId, run.ID, UserId, info);
+                return run.ID;
+            }
+        }
+
+        static void Args(RTInfo.RUNINFORow run, OpTypes op, RTScripts.RUNTIMESCRIPTOPRow step, string fileName)
+        {
+            DevTypeArgs args = new DevTypeArgs();
+            args.DTProps.AddDTPropsRow("ProcessScript7", step.SourceName());
+            args.DTProps.AddDTPropsRow("ProcessScript9", DataKey);
+            args.DTProps.AddDTPropsRow("FileName", fileName);
+            run.DataStore(op.ToString()).PutDataStore(args, false);
+            run.DataStore(step.SourceName()).DATAVALUE = assembly;
+        }
+
+        // The processInfo of a request for the operation on the run, as a caller sends it.
+        public static string ProcessInfo(OpTypes op, decimal runId)
+        {
+            string json = JsonConvert.SerializeObject(new OpInfo { siteId = SiteId, opType = op, userId = UserId, runId = runId.ToString(CultureInfo.InvariantCulture), Key = op.ToString() });
+            return Uri.EscapeDataString(Convert.ToBase64String(Encoding.UTF8.GetBytes(json)));
+        }
+
+        // Builds the site and one run, and prints the requests that read, write and fail to read.
+        public static void Start(string folder)
+        {
+            Build();
+            decimal run = NewRun(Path.Combine(folder, "in.csv"), Path.Combine(folder, "out.csv"));
+            decimal missing = NewRun(Path.Combine(folder, "missing.csv"), Path.Combine(folder, "missing-out.csv"));
+            Console.WriteLine("Transfer site {0}, run {1}: reads {2}, writes {3}", SiteId, run, Path.Combine(folder, "in.csv"), Path.Combine(folder, "out.csv"));
+            Console.WriteLine("  Read:  http://localhost:9700/api/process?processInfo=" + ProcessInfo(OpTypes.Read, run));
+            Console.WriteLine("  Write: http://localhost:9700/api/process?processInfo=" + ProcessInfo(OpTypes.Write, run));
+            Console.WriteLine("Transfer site {0}, run {1} reads a missing file:", SiteId, missing);
+            Console.WriteLine("  Read:  http://localhost:9700/api/process?processInfo=" + ProcessInfo(OpTypes.Read, missing));
+        }
+
+        // The run's log, error log and data store, as the stand-in holds them.
+        public static RTInfo.RUNINFORow Run(decimal runId)
+        {
+            return Store.FindRun(SiteId, runId).Info.RUNINFO.FindByID(runId);
+        }
+    }
+}
