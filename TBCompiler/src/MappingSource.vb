@@ -208,7 +208,7 @@ Partial Public Class CTBCompilerVB
                 For Each Map As Mappings.MAPPINGRow In Group.Mappings()
                     Dim ToField As Layout.FIELDRow = Map.ToField
                     If ToField Is Nothing OrElse ToField.Record IsNot Target Then Continue For
-                    Dim Fmt As String = If(ToField.CurrentFormat Is Nothing OrElse ToField.CurrentFormat.IsFORMATNull(), "", ToField.CurrentFormat.FORMAT)
+                    Dim Fmt As String = FormatOf(Nothing, ToField)
                     Dim Def As String = If(ToField.Default Is Nothing OrElse IsDBNull(ToField.Default), "Nothing", Literal(CStr(ToField.Default)))
                     Methods.AppendFormat("        Put(Out, {0}, {1}, {2}, {3})", Literal(ToField.NAME), FromSetValue(Map.MAPFROMSETRow), Def, Literal(Fmt)).AppendLine()
                 Next

@@ -7,35 +7,16 @@ Imports System.Text
 ''' </summary>
 Partial Public Class CTBCompilerVB
 
-    Private Shared ReadOnly FileTypes As TBGlobals.DevTypes() = {TBGlobals.DevTypes.DelimFile, TBGlobals.DevTypes.FixedFile}
     Private Shared ReadOnly DbTypes As TBGlobals.DevTypes() = {TBGlobals.DevTypes.SQLServer, TBGlobals.DevTypes.Oracle, TBGlobals.DevTypes.ODBC, TBGlobals.DevTypes.OleDb}
 
     Public Overrides Function GenerateReadSource(ByVal ReadOp As CScriptReadOpProperties) As String
         Dim Dvt As CDevTypeRead = CType(ReadOp.DeviceTypeProperties(), CDevTypeRead)
         Dim Src As StringBuilder = ClassHead(ReadOp.ScriptOp, "CDeviceTypeInput", ReadOp.DeviceType, Function(n) Dvt.Setting(n),
                                               Function(f) FormatOf(ReadOp.FieldFormat(f)?.Format, f), Nothing)
-        Src.AppendLine("    Public Overrides Function Read(ByVal Data As System.Data.DataSet) As PELVORIO.TBGlobals.ReturnCodes")
-        Src.AppendLine("        Dim Ret As PELVORIO.TBGlobals.ReturnCodes = PELVORIO.TBGlobals.ReturnCodes.OK")
-        Dim CodeClass As String = ReadOp.SourceName()
-        If CodeClass IsNot Nothing Then
-            Select Case ReadOp.CodeLibraryExecution
-                Case CScriptReadOpProperties.CodeLibExecutionTypes.InsteadOfRead
-                    Src.AppendFormat("        Return New {0}(m_script).Main(Data)", CodeClass).AppendLine()
-                Case CScriptReadOpProperties.CodeLibExecutionTypes.BeforeRead
-                    Src.AppendFormat("        Ret = New {0}(m_script).Main(Data)", CodeClass).AppendLine()
-                    Src.AppendLine("        If Ret >= PELVORIO.TBGlobals.ReturnCodes.Error Then Return Ret")
-            End Select
-        End If
-        If CodeClass Is Nothing OrElse ReadOp.CodeLibraryExecution <> CScriptReadOpProperties.CodeLibExecutionTypes.InsteadOfRead Then
-            Src.AppendLine("        ReadData(Data)")
-            Src.AppendLine("        RaiseEvent LogMessage(PELVORIO.TBGlobals.RunDataTypes.RunLog, String.Format(""{0}: {1} records read"", Me.GetType().Name, Count))")
-            If CodeClass IsNot Nothing AndAlso ReadOp.CodeLibraryExecution = CScriptReadOpProperties.CodeLibExecutionTypes.AfterRead Then
-                Src.AppendFormat("        Ret = New {0}(m_script).Main(Data)", CodeClass).AppendLine()
-            End If
-            Src.AppendLine("        Return Ret")
-        End If
-        Src.AppendLine("    End Function")
-        Src.AppendLine()
+        Dim Exec As CScriptReadOpProperties.CodeLibExecutionTypes = ReadOp.CodeLibraryExecution
+        AppendRun(Src, "Read", ReadOp.SourceName(), Exec = CScriptReadOpProperties.CodeLibExecutionTypes.BeforeRead,
+                  Exec = CScriptReadOpProperties.CodeLibExecutionTypes.AfterRead, Exec = CScriptReadOpProperties.CodeLibExecutionTypes.InsteadOfRead,
+                  "        ReadData(Data)", "read")
         Src.Append(ReadBody(ReadOp.DeviceType))
         Src.AppendLine("End Class")
         Return Src.ToString()
@@ -45,33 +26,36 @@ Partial Public Class CTBCompilerVB
         Dim Dvt As CDevTypeWrite = CType(WriteOp.DeviceTypeProperties(), CDevTypeWrite)
         Dim Src As StringBuilder = ClassHead(WriteOp.ScriptOp, "CDeviceTypeOutput", WriteOp.DeviceType, Function(n) Dvt.Setting(n),
                                               Function(f) FormatOf(WriteOp.FieldFormat(f), f), WriteOp)
-        Src.AppendLine("    Public Overrides Function Write(ByVal Data As System.Data.DataSet) As PELVORIO.TBGlobals.ReturnCodes")
-        Src.AppendLine("        Dim Ret As PELVORIO.TBGlobals.ReturnCodes = PELVORIO.TBGlobals.ReturnCodes.OK")
-        Dim CodeClass As String = WriteOp.SourceName()
-        If CodeClass IsNot Nothing Then
-            Select Case WriteOp.CodeLibraryExecution
-                Case CScriptWriteOpProperties.CodeLibExecutionTypes.InsteadOfWrite
-                    Src.AppendFormat("        Return New {0}(m_script).Main(Data)", CodeClass).AppendLine()
-                Case CScriptWriteOpProperties.CodeLibExecutionTypes.BeforeWrite
-                    Src.AppendFormat("        Ret = New {0}(m_script).Main(Data)", CodeClass).AppendLine()
-                    Src.AppendLine("        If Ret >= PELVORIO.TBGlobals.ReturnCodes.Error Then Return Ret")
-            End Select
-        End If
-        If CodeClass Is Nothing OrElse WriteOp.CodeLibraryExecution <> CScriptWriteOpProperties.CodeLibExecutionTypes.InsteadOfWrite Then
-            Src.Append(Destination(WriteOp))
-            Src.AppendLine("        WriteData(Data)")
-            Src.AppendLine("        RaiseEvent LogMessage(PELVORIO.TBGlobals.RunDataTypes.RunLog, String.Format(""{0}: {1} records written"", Me.GetType().Name, Count))")
-            If CodeClass IsNot Nothing AndAlso WriteOp.CodeLibraryExecution = CScriptWriteOpProperties.CodeLibExecutionTypes.AfterWrite Then
-                Src.AppendFormat("        Ret = New {0}(m_script).Main(Data)", CodeClass).AppendLine()
-            End If
-            Src.AppendLine("        Return Ret")
-        End If
-        Src.AppendLine("    End Function")
-        Src.AppendLine()
+        Dim Exec As CScriptWriteOpProperties.CodeLibExecutionTypes = WriteOp.CodeLibraryExecution
+        AppendRun(Src, "Write", WriteOp.SourceName(), Exec = CScriptWriteOpProperties.CodeLibExecutionTypes.BeforeWrite,
+                  Exec = CScriptWriteOpProperties.CodeLibExecutionTypes.AfterWrite, Exec = CScriptWriteOpProperties.CodeLibExecutionTypes.InsteadOfWrite,
+                  Destination(WriteOp) & "        WriteData(Data)", "written")
         Src.Append(WriteBody(WriteOp.DeviceType))
         Src.AppendLine("End Class")
         Return Src.ToString()
     End Function
+
+    ' The device's Read or Write: the step's code-library class (CodeClass, when it names one) runs before,
+    ' after or instead of the device's own work.
+    Private Shared Sub AppendRun(ByVal Src As StringBuilder, ByVal Method As String, ByVal CodeClass As String,
+                                 ByVal Before As Boolean, ByVal After As Boolean, ByVal Instead As Boolean, ByVal Work As String, ByVal Done As String)
+        Src.AppendFormat("    Public Overrides Function {0}(ByVal Data As System.Data.DataSet) As PELVORIO.TBGlobals.ReturnCodes", Method).AppendLine()
+        Src.AppendLine("        Dim Ret As PELVORIO.TBGlobals.ReturnCodes = PELVORIO.TBGlobals.ReturnCodes.OK")
+        If CodeClass IsNot Nothing AndAlso Instead Then
+            Src.AppendFormat("        Return New {0}(m_script).Main(Data)", CodeClass).AppendLine()
+        Else
+            If CodeClass IsNot Nothing AndAlso Before Then
+                Src.AppendFormat("        Ret = New {0}(m_script).Main(Data)", CodeClass).AppendLine()
+                Src.AppendLine("        If Ret >= PELVORIO.TBGlobals.ReturnCodes.Error Then Return Ret")
+            End If
+            Src.AppendLine(Work)
+            Src.AppendLine("        RaiseEvent LogMessage(PELVORIO.TBGlobals.RunDataTypes.RunLog, String.Format(""{0}: {1} records " & Done & """, Me.GetType().Name, Count))")
+            If CodeClass IsNot Nothing AndAlso After Then Src.AppendFormat("        Ret = New {0}(m_script).Main(Data)", CodeClass).AppendLine()
+            Src.AppendLine("        Return Ret")
+        End If
+        Src.AppendLine("    End Function")
+        Src.AppendLine()
+    End Sub
 
     Private Shared Function FormatOf(ByVal Fmt As Layout.FORMATRow, ByVal Fld As Layout.FIELDRow) As String
         If Fmt Is Nothing Then Fmt = Fld.CurrentFormat

@@ -20,16 +20,21 @@ namespace StandIn
             Thread.Sleep(Timeout.Infinite);
         }
 
-        public static ServiceHost Open(Type service, Type contract, string path)
+        // The binding of every stand-in host: security None, large quotas.
+        public static BasicHttpBinding Binding()
         {
-            BasicHttpBinding binding = new BasicHttpBinding(BasicHttpSecurityMode.None)
+            return new BasicHttpBinding(BasicHttpSecurityMode.None)
             {
                 MaxReceivedMessageSize = int.MaxValue,
                 MaxBufferSize = int.MaxValue,
                 ReaderQuotas = XmlDictionaryReaderQuotas.Max
             };
+        }
+
+        public static ServiceHost Open(Type service, Type contract, string path)
+        {
             ServiceHost host = new ServiceHost(service, new Uri(BaseAddress + path));
-            host.AddServiceEndpoint(contract, binding, "");
+            host.AddServiceEndpoint(contract, Binding(), "");
             host.Open();
             Console.WriteLine(path + " on " + BaseAddress + path);
             return host;

@@ -7,7 +7,6 @@ using System;
 using System.IO;
 using System.Linq;
 using System.ServiceModel;
-using System.Xml;
 using PELVORIO;
 using TBDAL;
 using TBG = PELVORIO.TBGlobals;
@@ -57,14 +56,8 @@ namespace StandIn
 
         static ServiceHost Open(Type service, Type contract, string address)
         {
-            BasicHttpBinding binding = new BasicHttpBinding(BasicHttpSecurityMode.None)
-            {
-                MaxReceivedMessageSize = int.MaxValue,
-                MaxBufferSize = int.MaxValue,
-                ReaderQuotas = XmlDictionaryReaderQuotas.Max
-            };
             ServiceHost host = new ServiceHost(service, new Uri(address));
-            host.AddServiceEndpoint(contract, binding, "");
+            host.AddServiceEndpoint(contract, Program.Binding(), "");
             // Another stand-in (a test's, or the transfer program's) may hold the port already.
             try { host.Open(); }
             catch (Exception ex) when (ex.GetBaseException() is System.Net.Sockets.SocketException)

@@ -22,7 +22,7 @@ namespace Tests.CSharp
         static readonly object UiLock = new object();
         static IDisposable webApp;
 
-        static Process StartMono(string exe)
+        internal static Process StartMono(string exe)
         {
             var info = new ProcessStartInfo("mono", "\"" + Path.Combine(Bin, exe) + "\"") { UseShellExecute = false, WorkingDirectory = Bin };
             info.EnvironmentVariables["LANG"] = "C.UTF-8";
@@ -40,7 +40,7 @@ namespace Tests.CSharp
             }
         }
 
-        static void Stop(Process process)
+        internal static void Stop(Process process)
         {
             if (!process.HasExited) process.Kill();
             process.WaitForExit();

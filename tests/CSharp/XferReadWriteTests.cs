@@ -20,7 +20,6 @@ namespace Tests.CSharp
     // so that the test sees the stand-in's store.
     public class XferReadWriteTests
     {
-        static readonly string Bin = AppDomain.CurrentDomain.BaseDirectory;
         static readonly HttpClient Http = new HttpClient { Timeout = TimeSpan.FromSeconds(60) };
 
         // Sends the request and waits until the program has brought the run back done.
@@ -56,9 +55,7 @@ namespace Tests.CSharp
             decimal runId = XferRuns.NewRun(Path.Combine(dir, "in.csv"), Path.Combine(dir, "out.csv"));
             decimal missingId = XferRuns.NewRun(Path.Combine(dir, "none.csv"), Path.Combine(dir, "none-out.csv"));
             ServiceHost host = StandIn.Program.Open(typeof(RuntimeService), typeof(TBXFer.TBRTService.ITBRTService), "TBRTService");
-            var info = new ProcessStartInfo("mono", "\"" + Path.Combine(Bin, "TBXFer.exe") + "\"") { UseShellExecute = false, WorkingDirectory = Bin };
-            info.EnvironmentVariables["LANG"] = "C.UTF-8";
-            Process xfer = Process.Start(info);
+            Process xfer = TBXFerTests.StartMono("TBXFer.exe");
             try
             {
                 for (int i = 0; ; i++)
@@ -85,8 +82,7 @@ namespace Tests.CSharp
             }
             finally
             {
-                if (!xfer.HasExited) xfer.Kill();
-                xfer.WaitForExit();
+                TBXFerTests.Stop(xfer);
                 host.Close();
                 Directory.Delete(dir, true);
             }

@@ -1,7 +1,5 @@
 Imports System.IO
 Imports System.Reflection
-Imports Microsoft.CodeAnalysis
-Imports Microsoft.CodeAnalysis.VisualBasic
 Imports FT = PELVORIO.TBGlobals.FieldTypes
 Imports DT = PELVORIO.TBGlobals.DataTypes
 Imports RT = PELVORIO.TBGlobals.RecTypes
@@ -17,19 +15,6 @@ Public Class CompilerIOTests
             MyBase.New(Nothing)
         End Sub
     End Class
-
-    Private Shared Function Compile(ParamArray Sources As String()) As Assembly
-        Dim Refs = {"System.ServiceModel", "System.Runtime.Serialization"}.Select(Function(n) Assembly.Load(n & ", Version=4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089")) _
-            .Concat({GetType(Object), GetType(Uri), GetType(DataSet), GetType(Xml.XmlDocument), GetType(Constants), GetType(TBGlobals), GetType(Enumerable), GetType(TypedTableBase(Of DataRow))}.Select(Function(t) t.Assembly)) _
-            .Select(Function(a) CType(MetadataReference.CreateFromFile(a.Location), MetadataReference))
-        Dim Compilation = VisualBasicCompilation.Create("Gen" & Guid.NewGuid().ToString("N"), Sources.Select(Function(s) VisualBasicSyntaxTree.ParseText(s)), Refs,
-                                                       New VisualBasicCompilationOptions(OutputKind.DynamicallyLinkedLibrary))
-        Using Stream As New MemoryStream()
-            Dim Result = Compilation.Emit(Stream)
-            Assert.True(Result.Success, String.Join(vbLf, Result.Diagnostics.Where(Function(d) d.Severity = DiagnosticSeverity.Error)))
-            Return Assembly.Load(Stream.ToArray())
-        End Using
-    End Function
 
     ' Runs a generated class with the file name given the way a run gives it: as a DTProps pair.
     Private Shared Function Device(ByVal Asm As Assembly, ByVal Op As RTScripts.RUNTIMESCRIPTOPRow, ByVal FileName As String) As Object
@@ -70,7 +55,7 @@ Public Class CompilerIOTests
         For Each O In Ops
             O.GenerateCode()
         Next
-        Dim Asm = Compile({DL.DSSource}.Concat(Ops.Select(Function(o) o.Source)).ToArray())
+        Dim Asm = CompilerTests.Compile({DL.DSSource}.Concat(Ops.Select(Function(o) o.Source)).ToArray())
 
         Dim Dir = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
         File.WriteAllLines(Path.Combine(Dir, "in.csv"), {"H,B1", "L,12,Apple", "L,,""Ban,anas"""})
@@ -108,7 +93,7 @@ Public Class CompilerIOTests
                 Others.Add(O.Source)
             Next
         Next
-        Compile(Others.ToArray())
+        CompilerTests.Compile(Others.ToArray())
     End Sub
 
 End Class

@@ -1,7 +1,4 @@
-Imports System.IO
 Imports System.Reflection
-Imports Microsoft.CodeAnalysis
-Imports Microsoft.CodeAnalysis.VisualBasic
 Imports Cmp = PELVORIO.TBGlobals.Comparators
 Imports DT = PELVORIO.TBGlobals.DataTypes
 Imports TD = PELVORIO.Mappings.MAPFROMSETRow.MAPFROMTRANSDefaults
@@ -62,16 +59,7 @@ Public Class CompilerMapTests
     ' Generates the op's source, compiles it with the layouts' DataSets, runs Main on three orders.
     Private Function Run() As String()
         Op.GenerateCode()
-        Dim Refs = {GetType(Object), GetType(Uri), GetType(DataSet), GetType(Xml.XmlDocument), GetType(Enumerable), GetType(DataTableExtensions), GetType(Constants), GetType(TBGlobals)} _
-            .Select(Function(t) CType(MetadataReference.CreateFromFile(t.Assembly.Location), MetadataReference))
-        Dim Compilation = VisualBasicCompilation.Create("Map" & Guid.NewGuid().ToString("N"), {Op.Source, InDL.DSSource, OutDL.DSSource}.Select(Function(s) VisualBasicSyntaxTree.ParseText(s)),
-                                                       Refs, New VisualBasicCompilationOptions(OutputKind.DynamicallyLinkedLibrary))
-        Dim Asm As Assembly
-        Using Stream As New MemoryStream()
-            Dim Result = Compilation.Emit(Stream)
-            Assert.True(Result.Success, String.Join(vbLf, Result.Diagnostics.Where(Function(d) d.Severity = DiagnosticSeverity.Error)))
-            Asm = Assembly.Load(Stream.ToArray())
-        End Using
+        Dim Asm As Assembly = CompilerTests.Compile(Op.Source, InDL.DSSource, OutDL.DSSource)
         Dim InData = CType(Activator.CreateInstance(Asm.GetType(InDL.Schema.DataSetName)), DataSet)
         Dim OutData = CType(Activator.CreateInstance(Asm.GetType(OutDL.Schema.DataSetName)), DataSet)
         InData.Tables("Order").Rows.Add(7, "A", Nothing)

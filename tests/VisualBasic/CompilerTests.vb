@@ -9,10 +9,12 @@ Imports RT = PELVORIO.TBGlobals.RecTypes
 ' The compiler plug-in (TBCompiler, loaded by PELVORIO by name): names, schemas and typed-DataSet source.
 Public Class CompilerTests
 
-    ' Compiles generated source against the framework and PELVORIO and loads the assembly.
-    Private Shared Function Compile(ParamArray Sources As String()) As Assembly
-        Dim Refs = {GetType(Object), GetType(Uri), GetType(DataSet), GetType(Xml.XmlDocument), GetType(Constants), GetType(TBGlobals)} _
-            .Select(Function(t) CType(MetadataReference.CreateFromFile(t.Assembly.Location), MetadataReference))
+    ' Compiles generated source against the framework and PELVORIO and loads the assembly (also for the
+    ' compiler's read/write and mapping tests).
+    Friend Shared Function Compile(ParamArray Sources As String()) As Assembly
+        Dim Refs = {"System.ServiceModel", "System.Runtime.Serialization"}.Select(Function(n) Assembly.Load(n & ", Version=4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089")) _
+            .Concat({GetType(Object), GetType(Uri), GetType(DataSet), GetType(Xml.XmlDocument), GetType(Constants), GetType(TBGlobals), GetType(Enumerable), GetType(TypedTableBase(Of DataRow))}.Select(Function(t) t.Assembly)) _
+            .Select(Function(a) CType(MetadataReference.CreateFromFile(a.Location), MetadataReference))
         Dim Compilation = VisualBasicCompilation.Create("Gen" & Guid.NewGuid().ToString("N"), Sources.Select(Function(s) VisualBasicSyntaxTree.ParseText(s)), Refs,
                                                        New VisualBasicCompilationOptions(OutputKind.DynamicallyLinkedLibrary))
         Using Stream As New MemoryStream()
