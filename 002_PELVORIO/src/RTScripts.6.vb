@@ -294,9 +294,10 @@ Partial Public Class RTScripts
             End Get
             Set(ByVal Value As String)
                 ' GenerateCode stores the generated source where the getter reads it.
-                If Not RequiresSource() Then Return
+                ' Inline Exec code is kept where the getter reads it, too.
+                If Not RequiresSource() AndAlso Operation <> TBGlobals.RTScriptItemOps.Exec Then Return
                 Dim di As RTScripts = Me.Table.DataSet
-                Dim ot As TBGlobals.ObjectTypes = If(Operation = TBGlobals.RTScriptItemOps.Map, TBGlobals.ObjectTypes.MappingSource, TBGlobals.ObjectTypes.DevTypeIOSource)
+                Dim ot As TBGlobals.ObjectTypes = If(Operation = TBGlobals.RTScriptItemOps.Map, TBGlobals.ObjectTypes.MappingSource, If(Operation = TBGlobals.RTScriptItemOps.Exec, TBGlobals.ObjectTypes.ExecCodeBlock, TBGlobals.ObjectTypes.DevTypeIOSource))
                 Dim dro As RTOBJECTINFORow = di.RTOBJECTINFO.FindByOBJTYPEOBJID(ot, ID)
                 If dro Is Nothing AndAlso String.IsNullOrEmpty(Value) Then Return
                 If dro Is Nothing Then dro = di.RTOBJECTINFO.AddRTOBJECTINFORow(SITEID, ot, ID, Nothing, TBGlobals.DatasetTypes.DSRTScripts)

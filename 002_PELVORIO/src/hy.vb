@@ -129,7 +129,7 @@ Namespace ha
         End Function
 
         Public Shared Function Cj() As String
-            Return "Cj"
+            Return vbLf
         End Function
 
         Public Shared Function cM() As String
@@ -141,7 +141,7 @@ Namespace ha
         End Function
 
         Public Shared Function cs() As String
-            Return "cs"
+            Return "Public Class "
         End Function
 
         Public Shared Function CX() As String

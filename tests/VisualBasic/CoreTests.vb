@@ -122,6 +122,9 @@ Public Class CoreTests
         Assert.Null(Exec.CodeLibrary)
         Exec.CodeType = CScriptExecOpProperties.CodeTypes.Code
         Assert.Null(ExecOp.Source)
+        ' Inline code is kept under this step's own class name.
+        Exec.Code = ha.hy.cs() & "Anything" & vbLf & "End Class"
+        Assert.Equal(ha.hy.cs() & Exec.SourceName() & vbLf & "End Class", CType(ExecOp.OpProperties(), CScriptExecOpProperties).Code)
     End Sub
 
     <Fact>
