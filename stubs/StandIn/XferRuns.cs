@@ -61,7 +61,7 @@ namespace StandIn
             site = s;
         }
 
-        static byte[] Compile(params string[] sources)
+        public static byte[] Compile(params string[] sources)
         {
             IEnumerable<MetadataReference> refs = new[] { "mscorlib", "System", "System.Core", "System.Data", "System.Data.DataSetExtensions", "System.Xml", "System.Runtime.Serialization", "System.ServiceModel", "Microsoft.VisualBasic" }
                 .Select(n => Assembly.Load(n + ", Version=" + (n == "Microsoft.VisualBasic" ? "10.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a" : "4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089")))

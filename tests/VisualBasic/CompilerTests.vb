@@ -1,7 +1,4 @@
-Imports System.IO
 Imports System.Reflection
-Imports Microsoft.CodeAnalysis
-Imports Microsoft.CodeAnalysis.VisualBasic
 Imports FT = PELVORIO.TBGlobals.FieldTypes
 Imports DT = PELVORIO.TBGlobals.DataTypes
 Imports RT = PELVORIO.TBGlobals.RecTypes
@@ -9,19 +6,10 @@ Imports RT = PELVORIO.TBGlobals.RecTypes
 ' The compiler plug-in (TBCompiler, loaded by PELVORIO by name): names, schemas and typed-DataSet source.
 Public Class CompilerTests
 
-    ' Compiles generated source against the framework and PELVORIO and loads the assembly (also for the
-    ' compiler's read/write and mapping tests).
+    ' Compiles generated source against the framework and PELVORIO as the stand-in's designer does, and
+    ' loads the assembly (also for the compiler's read/write and mapping tests).
     Friend Shared Function Compile(ParamArray Sources As String()) As Assembly
-        Dim Refs = {"System.ServiceModel", "System.Runtime.Serialization"}.Select(Function(n) Assembly.Load(n & ", Version=4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089")) _
-            .Concat({GetType(Object), GetType(Uri), GetType(DataSet), GetType(Xml.XmlDocument), GetType(Constants), GetType(TBGlobals), GetType(Enumerable), GetType(TypedTableBase(Of DataRow))}.Select(Function(t) t.Assembly)) _
-            .Select(Function(a) CType(MetadataReference.CreateFromFile(a.Location), MetadataReference))
-        Dim Compilation = VisualBasicCompilation.Create("Gen" & Guid.NewGuid().ToString("N"), Sources.Select(Function(s) VisualBasicSyntaxTree.ParseText(s)), Refs,
-                                                       New VisualBasicCompilationOptions(OutputKind.DynamicallyLinkedLibrary))
-        Using Stream As New MemoryStream()
-            Dim Result = Compilation.Emit(Stream)
-            Assert.True(Result.Success, String.Join(vbLf, Result.Diagnostics.Where(Function(d) d.Severity = DiagnosticSeverity.Error)))
-            Return Assembly.Load(Stream.ToArray())
-        End Using
+        Return Assembly.Load(StandIn.XferRuns.Compile(Sources))
     End Function
 
     <Fact>
