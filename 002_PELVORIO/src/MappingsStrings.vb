@@ -36,6 +36,9 @@ Public Class TB_RESX
                 Return "IS NULL"
             Case "IsNotNull"
                 Return "IS NOT NULL"
+            ' a new mapping's from-item modifier: the template that leaves the item's value as it is
+            Case "ConformItem"
+                Return "{0}"
         End Select
         Return Key
     End Function

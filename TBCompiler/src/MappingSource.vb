@@ -266,7 +266,8 @@ Partial Public Class CTBCompilerVB
         Return If(Records.Length > 0, Records(0).NAME, "")
     End Function
 
-    ' The from-set's value: its items joined, then its translation and replacement tables.
+    ' The from-set's value: each item's value with its own tables and modifier, the items joined, then the
+    ' from-set's translation and replacement tables.
     Private Function FromSetValue(ByVal FromSet As Mappings.MAPFROMSETRow) As String
         If FromSet Is Nothing Then Return "Nothing"
         Dim Parts As New List(Of String)
@@ -280,20 +281,27 @@ Partial Public Class CTBCompilerVB
             Else
                 Value = "Nothing"
             End If
-            Parts.Add(String.Format(CultureInfo.InvariantCulture, "Part({0}, {1}, {2}, {3}, {4})", Value, Item.Offset, Item.Length, If(Item.Trim, "True", "False"), CInt(Item.Format)))
+            Value = String.Format(CultureInfo.InvariantCulture, "Part({0}, {1}, {2}, {3}, {4})", Value, Item.Offset, Item.Length, If(Item.Trim, "True", "False"), CInt(Item.Format))
+            Value = Lookups(Value, If(Item.HasTranslations(), Item.Translations, Nothing), Item.TranslationDefaultType, Item.TranslationDefault, If(Item.HasReplacements(), Item.Replacements, Nothing))
+            If Item.Modifier <> "" Then Value = "(" & If(Item.Modifier.Contains("{0}"), Item.Modifier.Replace("{0}", Value), Value & " " & Item.Modifier) & ")"
+            Parts.Add(Value)
         Next
         Dim Result As String = If(Parts.Count = 0, "Nothing", String.Format("Cat({0})", String.Join(", ", Parts)))
-        If FromSet.HasTranslations() Then
-            Dim Trans As UserTables.TABLELAYOUTRow = FromSet.Translations
-            Dim Fields As UserTables.TABLEFIELDRow() = Trans.Fields(True)
-            Result = String.Format(CultureInfo.InvariantCulture, "Translate({0}, LoadTable({1}), {2}, {3}, {4}, {5})", Result, DecLiteral(Trans.ID), Literal(Fields(0).NAME), Literal(Fields(1).NAME), CInt(FromSet.TranslationDefaultType), Literal(FromSet.TranslationDefault))
+        Return Lookups(Result, If(FromSet.HasTranslations(), FromSet.Translations, Nothing), FromSet.TranslationDefaultType, FromSet.TranslationDefault, If(FromSet.HasReplacements(), FromSet.Replacements, Nothing))
+    End Function
+
+    ' The value's translation table, then its replacement table, where there is one. A table's from and to
+    ' columns are the two after the row identifier in its schema (a from-item's table has fields without names).
+    Private Shared Function Lookups(ByVal Value As String, ByVal Trans As UserTables.TABLELAYOUTRow, ByVal DefaultType As Integer, ByVal DefaultText As String, ByVal Repl As UserTables.TABLELAYOUTRow) As String
+        If Trans IsNot Nothing Then
+            Dim Cols As DataColumnCollection = Trans.Schema.Tables(0).Columns
+            Value = String.Format(CultureInfo.InvariantCulture, "Translate({0}, LoadTable({1}), {2}, {3}, {4}, {5})", Value, DecLiteral(Trans.ID), Literal(Cols(1).ColumnName), Literal(Cols(2).ColumnName), DefaultType, Literal(DefaultText))
         End If
-        If FromSet.HasReplacements() Then
-            Dim Repl As UserTables.TABLELAYOUTRow = FromSet.Replacements
-            Dim Fields As UserTables.TABLEFIELDRow() = Repl.Fields(True)
-            Result = String.Format("Replace({0}, LoadTable({1}), {2}, {3})", Result, DecLiteral(Repl.ID), Literal(Fields(0).NAME), Literal(Fields(1).NAME))
+        If Repl IsNot Nothing Then
+            Dim Cols As DataColumnCollection = Repl.Schema.Tables(0).Columns
+            Value = String.Format("Replace({0}, LoadTable({1}), {2}, {3})", Value, DecLiteral(Repl.ID), Literal(Cols(1).ColumnName), Literal(Cols(2).ColumnName))
         End If
-        Return Result
+        Return Value
     End Function
 
     ' The text PELVORIO puts in a lookup's code row until code is written.

@@ -82,6 +82,19 @@ Public Class CompilerMapTests
         Assert.Equal("002|?|", Run()(2))
     End Sub
 
+    ' An item's own translation (B to Bee) comes before the from-set's; its modifier is a template or is appended.
+    <Fact>
+    Public Sub FromItemsApplyTheirOwnTranslationAndModifier()
+        Dim Trans = Code.MapFroms(0).MakeTransTable()
+        Dim Data As New DataSet()
+        Trans.GetData(Data)
+        Data.Tables(0).Rows.Add(1D, "B", "Bee")
+        Trans.PutData(Data)
+        Big.Mappings()(0).MAPFROMSETRow.MapFroms(0).Modifier = "* 2"
+        Big.MappingSet.MappingGroups()(1).Mappings()(0).MAPFROMSETRow.MapFroms(0).Modifier = "100 - {0}"
+        Assert.Equal({"014|Alpha|", "093||none", "004|Bee|"}, Run())
+    End Sub
+
     <Fact>
     Public Sub ConditionThatNoRowMeetsLeavesTheOutputEmpty()
         Big.ConditionFlag = TBGlobals.Connectors.And
