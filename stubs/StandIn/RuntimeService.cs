@@ -22,15 +22,17 @@ namespace StandIn
             return new ProcessScript(new OpInfo { userId = userId, runId = "0" }, null);
         }
 
-        // The entry is coded with the key of one of the stored runs' users.
-        static object[] Decode(byte[] entry, out Store.Run run)
+        // The entry is coded with the key of one of the stored runs' users and names a site and a run of
+        // that user; without namesRun (GetConfigInfo) its second value is no run, and any run of the user on the site serves.
+        static object[] Decode(byte[] entry, out Store.Run run, bool namesRun = true)
         {
             foreach (Guid userId in Store.UserIds())
             {
                 object[] data;
                 try { data = (object[])Codec(userId).Deserialize(entry, typeof(object[]), KnownTypes); }
                 catch (Exception) { continue; }
-                run = Store.FindRun(Convert.ToInt32(data[0]), Convert.ToDecimal(data[1]));
+                int siteId = Convert.ToInt32(data[0]);
+                lock (Store.Lock) run = namesRun ? Store.FindRun(siteId, Convert.ToDecimal(data[1])) : Store.Runs.FirstOrDefault(r => r.SiteId == siteId && r.UserId == userId);
                 if (run == null || run.UserId != userId) throw new UnauthorizedAccessException();
                 run.LastSeen = DateTime.Now;
                 return data;
@@ -73,7 +75,7 @@ namespace StandIn
 
         public byte[] GetConfigInfo(byte[] Entry)
         {
-            object[] data = Decode(Entry, out Store.Run run);
+            object[] data = Decode(Entry, out Store.Run run, false);
             PELVORIO.SiteInfo site;
             lock (Store.Lock) site = Store.Sites[run.SiteId];
             return Encode(run, new TBDataSite2(site, false));
@@ -121,9 +123,10 @@ namespace StandIn
             Decode(Entry, out Store.Run run);
         }
 
+        // True for the public-service key and for the key of an operation of a stored run.
         public bool TestConnect(string Key)
         {
-            return Key != null;
+            lock (Store.Lock) return Key == TBGlobals.TBOPublicService_KEY || Store.Runs.Any(r => r.OpKeys.Contains(Key));
         }
 
         public Task<byte[]> GetRunLogsAsync(byte[] Entry) { return Task.FromResult(GetRunLogs(Entry)); }

@@ -17,6 +17,7 @@ namespace StandIn
             public RTInfo Info;
             public int Percent;
             public DateTime LastSeen;
+            public string[] OpKeys = new string[0];   // the keys of its operations' device arguments
         }
 
         public static readonly object Lock = new object();

@@ -1,10 +1,12 @@
 // Stand-in for the product's designer and server side behind the transfer program's Read and Write:
-// a site whose script item has a layout with a delimited read step and write step. The steps' device
-// classes come from the project's compiler and are compiled with the layout's typed DataSet, as the
-// designer would; a run holds, per operation key, the device arguments (DevTypeArgs) and the compiled
-// assembly. Read puts its data in the run's data store; Write takes it from there.
+// a site with a user table and a script item whose layout has a delimited read step and write step.
+// The steps' device classes come from the project's compiler and are compiled with the layout's and
+// the user table's typed DataSets, as the designer would; a run holds, per operation key, the device
+// arguments (DevTypeArgs; those of the read step name the user table) and the compiled assembly, and the
+// user table's data. Read puts its data in the run's data store; Write takes it from there.
 using System;
 using System.Collections.Generic;
+using System.Data;
 using System.Globalization;
 using System.IO;
 using System.Linq;
@@ -22,14 +24,16 @@ namespace StandIn
     {
         public const int SiteId = 9;
         public const string DataKey = "Data";
+        public const string TableKey = "UnitsData";
         public static readonly Guid UserId = new Guid("9a0f3d52-6c1e-4b7a-8d2f-0e5b7c1a2f39");
 
         static SiteInfo site;
         static RTScripts.RUNTIMESCRIPTRow script;
         static RTScripts.RUNTIMESCRIPTOPRow readOp, writeOp;
+        static UserTables.TABLELAYOUTRow table;
         static byte[] assembly;
 
-        // The site with its layout (a header and detail lines), its read and write steps and their compiled classes.
+        // The site with its user table, its layout (a header and detail lines), its read and write steps and their compiled classes.
         public static void Build()
         {
             if (site != null) return;
@@ -45,6 +49,10 @@ namespace StandIn
             line.AddField("Qty", null, null, "", TBGlobals.FieldTypes.Standard, TBGlobals.DataTypes.Integer, 4, 0, false, true, TBGlobals.BreakTypes.Accumulate);
             line.AddField("Name", null, null, "", TBGlobals.FieldTypes.Standard, TBGlobals.DataTypes.String, 5, 0, false, true, TBGlobals.BreakTypes.Accumulate);
             layout.GenerateCode();
+            table = s.TBUserTables.TABLELAYOUT.AddTableLayout(SiteId, "Units", (int)TBGlobals.UserTableTypes.Table, null, 0);
+            table.AddField("Code", null, null, null, TBGlobals.DataTypes.String, 4, 0, true, 1);
+            table.AddField("Name", null, null, null, TBGlobals.DataTypes.String, 20, 0, false, 2);
+            table.GenerateCode();
 
             script = s.TBScripts.RUNTIMESCRIPTGROUP.AddScriptGroup("Transfer").AddScript("Orders");
             RTScripts.RUNTIMESCRIPTITEMRow item = script.AddScriptItem(TBGlobals.RTScriptItemTypes.Data);
@@ -55,7 +63,7 @@ namespace StandIn
             ((CScriptWriteOpProperties)writeOp.OpProperties()).DeviceType = TBGlobals.DevTypes.DelimFile;
             readOp.GenerateCode();
             writeOp.GenerateCode();
-            assembly = Compile(layout.DSSource, readOp.Source, writeOp.Source);
+            assembly = Compile(layout.DSSource, table.DSSource, table.TblMethods, readOp.Source, writeOp.Source);
             s.AcceptChanges();
             lock (Store.Lock) Store.Sites[SiteId] = s;
             site = s;
@@ -78,7 +86,8 @@ namespace StandIn
         }
 
         // A run of the site's script: per operation key its device arguments (the class to create, the
-        // data-store key of the data, the file) and the compiled assembly under the class's name.
+        // data-store key of the data, the file, for Read the user table and its data-store key), the
+        // compiled assembly under the class's name and the user table's rows.
         public static decimal NewRun(string readFile, string writeFile)
         {
             Build();
@@ -89,10 +98,13 @@ namespace StandIn
                 RTInfo.RUNINFORow run = info.NewRun(script.ID);
                 Args(run, OpTypes.Read, readOp, readFile);
                 Args(run, OpTypes.Write, writeOp, writeFile);
+                DataSet units = table.Schema;
+                units.Tables[0].Rows.Add(1m, "KG", "Kilogram");
+                run.DataStore(TableKey).PutDataStore(units, false);
                 site.SetTBRunInfo(null);
                 info.AcceptChanges();
                 site.SiteRow().RUNSEQ += 1;
-                Store.AddRun(SiteId, run.ID, UserId, info);
+                Store.AddRun(SiteId, run.ID, UserId, info).OpKeys = new[] { OpTypes.Read.ToString(), OpTypes.Write.ToString() };
                 return run.ID;
             }
         }
@@ -103,6 +115,7 @@ namespace StandIn
             args.DTProps.AddDTPropsRow("ProcessScript7", step.SourceName());
             args.DTProps.AddDTPropsRow("ProcessScript9", DataKey);
             args.DTProps.AddDTPropsRow("FileName", fileName);
+            if (op == OpTypes.Read) args.DTTables.AddDTTablesRow(table.NAME, Encoding.ASCII.GetBytes(TableKey));
             run.DataStore(op.ToString()).PutDataStore(args, false);
             run.DataStore(step.SourceName()).DATAVALUE = assembly;
         }

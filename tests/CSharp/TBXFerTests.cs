@@ -108,13 +108,13 @@ namespace Tests.CSharp
                     catch (AggregateException) { Thread.Sleep(500); }
                 }
                 Assert.Equal(HttpStatusCode.OK, status);
-                Assert.Contains(ba.be.aD(), page);
+                Assert.Contains(string.Format(ba.be.aD(), ba.be.e()), page);
 
                 Stop(standIn);
                 page = Get("http://localhost:9700/api/process", out status);
                 Assert.Equal(HttpStatusCode.OK, status);
                 Assert.Contains(ba.be.aE(), page);
-                Assert.DoesNotContain(ba.be.aD(), page);
+                Assert.DoesNotContain(string.Format(ba.be.aD(), ba.be.e()), page);
                 Assert.False(xfer.HasExited);
             }
             finally
@@ -132,9 +132,11 @@ namespace Tests.CSharp
             try
             {
                 HttpStatusCode status;
-                Get(url + "?processInfo=" + Info("{\"opType\":\"Test\",\"userId\":\"" + Guid.NewGuid() + "\",\"Key\":\"k\"}"), out status);
+                Get(url + "?processInfo=" + Info("{\"opType\":\"Test\",\"userId\":\"" + Guid.NewGuid() + "\",\"Key\":\"" + TBGlobals.TBOPublicService_KEY + "\"}"), out status);
                 Assert.Equal(HttpStatusCode.OK, status);
                 Assert.Contains(ba.be.aI() + bool.TrueString, WindowText());
+                Get(url + "?processInfo=" + Info("{\"opType\":\"Test\",\"Key\":\"unknown\"}"), out status);
+                Assert.Contains(ba.be.aI() + bool.FalseString, WindowText());
 
                 foreach (string json in new[] { "{\"opType\":\"Load\"}", "{\"opType\":\"Map\"}", "{\"opType\":\"Exec\"}", "null" })
                 {

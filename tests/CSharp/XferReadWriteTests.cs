@@ -64,6 +64,7 @@ namespace Tests.CSharp
                     catch (AggregateException) when (i < 120) { Thread.Sleep(500); }
                 }
 
+                // The Read's device arguments name the site's user table: its class and data are loaded first.
                 RTInfo.RUNINFORow run = Request(OpTypes.Read, runId);
                 Assert.Equal(0, run.ERRORLEVEL);
                 DataSet data = new DataSet();
