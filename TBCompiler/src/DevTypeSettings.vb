@@ -1,8 +1,9 @@
 ''' <summary>
 ''' The device-type settings of a read or write step (created by name through PELVORIO's
 ''' CDevTypeInputProperties/CDevTypeOutputProperties.DeviceTypeProperties). Each device type keeps its
-''' named settings (file name, delimiter, connection …) as text values of the step's Properties; the
-''' generated device class starts from them and the run's DTProps override them by name.
+''' named settings (file name, delimiter, connection …) as text values of the step's Properties under an
+''' index of its own (SETTING_INDEX plus the device type); the generated device class starts from them and
+''' the run's DTProps override them by name.
 ''' </summary>
 Friend Module DevTypeSettings
     Private Const SETTING_INDEX As Integer = 200
@@ -20,7 +21,7 @@ Friend Module DevTypeSettings
     Private ReadOnly Defaults As New Dictionary(Of String, String) From {{"Delimiter", ","}, {"Enclosure", """"}}
 
     Friend Function GetSetting(ByVal Op As RTScripts.RUNTIMESCRIPTOPRow, ByVal DevType As TBGlobals.DevTypes, ByVal Name As String) As String
-        Dim Row As RTScripts.RTVALUERow = Op.Properties.Value(SETTING_INDEX, Array.IndexOf(Names(DevType), Name))
+        Dim Row As RTScripts.RTVALUERow = Op.Properties.Value(SETTING_INDEX + DevType, Array.IndexOf(Names(DevType), Name))
         If Row IsNot Nothing Then Return Row.TextObject
         Return If(Defaults.ContainsKey(Name), Defaults(Name), Nothing)
     End Function
@@ -28,8 +29,8 @@ Friend Module DevTypeSettings
     Friend Sub SetSetting(ByVal Op As RTScripts.RUNTIMESCRIPTOPRow, ByVal DevType As TBGlobals.DevTypes, ByVal Name As String, ByVal Value As String)
         Dim Order As Integer = Array.IndexOf(Names(DevType), Name)
         If Order < 0 Then Throw New ArgumentException(Name)
-        Dim Row As RTScripts.RTVALUERow = Op.Properties.Value(SETTING_INDEX, Order)
-        If Row Is Nothing Then Op.Properties.AddTextValue(SETTING_INDEX, Order, Value) Else Row.TextObject = Value
+        Dim Row As RTScripts.RTVALUERow = Op.Properties.Value(SETTING_INDEX + DevType, Order)
+        If Row Is Nothing Then Op.Properties.AddTextValue(SETTING_INDEX + DevType, Order, Value) Else Row.TextObject = Value
         Op.Source = Nothing
     End Sub
 End Module

@@ -10,7 +10,7 @@ Partial Public Class CTBCompilerVB
     Private Shared ReadOnly DbTypes As TBGlobals.DevTypes() = {TBGlobals.DevTypes.SQLServer, TBGlobals.DevTypes.Oracle, TBGlobals.DevTypes.ODBC, TBGlobals.DevTypes.OleDb}
 
     Public Overrides Function GenerateReadSource(ByVal ReadOp As CScriptReadOpProperties) As String
-        Dim Dvt As CDevTypeRead = CType(ReadOp.DeviceTypeProperties(), CDevTypeRead)
+        Dim Dvt As CDevTypeRead = CType(CDevTypeInputProperties.DeviceTypeProperties(ReadOp.ScriptOp), CDevTypeRead)
         Dim Src As StringBuilder = ClassHead(ReadOp.ScriptOp, "CDeviceTypeInput", ReadOp.DeviceType, Function(n) Dvt.Setting(n),
                                               Function(f) FormatOf(ReadOp.FieldFormat(f)?.Format, f), Nothing)
         Dim Exec As CScriptReadOpProperties.CodeLibExecutionTypes = ReadOp.CodeLibraryExecution
@@ -23,7 +23,7 @@ Partial Public Class CTBCompilerVB
     End Function
 
     Public Overrides Function GenerateWriteSource(ByVal WriteOp As CScriptWriteOpProperties) As String
-        Dim Dvt As CDevTypeWrite = CType(WriteOp.DeviceTypeProperties(), CDevTypeWrite)
+        Dim Dvt As CDevTypeWrite = CType(CDevTypeOutputProperties.DeviceTypeProperties(WriteOp.ScriptOp), CDevTypeWrite)
         Dim Src As StringBuilder = ClassHead(WriteOp.ScriptOp, "CDeviceTypeOutput", WriteOp.DeviceType, Function(n) Dvt.Setting(n),
                                               Function(f) FormatOf(WriteOp.FieldFormat(f), f), WriteOp)
         Dim Exec As CScriptWriteOpProperties.CodeLibExecutionTypes = WriteOp.CodeLibraryExecution
@@ -59,7 +59,7 @@ Partial Public Class CTBCompilerVB
 
     Private Shared Function FormatOf(ByVal Fmt As Layout.FORMATRow, ByVal Fld As Layout.FIELDRow) As String
         If Fmt Is Nothing Then Fmt = Fld.CurrentFormat
-        If Fmt Is Nothing OrElse Fmt.IsNull("FORMAT") Then Return ""
+        If Fmt Is Nothing OrElse Fmt.IsNull("FORMAT") OrElse Fmt.FORMAT = "" Then Return TBGlobals.DefaultFormat(Fld.TypeOfData, Fld.Length, Fld.Decimals)
         Return Fmt.FORMAT
     End Function
 
@@ -347,15 +347,17 @@ Partial Public Class CTBCompilerVB
                 Src.AppendLine("        Report(Out.Tables.Cast(Of System.Data.DataTable)().Sum(Function(t) t.Rows.Count))")
                 Src.AppendLine("    End Sub")
             Case Else
-                ' The database types: one INSERT per row into the record's table, values as parameters.
+                ' The database types: one INSERT per row into the record's table, names quoted by the provider,
+                ' values as parameters.
                 Dim Marker As String = If(DevType = TBGlobals.DevTypes.SQLServer, "@p", If(DevType = TBGlobals.DevTypes.Oracle, ":p", "?"))
                 Src.AppendLine("    Private Sub WriteData(ByVal Data As System.Data.DataSet)")
                 Src.AppendLine("        Total = Data.Tables.Cast(Of System.Data.DataTable)().Sum(Function(t) t.Rows.Count)")
                 Src.AppendLine("        Using Con As System.Data.Common.DbConnection = OpenConnection()")
+                Src.AppendLine("            Dim Quote As System.Data.Common.DbCommandBuilder = QuoteBuilder(Con)")
                 Src.AppendLine("            For R As Integer = 0 To Recs.Length - 1")
-                Src.AppendLine("                Dim Table As String = If(Recs.Length = 1 AndAlso Arg(""TableName"") IsNot Nothing, Arg(""TableName""), Recs(R))")
+                Src.AppendLine("                Dim Table As String = If(Recs.Length = 1 AndAlso Arg(""TableName"") IsNot Nothing, Arg(""TableName""), Quote.QuoteIdentifier(Recs(R)))")
                 Src.AppendLine("                Dim Markers As String() = Enumerable.Range(0, Flds(R).Length).Select(Function(i) If(""" & Marker & """ = ""?"", ""?"", """ & Marker & """ & i)).ToArray()")
-                Src.AppendLine("                Dim Sql As String = String.Format(""INSERT INTO {0} ({1}) VALUES ({2})"", Table, String.Join("", "", Flds(R)), String.Join("", "", Markers))")
+                Src.AppendLine("                Dim Sql As String = String.Format(""INSERT INTO {0} ({1}) VALUES ({2})"", Table, String.Join("", "", Flds(R).Select(Function(f) Quote.QuoteIdentifier(f))), String.Join("", "", Markers))")
                 Src.AppendLine("                For Each Row As System.Data.DataRow In Rows(Data, R, Nothing)")
                 Src.AppendLine("                    Dim Cmd As System.Data.Common.DbCommand = Con.CreateCommand()")
                 Src.AppendLine("                    Cmd.CommandText = Sql")
@@ -389,12 +391,22 @@ Partial Public Class CTBCompilerVB
             Src.AppendLine("        Con.Open()")
             Src.AppendLine("        Return Con")
             Src.AppendLine("    End Function")
+            Src.AppendLine()
+            ' The provider's command builder quotes names; some providers ask the open connection how.
+            Src.AppendLine("    Private Function QuoteBuilder(ByVal Con As System.Data.Common.DbConnection) As System.Data.Common.DbCommandBuilder")
+            Src.AppendFormat("        Dim Factory As System.Data.Common.DbProviderFactory = System.Data.Common.DbProviderFactories.GetFactory({0})", Literal(Provider)).AppendLine()
+            Src.AppendLine("        Dim Builder As System.Data.Common.DbCommandBuilder = Factory.CreateCommandBuilder()")
+            Src.AppendLine("        Builder.DataAdapter = Factory.CreateDataAdapter()")
+            Src.AppendLine("        Builder.DataAdapter.SelectCommand = Con.CreateCommand()")
+            Src.AppendLine("        Return Builder")
+            Src.AppendLine("    End Function")
         ElseIf DevType = TBGlobals.DevTypes.WCF Then
             Src.AppendLine("    Private Function Request(ByVal Body As System.Data.DataSet) As System.ServiceModel.Channels.Message")
             Src.AppendLine("        Dim Binding As New System.ServiceModel.BasicHttpBinding()")
             Src.AppendLine("        Binding.MaxReceivedMessageSize = Integer.MaxValue")
-            Src.AppendLine("        Dim Factory As New System.ServiceModel.ChannelFactory(Of System.ServiceModel.Channels.IRequestChannel)(Binding, New System.ServiceModel.EndpointAddress(Arg(""Address"")))")
-            Src.AppendLine("        Dim Channel As System.ServiceModel.Channels.IRequestChannel = Factory.CreateChannel()")
+            Src.AppendLine("        Dim Factory As System.ServiceModel.Channels.IChannelFactory(Of System.ServiceModel.Channels.IRequestChannel) = Binding.BuildChannelFactory(Of System.ServiceModel.Channels.IRequestChannel)(New System.ServiceModel.Channels.BindingParameterCollection())")
+            Src.AppendLine("        Factory.Open()")
+            Src.AppendLine("        Dim Channel As System.ServiceModel.Channels.IRequestChannel = Factory.CreateChannel(New System.ServiceModel.EndpointAddress(Arg(""Address"")))")
             Src.AppendLine("        Dim Msg As System.ServiceModel.Channels.Message")
             Src.AppendLine("        If Body Is Nothing Then")
             Src.AppendLine("            Msg = System.ServiceModel.Channels.Message.CreateMessage(Binding.MessageVersion, Arg(""Action""))")

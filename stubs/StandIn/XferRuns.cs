@@ -44,6 +44,7 @@ namespace StandIn
             line.AddField("Type", null, "L", "", TBGlobals.FieldTypes.Standard, TBGlobals.DataTypes.String, 1, 0, true, true, TBGlobals.BreakTypes.Accumulate);
             line.AddField("Qty", null, null, "", TBGlobals.FieldTypes.Standard, TBGlobals.DataTypes.Integer, 4, 0, false, true, TBGlobals.BreakTypes.Accumulate);
             line.AddField("Name", null, null, "", TBGlobals.FieldTypes.Standard, TBGlobals.DataTypes.String, 5, 0, false, true, TBGlobals.BreakTypes.Accumulate);
+            line.AddField("Price", null, null, "", TBGlobals.FieldTypes.Standard, TBGlobals.DataTypes.Decimal, 7, 2, false, true, TBGlobals.BreakTypes.Accumulate);
             layout.GenerateCode();
 
             script = s.TBScripts.RUNTIMESCRIPTGROUP.AddScriptGroup("Transfer").AddScript("Orders");

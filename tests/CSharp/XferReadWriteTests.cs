@@ -51,7 +51,7 @@ namespace Tests.CSharp
         public void ReadStoresTheFileAndWriteWritesTheStoredData()
         {
             string dir = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName;
-            File.WriteAllLines(Path.Combine(dir, "in.csv"), new[] { "H,B1", "L,12,Apple", "L,,\"Ban,anas\"" });
+            File.WriteAllLines(Path.Combine(dir, "in.csv"), new[] { "H,B1", "L,12,Apple,1.50", "L,,\"Ban,anas\",0.25" });
             decimal runId = XferRuns.NewRun(Path.Combine(dir, "in.csv"), Path.Combine(dir, "out.csv"));
             decimal missingId = XferRuns.NewRun(Path.Combine(dir, "none.csv"), Path.Combine(dir, "none-out.csv"));
             ServiceHost host = StandIn.Program.Open(typeof(RuntimeService), typeof(TBXFer.TBRTService.ITBRTService), "TBRTService");
@@ -74,7 +74,7 @@ namespace Tests.CSharp
 
                 run = Request(OpTypes.Write, runId);
                 Assert.Equal(0, run.ERRORLEVEL);
-                Assert.Equal(new[] { "H,B1", "L,12,Apple", "L,,\"Ban,a\"" }, File.ReadAllLines(Path.Combine(dir, "out.csv")));
+                Assert.Equal(new[] { "H,B1", "L,12,Apple,1.50", "L,,\"Ban,a\",0.25" }, File.ReadAllLines(Path.Combine(dir, "out.csv")));
 
                 run = Request(OpTypes.Read, missingId);
                 Assert.Equal(99, run.ERRORLEVEL);

@@ -1,13 +1,32 @@
 Imports System.IO
 Imports System.Reflection
+Imports System.ServiceModel
+Imports System.ServiceModel.Channels
 Imports FT = PELVORIO.TBGlobals.FieldTypes
 Imports DT = PELVORIO.TBGlobals.DataTypes
 Imports RT = PELVORIO.TBGlobals.RecTypes
 Imports OP = PELVORIO.TBGlobals.RTScriptItemOps
 Imports DEV = PELVORIO.TBGlobals.DevTypes
 
-' The compiler plug-in's read and write source: generated device classes read and write files.
+' The compiler plug-in's read and write source: generated device classes read and write files and a service.
 Public Class CompilerIOTests
+
+    <ServiceContract>
+    Public Interface IStore
+        <OperationContract(Action:="*", ReplyAction:="*")>
+        Function Handle(ByVal Request As Message) As Message
+    End Interface
+
+    ' A service that keeps the body of the last request that has one and answers every request with it.
+    <ServiceBehavior(InstanceContextMode:=InstanceContextMode.Single)>
+    Public Class Store
+        Implements IStore
+        Private m_Body As String
+        Public Function Handle(ByVal Request As Message) As Message Implements IStore.Handle
+            If Not Request.IsEmpty Then m_Body = Request.GetReaderAtBodyContents().ReadOuterXml()
+            Return Message.CreateMessage(Request.Version, "*", Xml.XmlReader.Create(New StringReader(m_Body)))
+        End Function
+    End Class
 
     Private Class Script
         Inherits CRuntimeScript
@@ -26,7 +45,7 @@ Public Class CompilerIOTests
     End Function
 
     <Fact>
-    Public Sub GeneratedDeviceClassesReadAndWriteDelimitedFixedAndXmlFiles()
+    Public Sub GeneratedDeviceClassesReadAndWriteFilesAndAService()
         Dim Site As New SiteInfo()
         Site.CreateSite(8, "North", True)
         Site.DisableEventRaising()
@@ -38,6 +57,7 @@ Public Class CompilerIOTests
         Line.AddField("Type", Nothing, "L", "", FT.Standard, DT.String, 1, 0, True, True, TBGlobals.BreakTypes.Accumulate)
         Dim Qty = Line.AddField("Qty", Nothing, Nothing, "", FT.Standard, DT.Integer, 4, 0, False, True, TBGlobals.BreakTypes.Accumulate)
         Line.AddField("Name", Nothing, Nothing, "", FT.Standard, DT.String, 5, 0, False, True, TBGlobals.BreakTypes.Accumulate)
+        Line.AddField("Unit Price", Nothing, Nothing, "", FT.Standard, DT.Decimal, 7, 2, False, True, TBGlobals.BreakTypes.Accumulate)
         DL.GenerateCode()
 
         Dim Item = Site.TBScripts.RUNTIMESCRIPTGROUP.AddScriptGroup("G").AddScript("S").AddScriptItem(TBGlobals.RTScriptItemTypes.Data)
@@ -58,19 +78,21 @@ Public Class CompilerIOTests
         Dim Asm = CompilerTests.Compile({DL.DSSource}.Concat(Ops.Select(Function(o) o.Source)).ToArray())
 
         Dim Dir = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
-        File.WriteAllLines(Path.Combine(Dir, "in.csv"), {"H,B1", "L,12,Apple", "L,,""Ban,anas"""})
-        ' Delimited: an empty quantity stays empty, a name longer than its field is cut to it.
+        File.WriteAllLines(Path.Combine(Dir, "in.csv"), {"H,B1", "L,12,Apple,1.50", "L,,""Ban,anas"""})
+        ' Delimited: an empty quantity stays empty, a name longer than its field is cut to it, a price without
+        ' a format keeps its decimals.
+        Dim Lines = Function(D As DataSet) D.Tables("Line").Select().Select(Function(r) String.Join("|", r.ItemArray.Skip(1)))
         Dim Reader = Device(Asm, Ops(0), Path.Combine(Dir, "in.csv"))
         Dim Data As DataSet = Reader.Data()
         Assert.Equal(TBGlobals.ReturnCodes.OK, Reader.Read(Data))
         Assert.Equal("B1", Data.Tables("Head").Rows(0)("Batch"))
-        Assert.Equal({"12|Apple", "|Ban,a"}, Data.Tables("Line").Select().Select(Function(r) r("Qty").ToString() & "|" & r("Name").ToString()))
+        Assert.Equal({"12|Apple|1.5", "|Ban,a|"}, Lines(Data))
 
         Device(Asm, Ops(1), Path.Combine(Dir, "out.txt")).Write(Data)
-        Assert.Equal({"HB1    ", "L0012Apple", "L    Ban,a"}, File.ReadAllLines(Path.Combine(Dir, "out.txt")))
+        Assert.Equal({"HB1    ", "L0012Apple1.50   ", "L    Ban,a       "}, File.ReadAllLines(Path.Combine(Dir, "out.txt")))
         Dim Fixed As DataSet = Device(Asm, Ops(2), Path.Combine(Dir, "out.txt")).Data()
         Device(Asm, Ops(2), Path.Combine(Dir, "out.txt")).Read(Fixed)
-        Assert.Equal(Data.Tables("Line").Select().Select(Function(r) r("Qty")), Fixed.Tables("Line").Select().Select(Function(r) r("Qty")))
+        Assert.Equal(Lines(Data), Lines(Fixed))
 
         Device(Asm, Ops(3), Path.Combine(Dir, "out.xml")).Write(Fixed)
         Dim Xml As DataSet = Device(Asm, Ops(4), Path.Combine(Dir, "out.xml")).Data()
@@ -82,18 +104,48 @@ Public Class CompilerIOTests
         Assert.Throws(Of FileNotFoundException)(Sub() Device(Asm, Ops(0), Path.Combine(Dir, "none.csv")).Read(Data))
         Directory.Delete(Dir, True)
 
-        ' The database and service types give classes that compile with the layout's DataSet.
+        ' The database and service types give classes that compile with the layout's DataSet; the database
+        ' types quote the names in their INSERT with the provider's quoting.
         Dim Others As New List(Of String) From {DL.DSSource}
+        Dim Wcf As New List(Of RTScripts.RUNTIMESCRIPTOPRow)
         For Each D In {DEV.SQLServer, DEV.Oracle, DEV.ODBC, DEV.OleDb, DEV.WCF}
             For Each K In {OP.Read, OP.Write}
                 Dim O = Item.AddScriptOp(K)
                 CObj(O.OpProperties).DeviceType = D
                 If K = OP.Read Then CType(O.OpProperties, CScriptReadOpProperties).AddParameter("Since", "2024", CScriptReadOpProperties.ReadOpParam.ParamValueTypes.Value, DT.String)
+                If D = DEV.WCF Then CObj(O.OpProperties).DeviceTypeProperties().Setting("Address") = "http://127.0.0.1:8751/Store" : Wcf.Add(O)
                 O.GenerateCode()
+                If K = OP.Write AndAlso D <> DEV.WCF Then Assert.Contains("QuoteIdentifier", O.Source)
                 Others.Add(O.Source)
             Next
         Next
-        CompilerTests.Compile(Others.ToArray())
+        Dim OtherAsm = CompilerTests.Compile(Others.ToArray())
+
+        ' The service type writes the data to a service and reads it back from there.
+        Using Host As New ServiceHost(GetType(Store), New Uri("http://127.0.0.1:8751/Store"))
+            Host.AddServiceEndpoint(GetType(IStore), StandIn.Program.Binding(), "")
+            Host.Open()
+            Device(OtherAsm, Wcf(1), "").Write(Data)
+            Dim Got As DataSet = Device(OtherAsm, Wcf(0), "").Data()
+            Device(OtherAsm, Wcf(0), "").Read(Got)
+            Assert.Equal(Lines(Data), Lines(Got))
+        End Using
+
+        ' A step whose device type was never set fails to generate, as an unknown device type does.
+        Assert.Throws(Of ApplicationException)(Sub() Item.AddScriptOp(OP.Write).GenerateCode())
+    End Sub
+
+    <Fact>
+    Public Sub SwitchingAStepsDeviceTypeShowsThatTypesOwnSettings()
+        Dim Site As New SiteInfo()
+        Site.CreateSite(8, "North", True)
+        Dim Props As CScriptReadOpProperties = Site.TBScripts.RUNTIMESCRIPTGROUP.AddScriptGroup("G").AddScript("S").AddScriptItem(TBGlobals.RTScriptItemTypes.Data).AddScriptOp(OP.Read).OpProperties
+        Props.DeviceType = DEV.DelimFile
+        CObj(Props.DeviceTypeProperties()).Setting("FileName") = "in.csv"
+        Props.DeviceType = DEV.ODBC
+        Assert.Null(CObj(Props.DeviceTypeProperties()).Setting("ConnectionString"))
+        Props.DeviceType = DEV.DelimFile
+        Assert.Equal("in.csv", CObj(Props.DeviceTypeProperties()).Setting("FileName"))
     End Sub
 
 End Class
