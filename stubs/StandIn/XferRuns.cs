@@ -48,6 +48,7 @@ namespace StandIn
             line.AddField("Type", null, "L", "", TBGlobals.FieldTypes.Standard, TBGlobals.DataTypes.String, 1, 0, true, true, TBGlobals.BreakTypes.Accumulate);
             line.AddField("Qty", null, null, "", TBGlobals.FieldTypes.Standard, TBGlobals.DataTypes.Integer, 4, 0, false, true, TBGlobals.BreakTypes.Accumulate);
             line.AddField("Name", null, null, "", TBGlobals.FieldTypes.Standard, TBGlobals.DataTypes.String, 5, 0, false, true, TBGlobals.BreakTypes.Accumulate);
+            line.AddField("Price", null, null, "", TBGlobals.FieldTypes.Standard, TBGlobals.DataTypes.Decimal, 7, 2, false, true, TBGlobals.BreakTypes.Accumulate);
             layout.GenerateCode();
             table = s.TBUserTables.TABLELAYOUT.AddTableLayout(SiteId, "Units", (int)TBGlobals.UserTableTypes.Table, null, 0);
             table.AddField("Code", null, null, null, TBGlobals.DataTypes.String, 4, 0, true, 1);
