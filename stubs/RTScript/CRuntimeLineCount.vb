@@ -1,11 +1,13 @@
 ' Stand-in for a run-time script compiled by the product's designer: the class RunScript finds in
 ' the stored assembly (it inherits CRuntimeScript) and creates with the constructor of its mode.
-' Main counts the lines of the file named in the site's Windows setting LineCountFile.
+' Main counts the lines of the file named in the site's Windows setting LineCountFile and adds the
+' file and its count to the site's user table LineCounts.
 Public Class CRuntimeLineCount
     Inherits CRuntimeScript
     Implements IRuntimeScript
 
     Public Const InputFileKey As String = "LineCountFile"
+    Public Const CountTableName As String = "LineCounts"
 
     Public Event Progress(CurrentStep As Integer, TotalSteps As Integer, Description As String) Implements IRuntimeScript.Progress
     Public Event StepProgress(CurrentStep As Integer, Percent As Integer, Description As String) Implements IRuntimeScript.StepProgress
@@ -37,6 +39,12 @@ Public Class CRuntimeLineCount
             Loop
         End Using
         RunInfo.Log().AppendLog(String.Format("{0}: {1} lines", FileName, Count))
+        Dim Table As UserTables.TABLELAYOUTRow = TBSite.TBUserTable(CountTableName)
+        Dim Data As New DataSet()
+        Table.GetData(Data)
+        Data.Tables(0).Rows.Add(Nothing, FileName, Count)
+        Table.AddIdentifiers(Data)
+        Table.PutData(Data)
         If Count = 0 Then Return TBGlobals.ReturnCodes.Warning
         Return TBGlobals.ReturnCodes.OK
     End Function

@@ -1,9 +1,11 @@
 // Stand-in for the product's TB service (TBWCF.ITBService), access service (TBAccessWCF.ITBAccess)
 // and membership service (MembershipService.IMembershipInfoService) that RunScript calls, and for
 // the site its designer would make: a site with users, a script group with a script whose compiled
-// run-time assembly (stubs/RTScript) is stored with it, and the setting that script reads.
+// run-time assembly (stubs/RTScript) is stored with it, the setting that script reads and the user
+// table it writes its line count to.
 // Sites and runs live in Store; packets are built and read with the project's TBGlobals.
 using System;
+using System.Data;
 using System.IO;
 using System.Linq;
 using System.ServiceModel;
@@ -32,6 +34,10 @@ namespace StandIn
             SiteInfo site = new SiteInfo();
             site.CreateSite(SiteId, "RunScript site", true);
             site.SetTBTableData(new TableData());
+            UserTables.TABLELAYOUTRow counts = site.TBUserTables.TABLELAYOUT.AddTableLayout(SiteId, RTScript.CRuntimeLineCount.CountTableName, (int)TBG.UserTableTypes.Table, null, 0);
+            counts.AddField("File", null, null, null, TBG.DataTypes.String, 255, 0, true, 1);
+            counts.AddField("Lines", null, null, null, TBG.DataTypes.Integer, 9, 0, false, 2);
+            counts.GenerateCode();
             site.TBUsers.TBUSER.AddUser(site.SiteRow(), UserName, UserName, "Run-time user", false, false);
             site.TBUsers.TBUSER.AddUser(site.SiteRow(), IdPUserId.ToString(), null, "Host user", true, false);
             RTScripts.RUNTIMESCRIPTGROUPRow group = site.TBScripts.RUNTIMESCRIPTGROUP.AddScriptGroup(LinkName, "Line count");
@@ -83,6 +89,21 @@ namespace StandIn
             }
         }
 
+        // Stores the user-table data a client sends and prints the rows of the table of line counts.
+        public static void SaveTables(int siteId, SiteInfo sent)
+        {
+            SiteInfo site = Site(siteId);
+            lock (Store.Lock)
+            {
+                site.SetTBTableData(sent.TBTableData);
+                site.TBTableData.AcceptChanges();
+                DataSet data = new DataSet();
+                site.TBUserTable(RTScript.CRuntimeLineCount.CountTableName).GetData(data);
+                foreach (DataRow row in data.Tables[0].Rows)
+                    Console.WriteLine("Site {0} table {1}: {2}", siteId, data.Tables[0].TableName, string.Join(", ", row.ItemArray));
+            }
+        }
+
         public static SiteInfo Site(int siteId)
         {
             lock (Store.Lock)
@@ -130,9 +151,7 @@ namespace StandIn
                         result = Store.Runs.RemoveAll(r => drop.Any(d => d.SiteID == r.SiteId && d.RunID == r.RunId));
                     break;
                 case TBG.TBSvcMethodIds.TBSvcSaveTableInfo:
-                    SiteInfo sent = (SiteInfo)((TBDataSite)args[3]).TBSite(false);
-                    SiteInfo target = RunScriptSite.Site(((TBInfo)args[2]).SiteID);
-                    lock (Store.Lock) target.SetTBTableData(sent.TBTableData);
+                    RunScriptSite.SaveTables(((TBInfo)args[2]).SiteID, (SiteInfo)((TBDataSite)args[3]).TBSite(false));
                     result = 1;
                     break;
                 default:
@@ -170,9 +189,7 @@ namespace StandIn
 
         public void SaveTableInfo(int SiteID, TBDataSite2 Data)
         {
-            SiteInfo sent = (SiteInfo)Data.TBSite(false);
-            SiteInfo site = RunScriptSite.Site(SiteID);
-            lock (Store.Lock) site.SetTBTableData(sent.TBTableData);
+            RunScriptSite.SaveTables(SiteID, (SiteInfo)Data.TBSite(false));
         }
 
         // Starts a run of the script on the stored site and stores it for the site's host user.

@@ -42,7 +42,7 @@ Public Class ServerTests
         End Using
     End Function
 
-    ' The stand-in's only run of the site: finished, with the script's count in its log.
+    ' The stand-in's only run of the site: finished, with the script's count in its log and in the site's stored table.
     Private Shared Sub AssertRunDone()
         Dim stored As Store.Run = Assert.Single(Store.Runs.Where(Function(r) r.SiteId = RunScriptSite.SiteId))
         Dim row As RTInfo.RUNINFORow = stored.Info.RUNINFO.FindByID(stored.RunId)
@@ -50,6 +50,9 @@ Public Class ServerTests
         Dim log As String = Text.Encoding.UTF8.GetString(row.Log().DATAVALUE)
         Assert.Contains("3 lines", log)
         Assert.Contains("Script finished successfully", log)
+        Dim counts As New DataSet()
+        Store.Sites(RunScriptSite.SiteId).TBUserTable(RTScript.CRuntimeLineCount.CountTableName).GetData(counts)
+        Assert.Equal(3, CInt(Assert.Single(counts.Tables(0).Rows.Cast(Of DataRow)())("Lines")))
     End Sub
 
     <Fact>
