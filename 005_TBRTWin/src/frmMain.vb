@@ -100,6 +100,9 @@ Public Class frmMain
                 If Not TmpSize.IsEmpty Then Me.Size = My.Settings.frmMainSize
                 Me.WindowState = CType(My.Settings.frmMainState, FormWindowState)
                 Me.Visible = True
+                ' Under Mono, Load is raised while the window is being mapped: Visible is already True, so the line
+                ' above maps nothing. Hide and show the window to map it, and paint it.
+                If Type.GetType("Mono.Runtime") IsNot Nothing Then Me.Visible = False : Me.Visible = True : Me.Update()
             End If
 
             ' Add a Log entry for the Runtime version
@@ -520,9 +523,12 @@ Public Class frmMain
         ' Show the Step Description in the status bar
         StatusMsg.Text = Description
 
-        ' Advance the progress bar
-        SubProgBar.Value = Math.Min(Math.Max(Percent, SubProgBar.Minimum), SubProgBar.Maximum)
-        ProgBar.Value = m_MainProgress + CInt(SubProgBar.Value / m_MainSteps)
+        ' Advance the progress bar: only a changed value is set (under Mono a bar repaints at each set, and
+        ' each repaint makes the next DoEvents wait)
+        Dim SubValue As Integer = Math.Min(Math.Max(Percent, SubProgBar.Minimum), SubProgBar.Maximum)
+        If SubProgBar.Value <> SubValue Then SubProgBar.Value = SubValue
+        Dim MainValue As Integer = m_MainProgress + CInt(SubProgBar.Value / m_MainSteps)
+        If ProgBar.Value <> MainValue Then ProgBar.Value = MainValue
         My.Application.DoEvents()
 
     End Sub

@@ -8,15 +8,16 @@ Public Class ServerTests
     Private Const TBService As String = "http://127.0.0.1:8741/TBService"
     Private Const Access As String = "http://127.0.0.1:8742/TBAccess"
 
-    ' Starts the stand-in with a three-line input file, runs RunScript with each argument line ({0}:
-    ' the site's script ID) as a user would (README) and returns the exit codes; event log in logDir.
-    Private Shared Function Run(ByVal logDir As String, ParamArray argLines() As String) As Integer()
+    ' Starts the stand-in with an input file of the given number of lines, runs RunScript with each argument
+    ' line ({0}: the site's script ID) as a user would (README), calls whileRunning with each started RunScript
+    ' and returns the exit codes; event log in logDir.
+    Private Shared Function Run(ByVal logDir As String, ByVal lines As Integer, ByVal whileRunning As Action(Of Diagnostics.Process), ParamArray argLines() As String) As Integer()
         Directory.CreateDirectory(logDir)
         Dim input As String = Path.Combine(logDir, "input.txt")
-        File.WriteAllLines(input, {"a", "b", "c"})
+        File.WriteAllLines(input, Enumerable.Range(1, lines).Select(Function(i) CStr(i)))
         Dim hosts As IDisposable() = RunScriptSite.Start(input, TBService, Access)
         Try
-            Return argLines.Select(Function(args) RunScript(logDir, String.Format(args, RunScriptSite.ScriptId))).ToArray()
+            Return argLines.Select(Function(args) RunScript(logDir, String.Format(args, RunScriptSite.ScriptId), whileRunning)).ToArray()
         Finally
             For Each host As IDisposable In hosts.Where(Function(h) h IsNot Nothing)
                 host.Dispose()
@@ -24,7 +25,7 @@ Public Class ServerTests
         End Try
     End Function
 
-    Private Shared Function RunScript(ByVal logDir As String, ByVal args As String) As Integer
+    Private Shared Function RunScript(ByVal logDir As String, ByVal args As String, ByVal whileRunning As Action(Of Diagnostics.Process)) As Integer
         Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "RunScript.exe")
         Dim psi As New Diagnostics.ProcessStartInfo("mono", """" & exe & """ " & args)
         psi.UseShellExecute = False
@@ -36,6 +37,7 @@ Public Class ServerTests
         Using p As Diagnostics.Process = Diagnostics.Process.Start(psi)
             Dim output = p.StandardOutput.ReadToEndAsync()
             Dim errors = p.StandardError.ReadToEndAsync()
+            If whileRunning IsNot Nothing Then whileRunning(p)
             If Not p.WaitForExit(60000) Then p.Kill()
             Assert.True(p.HasExited AndAlso p.WaitForExit(5000), output.Result & errors.Result)
             Return p.ExitCode
@@ -59,7 +61,7 @@ Public Class ServerTests
     Public Sub ServiceModeRunsTheScriptByLinkAndFailsOnUnknownScript()
         Dim logDir As String = Path.Combine(Path.GetTempPath(), "ServerTests" & Guid.NewGuid().ToString("N"))
         Try
-            Dim codes As Integer() = Run(logDir,
+            Dim codes As Integer() = Run(logDir, 3, Nothing,
                 "/SITEID:2 /LINK:LineCount /USER:runner /SVC:" & TBService,
                 "/M:S /SITEID:2 /SCRIPTID:1 /USER:runner /SVC:" & TBService)
             Assert.Equal(0, codes(0))
@@ -76,8 +78,34 @@ Public Class ServerTests
     Public Sub HostModeRunsTheScriptThroughAccessAndMembershipServices()
         Dim logDir As String = Path.Combine(Path.GetTempPath(), "ServerTests" & Guid.NewGuid().ToString("N"))
         Try
-            Assert.Equal(0, Run(logDir, "/M:S /SITEID:2 /SCRIPTID:{0} /USER:runner /USEHOST /HOST:" & Access)(0))
+            Assert.Equal(0, Run(logDir, 3, Nothing, "/M:S /SITEID:2 /SCRIPTID:{0} /USER:runner /USEHOST /HOST:" & Access)(0))
             AssertRunDone()
+        Finally
+            If Directory.Exists(logDir) Then Directory.Delete(logDir, True)
+        End Try
+    End Sub
+
+    ' Window mode: while the script counts the lines of a long file (its run stored as Running), the window is on screen.
+    <Fact>
+    Public Sub WindowModeShowsTheWindowWhileTheScriptRuns()
+        Dim logDir As String = Path.Combine(Path.GetTempPath(), "ServerTests" & Guid.NewGuid().ToString("N"))
+        Dim shown As Boolean = False
+        Dim watch As Action(Of Diagnostics.Process) =
+            Sub(p)
+                For i As Integer = 1 To 600
+                    If shown OrElse p.WaitForExit(100) Then Exit For
+                    SyncLock Store.Lock
+                        If Not Store.Runs.Any(Function(r) r.Info.RUNINFO.FindByID(r.RunId).RunStatus = TBGlobals.RuntimeStatus.Running) Then Continue For
+                    End SyncLock
+                    Dim psi As New Diagnostics.ProcessStartInfo("xwininfo", "-name RunScript") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
+                    Using x As Diagnostics.Process = Diagnostics.Process.Start(psi)
+                        shown = x.StandardOutput.ReadToEnd().Contains("IsViewable")
+                    End Using
+                Next
+            End Sub
+        Try
+            Assert.Equal(0, Run(logDir, 1000000, watch, "/NOSPLASH /SITEID:2 /LINK:LineCount /USER:runner /SVC:" & TBService)(0))
+            Assert.True(shown)
         Finally
             If Directory.Exists(logDir) Then Directory.Delete(logDir, True)
         End Try
