@@ -144,7 +144,7 @@ Public Class CScriptWriteOpProperties
         End Set
     End Property
     Public Function DeviceTypeProperties() As CDevTypeProperties
-        ' All has no device-specific properties, so Nothing is returned for it.
+        ' Unknown has no device-specific properties, so Nothing is returned for it.
         Select Case Me.DeviceType
             Case TBGlobals.DevTypes.Unknown
                 Return Nothing

@@ -215,7 +215,7 @@ Partial Public Class Layout
             ElseIf e.Row.HasVersion(DataRowVersion.Current) AndAlso e.Row.HasVersion(DataRowVersion.Proposed) Then
                 If e.Row("RECSETID", DataRowVersion.Current) <> e.Row("RECSETID", DataRowVersion.Proposed) Then
                     ' The old record set is captured while the row still holds its current
-                    ' SUBSETNAME, so layouts of both the old and the new set can be notified after
+                    ' RECSETID, so layouts of both the old and the new set can be notified after
                     ' the change.
                     m_htRecSetChanged(e.Row) = e.Row.RecordSet
                 ElseIf e.Row.IsNull(RECORDLIST.SUBSETIDColumn, DataRowVersion.Current) AndAlso Not e.Row.IsNull(RECORDLIST.SUBSETIDColumn, DataRowVersion.Proposed) Then

@@ -667,7 +667,7 @@ Partial Public Class Layout
          System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Property VALUESETRow() As VALUESETRow
             Get
-                ' Uses the VALUESET_VALUE relation. Setting it through SetParentRow also fills
+                ' Uses the FK_VALUE_IDIVALUESET relation. Setting it through SetParentRow also fills
                 ' VALUESETID from the parent key.
                 Return CType(Me.GetParentRow(Me.Table.ParentRelations("FK_VALUE_IDIVALUESET")),VALUESETRow)
             End Get

@@ -257,8 +257,8 @@ Partial Public Class RTScripts
             Select Case Operation
                 Case TBGlobals.RTScriptItemOps.Map
                     ' Source counts as present only if the object-info row exists, its OBJDATA is
-                    ' not null, and it is non-empty. The key depends on the operation: map code
-                    ' for Map, function code for Read and Write, C++ code for inline Exec.
+                    ' not null, and it is non-empty. The key depends on the operation: mapping
+                    ' source for Map, device I/O source for Read and Write, code block for code Exec.
                     Return di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.MappingSource, ID) IsNot Nothing AndAlso Not di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.MappingSource, ID).IsOBJDATANull AndAlso di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.MappingSource, ID).OBJDATA.Length > 0
                 Case TBGlobals.RTScriptItemOps.Read, TBGlobals.RTScriptItemOps.Write
                     Return di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.DevTypeIOSource, ID) IsNot Nothing AndAlso Not di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.DevTypeIOSource, ID).IsOBJDATANull AndAlso di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.DevTypeIOSource, ID).OBJDATA.Length > 0
@@ -293,8 +293,7 @@ Partial Public Class RTScripts
                 Return If(dro Is Nothing, Nothing, dro.Source)
             End Get
             Set(ByVal Value As String)
-                ' GenerateCode stores the generated source where the getter reads it.
-                ' Inline Exec code is kept where the getter reads it, too.
+                ' The source (generated, or a code Exec's own) is stored where the getter reads it.
                 If Not RequiresSource() AndAlso Operation <> TBGlobals.RTScriptItemOps.Exec Then Return
                 Dim di As RTScripts = Me.Table.DataSet
                 Dim ot As TBGlobals.ObjectTypes = If(Operation = TBGlobals.RTScriptItemOps.Map, TBGlobals.ObjectTypes.MappingSource, If(Operation = TBGlobals.RTScriptItemOps.Exec, TBGlobals.ObjectTypes.ExecCodeBlock, TBGlobals.ObjectTypes.DevTypeIOSource))
@@ -338,7 +337,7 @@ Partial Public Class RTScripts
                 Dim di As RTScripts = Me.Table.DataSet
                 Dim dro As RTOBJECTINFORow = di.RTOBJECTINFO.FindByOBJTYPEOBJID(TBGlobals.ObjectTypes.DevTypeIOASM, ID)
 
-                ' A non-empty array creates the (TBASMCODE, ID) row if it is missing. Nothing or
+                ' A non-empty array creates the (DevTypeIOASM, ID) row if it is missing. Nothing or
                 ' an empty array nulls OBJDATA but keeps the row, so HasASM then reports False.
                 If asmData IsNot Nothing AndAlso asmData.Length > 0 Then
                     If dro Is Nothing Then

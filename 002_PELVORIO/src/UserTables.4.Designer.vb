@@ -178,7 +178,7 @@ Partial Public Class UserTables
         End Function
 
         Public Sub GenerateCode()
-            If Me.Type = TBGlobals.UserTableTypes.Translation OrElse Me.Type = TBGlobals.UserTableTypes.Replace Then
+            If Me.Type = Global.PELVORIO.TBGlobals.UserTableTypes.Translation OrElse Me.Type = Global.PELVORIO.TBGlobals.UserTableTypes.Replace Then
                 If Me.Fields(False).Count = 0 Then
                     Me.Delete()
                     Exit Sub
@@ -254,18 +254,18 @@ Partial Public Class UserTables
 
         Public Property Type() As UserTableTypes
             Get
-                Return CType(Me.TABLETYPE, TBGlobals.UserTableTypes)
+                Return CType(Me.TABLETYPE, Global.PELVORIO.TBGlobals.UserTableTypes)
             End Get
-            Set(ByVal value As TBGlobals.UserTableTypes)
+            Set(ByVal value As Global.PELVORIO.TBGlobals.UserTableTypes)
                 Dim dsData As UserTables = Me.Table.DataSet
 
-                If value = TBGlobals.UserTableTypes.Globals AndAlso dsData.Globals() IsNot Nothing AndAlso dsData.Globals() IsNot Me Then
+                If value = Global.PELVORIO.TBGlobals.UserTableTypes.Globals AndAlso dsData.Globals() IsNot Nothing AndAlso dsData.Globals() IsNot Me Then
                     Throw New ApplicationException(ResourceText.DuplicateGlobalsMessage())
                 End If
-                If value = TBGlobals.UserTableTypes.RunToRuns AndAlso dsData.RunToRuns() IsNot Nothing AndAlso dsData.RunToRuns() IsNot Me Then
+                If value = Global.PELVORIO.TBGlobals.UserTableTypes.RunToRuns AndAlso dsData.RunToRuns() IsNot Nothing AndAlso dsData.RunToRuns() IsNot Me Then
                     Throw New ApplicationException(ResourceText.DuplicateRunToRunsMessage())
                 End If
-                If value = TBGlobals.UserTableTypes.MasterData AndAlso dsData.MasterData() IsNot Nothing AndAlso dsData.MasterData() IsNot Me Then
+                If value = Global.PELVORIO.TBGlobals.UserTableTypes.MasterData AndAlso dsData.MasterData() IsNot Nothing AndAlso dsData.MasterData() IsNot Me Then
                     Throw New ApplicationException(ResourceText.DuplicateMasterDataMessage())
                 End If
                 Me.TABLETYPE = CInt(value)
@@ -710,7 +710,7 @@ Partial Public Class UserTables
 			Return Field
 		End Function
 
-		Public Function AddField(ByVal Name As String, ByVal [Alias] As String, ByVal [Default] As Object, ByVal Format As String, ByVal DataType As TBGlobals.DataTypes,
+		Public Function AddField(ByVal Name As String, ByVal [Alias] As String, ByVal [Default] As Object, ByVal Format As String, ByVal DataType As Global.PELVORIO.TBGlobals.DataTypes,
 		  ByVal Length As Integer, ByVal Decimals As Integer, ByVal Required As Boolean, ByVal Sequence As Integer) As TABLEFIELDRow
 			Dim newData As TABLEFIELDRow = CType(Me.Table.DataSet, UserTables).TABLEFIELD.NewTABLEFIELDRow
 

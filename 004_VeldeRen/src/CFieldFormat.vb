@@ -363,11 +363,11 @@ Public Class CFieldFormat
                         Case Else
                             Dim LastValue As Integer
                             ' How much data a token takes depends on its left neighbour. At
-                            ' the start of the mask it takes everything left. After a literal
-                            ' character it takes the text after the last such character in the
-                            ' data. After another token it takes exactly the last two
-                            ' characters, left-padded with "0". Non-numeric text makes CInt
-                            ' throw.
+                            ' the start of the mask, or after a lone leading {ZFILL}, it takes
+                            ' everything left. After a literal character it takes the text after
+                            ' the last such character in the data. After another token it takes
+                            ' exactly the last two characters, left-padded with "0". Non-numeric
+                            ' text makes CInt throw.
                             If i = 0 OrElse fmt.Substring(0, i).ToUpper = "{ZFILL}" Then
                                 LastValue = CInt(Data)
                                 Data = ""
@@ -1338,7 +1338,7 @@ Public Class CFieldFormat
         ' Do it
         If Not String.IsNullOrEmpty(tChar) AndAlso
        Not String.IsNullOrEmpty(fChar) Then
-            ' Comparison ignores case, and the data is compared as given, without trimming.
+            ' Comparison ignores case, and the data is compared without its trailing spaces.
             ' With both texts set, anything else throws.
             If Data.ToUpper = tChar.ToUpper Then
                 Return CStr(True)
@@ -1348,13 +1348,13 @@ Public Class CFieldFormat
                 Throw New Exception("Invalid data converting to Boolean (" & Data & ")")
             End If
         ElseIf Not String.IsNullOrEmpty(tChar) Then
-            If Data.ToUpper <> tChar.ToUpper Then
+            If Data.ToUpper = fChar.ToUpper Then
                 Return CStr(False)
             Else
                 Return CStr(True)
             End If
         Else
-            If Data.ToUpper <> fChar.ToUpper Then
+            If Data.ToUpper = tChar.ToUpper Then
                 Return CStr(True)
             Else
                 Return CStr(False)

@@ -180,6 +180,4 @@ Partial Public Class CTBCompilerVB
         Return String.Concat("""", Text.Replace("""", """"""), """")
     End Function
 
-    ' [COMPILER-IO] and [COMPILER-MAP] fill these in.
-
 End Class

@@ -13,9 +13,10 @@ namespace StandIn
 
         static void Main(string[] args)
         {
-            Open(typeof(RuntimeService), typeof(TBXFer.TBRTService.ITBRTService), "TBRTService");
-            RunScriptSite.Start(args.Length > 0 ? args[0] : typeof(Program).Assembly.Location + ".config");
+            // The run-time service opens once the transfer runs are built, as the first host on port 8731.
             XferRuns.Start(args.Length > 1 ? args[1] : Environment.CurrentDirectory);
+            Open(typeof(RuntimeService), typeof(TBXFer.TBRTService.ITBRTService), BaseAddress + "TBRTService");
+            RunScriptSite.Start(args.Length > 0 ? args[0] : typeof(Program).Assembly.Location + ".config");
             Console.WriteLine("Stand-in listening on " + BaseAddress);
             Thread.Sleep(Timeout.Infinite);
         }
@@ -31,12 +32,18 @@ namespace StandIn
             };
         }
 
-        public static ServiceHost Open(Type service, Type contract, string path)
+        // A host of the service on the address; null where another stand-in (a test's, or a started one) holds the port.
+        public static ServiceHost Open(Type service, Type contract, string address)
         {
-            ServiceHost host = new ServiceHost(service, new Uri(BaseAddress + path));
+            ServiceHost host = new ServiceHost(service, new Uri(address));
             host.AddServiceEndpoint(contract, Binding(), "");
-            host.Open();
-            Console.WriteLine(path + " on " + BaseAddress + path);
+            try { host.Open(); }
+            catch (Exception ex) when (ex.GetBaseException() is System.Net.Sockets.SocketException)
+            {
+                Console.WriteLine(contract.FullName + ": " + address + " is in use");
+                return null;
+            }
+            Console.WriteLine(contract.FullName + " on " + address);
             return host;
         }
     }

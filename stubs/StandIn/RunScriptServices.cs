@@ -24,6 +24,8 @@ namespace StandIn
         // The user the membership service reports for the site in host mode (its IdP user ID).
         public static readonly Guid IdPUserId = new Guid("6f1c2a9e-4d3b-4c8a-9e21-5b7d0f3a8c14");
         public static decimal ScriptId;
+        // The address Start opened the TB service on, as the membership service reports it.
+        internal static string TBServiceAddress;
 
         // Builds the site with the given input file, then opens one host per contract.
         public static IDisposable[] Start(string inputFile,
@@ -48,6 +50,7 @@ namespace StandIn
             setting.Setting = inputFile;
             site.AcceptChanges();
             ScriptId = script.ID;
+            TBServiceAddress = tbService;
             Console.WriteLine("Site {0}, user {1}, script /LINK:{2} or /SCRIPTID:{3}, counts the lines of {4}", SiteId, UserName, LinkName, ScriptId, inputFile);
             lock (Store.Lock)
             {
@@ -55,27 +58,12 @@ namespace StandIn
                 Store.Runs.RemoveAll(r => r.SiteId == SiteId);
             }
             return new IDisposable[] {
-                Open(typeof(TBService), typeof(TBWCF.ITBService), tbService),
-                Open(typeof(AccessService), typeof(TBAccessWCF.ITBAccess), access),
-                Open(typeof(MembershipInfoService), typeof(MembershipService.IMembershipInfoService), membership) };
+                Program.Open(typeof(TBService), typeof(TBWCF.ITBService), tbService),
+                Program.Open(typeof(AccessService), typeof(TBAccessWCF.ITBAccess), access),
+                Program.Open(typeof(MembershipInfoService), typeof(MembershipService.IMembershipInfoService), membership) };
         }
 
-        static ServiceHost Open(Type service, Type contract, string address)
-        {
-            ServiceHost host = new ServiceHost(service, new Uri(address));
-            host.AddServiceEndpoint(contract, Program.Binding(), "");
-            // Another stand-in (a test's, or the transfer program's) may hold the port already.
-            try { host.Open(); }
-            catch (Exception ex) when (ex.GetBaseException() is System.Net.Sockets.SocketException)
-            {
-                Console.WriteLine(contract.FullName + ": " + address + " is in use");
-                return null;
-            }
-            Console.WriteLine(contract.FullName + " on " + address);
-            return host;
-        }
-
-        // Stores the run info a client sends; a new run moves the site's run sequence on.
+        // Stores the run info a client sends: over the stored run's, or as a new run.
         public static void SaveRun(int siteId, decimal runId, Guid userId, RTInfo info)
         {
             RTInfo.RUNINFORow row = info.RUNINFO.FindByID(runId);
@@ -83,9 +71,8 @@ namespace StandIn
             lock (Store.Lock)
             {
                 Store.Run run = Store.FindRun(siteId, runId);
-                if (run != null) { run.Info = info; return; }
-                Store.AddRun(siteId, runId, userId, info);
-                Store.Sites[siteId].SiteRow().RUNSEQ += 1;
+                if (run != null) run.Info = info;
+                else Store.AddRun(siteId, runId, userId, info);
             }
         }
 
@@ -199,16 +186,12 @@ namespace StandIn
             lock (Store.Lock)
             {
                 if (site.TBScripts.RUNTIMESCRIPT.FindByID(ScriptID) == null) throw new ArgumentException("Script " + ScriptID + " not found");
-                RTInfo info = new RTInfo();
-                site.SetTBRunInfo(info);
-                RTInfo.RUNINFORow run = info.NewRun(ScriptID);
-                site.SetTBRunInfo(null);
-                RunScriptSite.SaveRun(SiteID, run.ID, RunScriptSite.IdPUserId, info);
+                RTInfo.RUNINFORow run = Store.NewRun(SiteID, ScriptID, RunScriptSite.IdPUserId);
                 TBAccessWCF.ProcessInformation process = new TBAccessWCF.ProcessInformation
                 {
                     RunID = run.ID, StartTime = run.STARTTIME, Status = run.STATUS, ErrorLevel = run.ERRORLEVEL, SizingID = (int)SizingMethod
                 };
-                return Tuple.Create(process, new TBRunData(info));
+                return Tuple.Create(process, new TBRunData((RTInfo)run.Table.DataSet));
             }
         }
 
@@ -230,7 +213,7 @@ namespace StandIn
         public Tuple<Guid, string, string, TBG.SizingMethods> GetSiteInfo(int SiteID)
         {
             RunScriptSite.Site(SiteID);
-            return Tuple.Create(RunScriptSite.IdPUserId, "http://127.0.0.1:8731/TBService", string.Empty, TBG.SizingMethods.smNone);
+            return Tuple.Create(RunScriptSite.IdPUserId, RunScriptSite.TBServiceAddress, string.Empty, TBG.SizingMethods.smNone);
         }
     }
 }

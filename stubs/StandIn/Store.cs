@@ -34,11 +34,31 @@ namespace StandIn
             lock (Lock) return Runs.Select(r => r.UserId).Distinct().ToArray();
         }
 
+        // Stores a new run for the user and moves its site's run sequence on.
         public static Run AddRun(int siteId, decimal runId, Guid userId, RTInfo info)
         {
             Run run = new Run { SiteId = siteId, RunId = runId, UserId = userId, Info = info, LastSeen = DateTime.Now };
-            lock (Lock) Runs.Add(run);
+            lock (Lock)
+            {
+                Runs.Add(run);
+                Sites[siteId].SiteRow().RUNSEQ += 1;
+            }
             return run;
+        }
+
+        // Builds a run of the script on the site, lets fill add its data while the site holds the run info, and stores it.
+        public static RTInfo.RUNINFORow NewRun(int siteId, decimal scriptId, Guid userId, Action<RTInfo.RUNINFORow> fill = null)
+        {
+            lock (Lock)
+            {
+                RTInfo info = new RTInfo();
+                Sites[siteId].SetTBRunInfo(info);
+                RTInfo.RUNINFORow run = info.NewRun(scriptId);
+                fill?.Invoke(run);
+                Sites[siteId].SetTBRunInfo(null);
+                AddRun(siteId, run.ID, userId, info);
+                return run;
+            }
         }
     }
 }

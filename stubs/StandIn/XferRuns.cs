@@ -40,16 +40,7 @@ namespace StandIn
             SiteInfo s = new SiteInfo();
             s.CreateSite(SiteId, "Transfer site", true);
             s.DisableEventRaising();
-            Layout.DATALAYOUTRow layout = s.TBLayout.DATALAYOUT.AddDataLayout(SiteId, "Orders");
-            Layout.RECORDRow head = layout.RecordSet.AddRecord("Head", null, TBGlobals.RecTypes.Header);
-            head.AddField("Type", null, "H", "", TBGlobals.FieldTypes.Standard, TBGlobals.DataTypes.String, 1, 0, true, true, TBGlobals.BreakTypes.Accumulate);
-            head.AddField("Batch", null, null, "", TBGlobals.FieldTypes.Standard, TBGlobals.DataTypes.String, 6, 0, false, true, TBGlobals.BreakTypes.Accumulate);
-            Layout.RECORDRow line = layout.RecordSet.AddRecord("Line", null, TBGlobals.RecTypes.Detail);
-            line.AddField("Type", null, "L", "", TBGlobals.FieldTypes.Standard, TBGlobals.DataTypes.String, 1, 0, true, true, TBGlobals.BreakTypes.Accumulate);
-            line.AddField("Qty", null, null, "", TBGlobals.FieldTypes.Standard, TBGlobals.DataTypes.Integer, 4, 0, false, true, TBGlobals.BreakTypes.Accumulate);
-            line.AddField("Name", null, null, "", TBGlobals.FieldTypes.Standard, TBGlobals.DataTypes.String, 5, 0, false, true, TBGlobals.BreakTypes.Accumulate);
-            line.AddField("Price", null, null, "", TBGlobals.FieldTypes.Standard, TBGlobals.DataTypes.Decimal, 7, 2, false, true, TBGlobals.BreakTypes.Accumulate);
-            layout.GenerateCode();
+            Layout.DATALAYOUTRow layout = Orders(s);
             table = s.TBUserTables.TABLELAYOUT.AddTableLayout(SiteId, "Units", (int)TBGlobals.UserTableTypes.Table, null, 0);
             table.AddField("Code", null, null, null, TBGlobals.DataTypes.String, 4, 0, true, 1);
             table.AddField("Name", null, null, null, TBGlobals.DataTypes.String, 20, 0, false, 2);
@@ -68,6 +59,22 @@ namespace StandIn
             s.AcceptChanges();
             lock (Store.Lock) Store.Sites[SiteId] = s;
             site = s;
+        }
+
+        // The layout Orders on the site: a header (type H, batch) and detail lines (type L, quantity, name, unit price).
+        public static Layout.DATALAYOUTRow Orders(SiteInfo s)
+        {
+            Layout.DATALAYOUTRow layout = s.TBLayout.DATALAYOUT.AddDataLayout(s.SiteRow().SITEID, "Orders");
+            Layout.RECORDRow head = layout.RecordSet.AddRecord("Head", null, TBGlobals.RecTypes.Header);
+            head.AddField("Type", null, "H", "", TBGlobals.FieldTypes.Standard, TBGlobals.DataTypes.String, 1, 0, true, true, TBGlobals.BreakTypes.Accumulate);
+            head.AddField("Batch", null, null, "", TBGlobals.FieldTypes.Standard, TBGlobals.DataTypes.String, 6, 0, false, true, TBGlobals.BreakTypes.Accumulate);
+            Layout.RECORDRow line = layout.RecordSet.AddRecord("Line", null, TBGlobals.RecTypes.Detail);
+            line.AddField("Type", null, "L", "", TBGlobals.FieldTypes.Standard, TBGlobals.DataTypes.String, 1, 0, true, true, TBGlobals.BreakTypes.Accumulate);
+            line.AddField("Qty", null, null, "", TBGlobals.FieldTypes.Standard, TBGlobals.DataTypes.Integer, 4, 0, false, true, TBGlobals.BreakTypes.Accumulate);
+            line.AddField("Name", null, null, "", TBGlobals.FieldTypes.Standard, TBGlobals.DataTypes.String, 5, 0, false, true, TBGlobals.BreakTypes.Accumulate);
+            line.AddField("Unit Price", null, null, "", TBGlobals.FieldTypes.Standard, TBGlobals.DataTypes.Decimal, 7, 2, false, true, TBGlobals.BreakTypes.Accumulate);
+            layout.GenerateCode();
+            return layout;
         }
 
         public static byte[] Compile(params string[] sources)
@@ -94,18 +101,16 @@ namespace StandIn
             Build();
             lock (Store.Lock)
             {
-                RTInfo info = new RTInfo();
-                site.SetTBRunInfo(info);
-                RTInfo.RUNINFORow run = info.NewRun(script.ID);
-                Args(run, OpTypes.Read, readOp, readFile);
-                Args(run, OpTypes.Write, writeOp, writeFile);
-                DataSet units = table.Schema;
-                units.Tables[0].Rows.Add(1m, "KG", "Kilogram");
-                run.DataStore(TableKey).PutDataStore(units, false);
-                site.SetTBRunInfo(null);
-                info.AcceptChanges();
-                site.SiteRow().RUNSEQ += 1;
-                Store.AddRun(SiteId, run.ID, UserId, info).OpKeys = new[] { OpTypes.Read.ToString(), OpTypes.Write.ToString() };
+                RTInfo.RUNINFORow run = Store.NewRun(SiteId, script.ID, UserId, r =>
+                {
+                    Args(r, OpTypes.Read, readOp, readFile);
+                    Args(r, OpTypes.Write, writeOp, writeFile);
+                    DataSet units = table.Schema;
+                    units.Tables[0].Rows.Add(1m, "KG", "Kilogram");
+                    r.DataStore(TableKey).PutDataStore(units, false);
+                });
+                run.Table.DataSet.AcceptChanges();
+                Store.FindRun(SiteId, run.ID).OpKeys = new[] { OpTypes.Read.ToString(), OpTypes.Write.ToString() };
                 return run.ID;
             }
         }

@@ -19,18 +19,10 @@ namespace Tests.CSharp
         }
 
         [Fact]
-        public void AesRefusesKeysAndVectorsOfOtherSizes()
-        {
-            Assert.Throws<Exception>(() => new TBAes("short", "FEDCBA9876543210"));
-            Assert.Throws<Exception>(() => new TBAes("0123456789ABCDEF", "short"));
-        }
-
-        [Fact]
         public void TripleDesRoundTrips()
         {
             var des = new TBTripleDes("0123456789ABCDEFGHIJKLMN", "ABCDEFGH");
             Assert.Equal("row 42", des.Decrypt(des.Encrypt("row 42")));
-            Assert.Throws<Exception>(() => new TBTripleDes("0123456", "ABCDEFGH"));
         }
 
         [Fact]

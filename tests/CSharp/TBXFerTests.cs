@@ -22,21 +22,16 @@ namespace Tests.CSharp
         static readonly object UiLock = new object();
         static IDisposable webApp;
 
-        internal static Process StartMono(string exe)
+        // Starts the program and waits until it listens on the port (the stand-in's run-time service, the transfer program's Web API).
+        internal static Process StartMono(string exe, int port)
         {
             var info = new ProcessStartInfo("mono", "\"" + Path.Combine(Bin, exe) + "\"") { UseShellExecute = false, WorkingDirectory = Bin };
             info.EnvironmentVariables["LANG"] = "C.UTF-8";
-            return Process.Start(info);
-        }
-
-        // Starts the stand-in and waits until its run-time service answers.
-        static Process StartStandIn()
-        {
-            Process standIn = StartMono("StandIn.exe");
+            Process process = Process.Start(info);
             for (int i = 0; ; i++)
             {
-                try { using (new System.Net.Sockets.TcpClient("127.0.0.1", 8731)) return standIn; }
-                catch (System.Net.Sockets.SocketException) when (i < 120 && !standIn.HasExited) { Thread.Sleep(250); }
+                try { using (new System.Net.Sockets.TcpClient("127.0.0.1", port)) return process; }
+                catch (System.Net.Sockets.SocketException) when (i < 240 && !process.HasExited) { Thread.Sleep(250); }
             }
         }
 
@@ -96,17 +91,11 @@ namespace Tests.CSharp
         [Fact]
         public void StartsAndServesTheConnectionTestPage()
         {
-            Process standIn = StartStandIn();
-            Process xfer = StartMono("TBXFer.exe");
+            Process standIn = StartMono("StandIn.exe", 8731);
+            Process xfer = StartMono("TBXFer.exe", 9700);
             try
             {
-                string page = null;
-                HttpStatusCode status = 0;
-                for (int i = 0; i < 60 && page == null; i++)
-                {
-                    try { page = Get("http://localhost:9700/api/process", out status); }
-                    catch (AggregateException) { Thread.Sleep(500); }
-                }
+                string page = Get("http://localhost:9700/api/process", out HttpStatusCode status);
                 Assert.Equal(HttpStatusCode.OK, status);
                 Assert.Contains(string.Format(ba.be.aD(), ba.be.e()), page);
 
@@ -128,7 +117,7 @@ namespace Tests.CSharp
         public void TestOperationShowsItsResultAndOtherOperationsAreRefused()
         {
             string url = InProcess();
-            Process standIn = StartStandIn();
+            Process standIn = StartMono("StandIn.exe", 8731);
             try
             {
                 HttpStatusCode status;
@@ -160,7 +149,7 @@ namespace Tests.CSharp
         {
             InProcess();
             var item = (ToolStripMenuItem)Field("testMenuItem");
-            Process standIn = StartStandIn();
+            Process standIn = StartMono("StandIn.exe", 8731);
             try
             {
                 Program.frmMain.Invoke(new Action(item.PerformClick));

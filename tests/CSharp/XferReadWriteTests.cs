@@ -54,16 +54,10 @@ namespace Tests.CSharp
             File.WriteAllLines(Path.Combine(dir, "in.csv"), new[] { "H,B1", "L,12,Apple,1.50", "L,,\"Ban,anas\",0.25" });
             decimal runId = XferRuns.NewRun(Path.Combine(dir, "in.csv"), Path.Combine(dir, "out.csv"));
             decimal missingId = XferRuns.NewRun(Path.Combine(dir, "none.csv"), Path.Combine(dir, "none-out.csv"));
-            ServiceHost host = StandIn.Program.Open(typeof(RuntimeService), typeof(TBXFer.TBRTService.ITBRTService), "TBRTService");
-            Process xfer = TBXFerTests.StartMono("TBXFer.exe");
+            ServiceHost host = StandIn.Program.Open(typeof(RuntimeService), typeof(TBXFer.TBRTService.ITBRTService), StandIn.Program.BaseAddress + "TBRTService");
+            Process xfer = TBXFerTests.StartMono("TBXFer.exe", 9700);
             try
             {
-                for (int i = 0; ; i++)
-                {
-                    try { Http.GetAsync("http://localhost:9700/api/process").Result.Dispose(); break; }
-                    catch (AggregateException) when (i < 120) { Thread.Sleep(500); }
-                }
-
                 // The Read's device arguments name the site's user table: its class and data are loaded first.
                 RTInfo.RUNINFORow run = Request(OpTypes.Read, runId);
                 Assert.Equal(0, run.ERRORLEVEL);

@@ -2,7 +2,6 @@ Imports System.IO
 Imports System.Reflection
 Imports System.ServiceModel
 Imports System.ServiceModel.Channels
-Imports FT = PELVORIO.TBGlobals.FieldTypes
 Imports DT = PELVORIO.TBGlobals.DataTypes
 Imports RT = PELVORIO.TBGlobals.RecTypes
 Imports OP = PELVORIO.TBGlobals.RTScriptItemOps
@@ -49,16 +48,9 @@ Public Class CompilerIOTests
         Dim Site As New SiteInfo()
         Site.CreateSite(8, "North", True)
         Site.DisableEventRaising()
-        Dim DL = Site.TBLayout.DATALAYOUT.AddDataLayout(8, "Orders")
-        Dim Head = DL.RecordSet.AddRecord("Head", Nothing, RT.Header)
-        Head.AddField("Type", Nothing, "H", "", FT.Standard, DT.String, 1, 0, True, True, TBGlobals.BreakTypes.Accumulate)
-        Head.AddField("Batch", Nothing, Nothing, "", FT.Standard, DT.String, 6, 0, False, True, TBGlobals.BreakTypes.Accumulate)
-        Dim Line = DL.RecordSet.AddRecord("Line", Nothing, RT.Detail)
-        Line.AddField("Type", Nothing, "L", "", FT.Standard, DT.String, 1, 0, True, True, TBGlobals.BreakTypes.Accumulate)
-        Dim Qty = Line.AddField("Qty", Nothing, Nothing, "", FT.Standard, DT.Integer, 4, 0, False, True, TBGlobals.BreakTypes.Accumulate)
-        Line.AddField("Name", Nothing, Nothing, "", FT.Standard, DT.String, 5, 0, False, True, TBGlobals.BreakTypes.Accumulate)
-        Line.AddField("Unit Price", Nothing, Nothing, "", FT.Standard, DT.Decimal, 7, 2, False, True, TBGlobals.BreakTypes.Accumulate)
-        DL.GenerateCode()
+        Dim DL = StandIn.XferRuns.Orders(Site)
+        Dim Line = DL.RecordSet.RecordsByType(RT.Detail)(0)
+        Dim Qty = Line.Fields().First(Function(f) f.NAME = "Qty")
 
         Dim Item = Site.TBScripts.RUNTIMESCRIPTGROUP.AddScriptGroup("G").AddScript("S").AddScriptItem(TBGlobals.RTScriptItemTypes.Data)
         Item.Layout = DL

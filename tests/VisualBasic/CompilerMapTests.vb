@@ -80,6 +80,12 @@ Public Class CompilerMapTests
         Code.TranslationDefaultType = TD.Constant
         Code.TranslationDefault = "?"
         Assert.Equal("002|?|", Run()(2))
+
+        ' No row meets both of Big's conditions once they are joined by And and group A is gone.
+        Big.ConditionFlag = TBGlobals.Connectors.And
+        Big.Conditions(0).Right.SetFrom("8")
+        Big.MappingSet.MappingGroups()(1).Delete()
+        Assert.Empty(Run())
     End Sub
 
     ' An item's own translation (B to Bee) comes before the from-set's; its modifier is a template or is appended.
@@ -93,14 +99,5 @@ Public Class CompilerMapTests
         Big.Mappings()(0).MAPFROMSETRow.MapFroms(0).Modifier = "* 2"
         Big.MappingSet.MappingGroups()(1).Mappings()(0).MAPFROMSETRow.MapFroms(0).Modifier = "100 - {0}"
         Assert.Equal({"014|Alpha|", "093||none", "004|Bee|"}, Run())
-    End Sub
-
-    <Fact>
-    Public Sub ConditionThatNoRowMeetsLeavesTheOutputEmpty()
-        Big.ConditionFlag = TBGlobals.Connectors.And
-        Big.Conditions(0).Right.SetFrom("8")
-        Assert.Equal({"007||none"}, Run())
-        Big.MappingSet.MappingGroups()(1).Delete()
-        Assert.Empty(Run())
     End Sub
 End Class

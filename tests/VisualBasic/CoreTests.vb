@@ -3,7 +3,7 @@ Imports System.Text
 
 ' TBGlobals services, op settings, site diffs, exceptions and password hashes of PELVORIO.
 Public Class CoreTests
-    Private Shared Function NewSite() As SiteInfo
+    Friend Shared Function NewSite() As SiteInfo
         Dim Site As New SiteInfo()
         Site.CreateSite(7, "North", True)
         Return Site

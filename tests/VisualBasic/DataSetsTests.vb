@@ -2,15 +2,9 @@ Imports System.Text
 
 ' The typed DataSets that hold runs, users, reports, table data and device-type arguments.
 Public Class DataSetsTests
-    Private Shared Function NewSite() As SiteInfo
-        Dim Site As New SiteInfo()
-        Site.CreateSite(7, "North", True)
-        Return Site
-    End Function
-
     <Fact>
     Public Sub NewRunKeepsLogsAndDataStoresThroughTheRunPayload()
-        Dim Site As SiteInfo = NewSite()
+        Dim Site As SiteInfo = CoreTests.NewSite()
         Site.SetTBRunInfo(New RTInfo())
         Dim Run As RTInfo.RUNINFORow = Site.TBRunInfo.NewRun(12D)
         Assert.Equal(TBGlobals.TableIDs.idRUNINFO, New TBGlobals.RUNIDStruct().Parse(Run.ID).TableID())
@@ -45,7 +39,7 @@ Public Class DataSetsTests
 
     <Fact>
     Public Sub UsersKeepEncryptedPasswordsAndRestrictions()
-        Dim Site As SiteInfo = NewSite()
+        Dim Site As SiteInfo = CoreTests.NewSite()
         Assert.Contains(Site.TBUsers.TBUSER, Function(U) U.ID = TBGlobals.SuperUserID(7))
         Assert.Contains(Site.TBUsers.TBUSER, Function(U) U.ID = TBGlobals.RuntimeUserID(7))
 
@@ -67,7 +61,7 @@ Public Class DataSetsTests
 
     <Fact>
     Public Sub TableDataRowKeepsTheTableData()
-        Dim Site As SiteInfo = NewSite()
+        Dim Site As SiteInfo = CoreTests.NewSite()
         Site.SetTBTableData(New TableData())
         Dim Row As TableData.TBLDATARow = Site.TBTableData.TBLDATA.AddTBLDATARow(7, 100D, Nothing)
         Assert.Same(Row, Site.TBTableData.TBLDATA.FindByTBLID(100D))
@@ -87,7 +81,7 @@ Public Class DataSetsTests
 
     <Fact>
     Public Sub ReportsAreCopiedOntoAnotherLayout()
-        Dim Site As SiteInfo = NewSite()
+        Dim Site As SiteInfo = CoreTests.NewSite()
         Dim Rpts As Reports.TBREPORTDataTable = Site.TBReports.TBREPORT
         Dim Std As Reports.TBREPORTRow = Rpts.AddTBREPORTRow(7, 0D, 1D, "Std", False, Nothing)
         Rpts.AddTBREPORTRow(7, 0D, 1D, "Own", True, Nothing)

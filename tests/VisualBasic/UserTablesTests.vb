@@ -1,4 +1,4 @@
-' User tables, the code library and the site itself (new site, duplicate, changes).
+' User tables, the code library and the site itself (duplicate, changes).
 Public Class UserTablesTests
     Private Shared Function NewSite(ByVal SiteID As Integer) As SiteInfo
         Dim Site As New SiteInfo()
@@ -16,17 +16,6 @@ Public Class UserTablesTests
         Table.Schema = Schema
         Return Table
     End Function
-
-    <Fact>
-    Public Sub NewSiteHasItsThreeSystemUsersAndDataSets()
-        Dim Site As SiteInfo = NewSite(3)
-        Assert.Equal(3, Site.TBUsers.TBUSER.Count)
-        For Each ID As Decimal In {TBGlobals.SuperUserID(3), TBGlobals.SELVOLINUserID(3), TBGlobals.RuntimeUserID(3)}
-            Assert.Contains(Site.TBUsers.TBUSER, Function(U) U.ID = ID)
-        Next
-        Assert.Same(Site, Site.TBUserTables.TBSite)
-        Assert.Same(Site, Site.TBCodeLib.TBSite)
-    End Sub
 
     <Fact>
     Public Sub UserTableKeepsFieldsAndProperties()

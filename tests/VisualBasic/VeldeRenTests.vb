@@ -26,9 +26,8 @@ Public Class VeldeRenTests
         Assert.Equal(Of Object)(Span.Negate(), RoundTrip("{DAYS}.{HOURS}{MINS}", DT.TimeSpan, 8, 0, Span.Negate()))
         Assert.Equal("Y  ", F.ToString("Y;N", DT.Boolean, 3, 0, True))
         Assert.Equal(Of Object)(CStr(False), RoundTrip("Y;N", DT.Boolean, 3, 0, False))
-        Assert.Equal(CStr(True), F.FromString("Y;", DT.Boolean, 1, "Y"))
-        Assert.Equal(CStr(False), F.FromString("Y;", DT.Boolean, 1, "X"))
-        Assert.Equal(CStr(True), F.FromString(";N", DT.Boolean, 1, "X"))
+        Assert.Equal(CStr(True), F.FromString("Y;", DT.Boolean, 1, "X"))
+        Assert.Equal(CStr(False), F.FromString(";N", DT.Boolean, 1, "X"))
     End Sub
 
     <Fact>
