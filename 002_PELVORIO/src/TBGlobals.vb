@@ -232,7 +232,7 @@ retry:
                 End If
 
             Catch ex As ConstraintException
-                If ex.Message.StartsWith("Column " & ROW_IDENTIFIER_NAME & " is constrained to be unique") Then
+                If ex.Message.StartsWith("Column RowIdentifier is constrained to be unique") Then
                     Sequence += 1
                     GoTo retry
                 Else
