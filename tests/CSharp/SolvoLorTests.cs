@@ -15,6 +15,7 @@ namespace Tests.CSharp
             var sealedText = aes.Encrypt("a protected value");
             Assert.NotEqual("a protected value", sealedText);
             Assert.Equal("a protected value", aes.Decrypt(sealedText));
+            Assert.Equal("Zürich, 5 €", aes.Decrypt(aes.Encrypt("Zürich, 5 €")));
             Assert.Equal(data, aes.Decrypt(aes.Encrypt(data)));
         }
 

@@ -13,7 +13,7 @@ namespace SolvoLor
 
         public TBAes(string Key, string InitVector)
         {
-            if (Key.Length != 8 && Key.Length != 16)
+            if (Key.Length != 16 && Key.Length != 24 && Key.Length != 32)
             {
                 throw new Exception(Strings.StringTable.InvalidKeySizeMessage());
             }
@@ -71,7 +71,7 @@ namespace SolvoLor
 
             try
             {
-                objBytes = Encoding.ASCII.GetBytes(Data);
+                objBytes = Encoding.UTF8.GetBytes(Data);
                 strValue = Convert.ToBase64String(Encrypt(objBytes));
             }
             catch (Exception Ex)
@@ -125,7 +125,7 @@ namespace SolvoLor
             try
             {
                 objBytes = Convert.FromBase64String(Data);
-                strValue = Encoding.ASCII.GetString(Decrypt(objBytes));
+                strValue = Encoding.UTF8.GetString(Decrypt(objBytes));
             }
             catch (Exception Ex)
             {
