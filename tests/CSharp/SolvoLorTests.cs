@@ -23,7 +23,7 @@ namespace Tests.CSharp
         public void TripleDesRoundTrips()
         {
             var des = new TBTripleDes("0123456789ABCDEFGHIJKLMN", "ABCDEFGH");
-            Assert.Equal("row 42", des.Decrypt(des.Encrypt("row 42")));
+            Assert.Equal("row 42, Zürich", des.Decrypt(des.Encrypt("row 42, Zürich")));
         }
 
         [Fact]

@@ -71,7 +71,7 @@ namespace SolvoLor
 
             try
             {
-                objBytes = Encoding.ASCII.GetBytes(Data);
+                objBytes = Encoding.UTF8.GetBytes(Data);
                 strValue = Convert.ToBase64String(Encrypt(objBytes));
             }
             catch (Exception Ex)
@@ -125,7 +125,7 @@ namespace SolvoLor
             try
             {
                 arrBytes = Convert.FromBase64String(Data);
-                strValue = Encoding.ASCII.GetString(Decrypt(arrBytes));
+                strValue = Encoding.UTF8.GetString(Decrypt(arrBytes));
             }
             catch (Exception Ex)
             {
