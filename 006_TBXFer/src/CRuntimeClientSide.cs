@@ -27,6 +27,7 @@ namespace TBXFer
         public CRuntimeClientSide(PELVORIO.SiteInfo TBSite, decimal RunId, int SizingMethod) : base(TBSite)
         {
             _dictUserTables = new Dictionary<string, object>();
+            _TBSite = TBSite;
         }
 
         public void Dispose()
