@@ -202,6 +202,10 @@ namespace TBXFer
             catch (Exception ex)
             {
                 Program.frmMain.ShowDetailMessage(ba.be.F() + ex.Message, frmMessage.AppStates.ConnectionError);
+                if (ex is FormatException || ex is JsonException)
+                {
+                    throw new HttpResponseException(HttpStatusCode.BadRequest);
+                }
             }
             finally
             {

@@ -127,14 +127,14 @@ namespace Tests.CSharp
                 Get(url + "?processInfo=" + Info("{\"opType\":\"Test\",\"Key\":\"unknown\"}"), out status);
                 Assert.Contains(ba.be.aI() + bool.FalseString, WindowText());
 
-                foreach (string json in new[] { "{\"opType\":\"Load\"}", "{\"opType\":\"Map\"}", "{\"opType\":\"Exec\"}", "null" })
+                foreach (string json in new[] { "{\"opType\":\"Load\"}", "{\"opType\":\"Map\"}", "{\"opType\":\"Exec\"}", "null", "{" })
                 {
                     Get(url + "?processInfo=" + Info(json), out status);
                     Assert.Equal(HttpStatusCode.BadRequest, status);
                 }
 
                 Get(url + "?processInfo=not-base64", out status);
-                Assert.Equal(HttpStatusCode.OK, status);
+                Assert.Equal(HttpStatusCode.BadRequest, status);
                 var error = Assert.Throws<FormatException>(() => Convert.FromBase64String("not-base64"));
                 Assert.EndsWith(ba.be.F() + error.Message, WindowText());
             }
