@@ -288,7 +288,7 @@ Public MustInherit Class CDevTypeOutputProperties
             ' reflection wrapper's text.
             Throw New ApplicationException(String.Format( _
                 My.Resources.ErrorInClass2, _
-                My.Resources.DevTypeInputProperties, exn.Message))
+                GetType(CDevTypeOutputProperties).Name, exn.Message))
         End Try
 
         ' This returns Nothing when the type name was not found.
