@@ -299,7 +299,7 @@ Public Class CScriptMapOpProperties
                     ' An existing code row keeps its text; only a missing one is created with the
                     ' default value.
                     If RecCode Is Nothing Then
-                        RecCode = Me.ScriptOp.SharedProperties.AddValue(LOOKUPS_RECCODE_INDEX, RecTbl.VALUEORDER, Rec, My.Resources.DEFNULLVALUE)
+                        RecCode = Me.Properties.AddValue(LOOKUPS_RECCODE_INDEX, RecTbl.VALUEORDER, Rec, My.Resources.DEFNULLVALUE)
                         m_LookupRecCode.Add(RecCode)
                     Else
                         'Do not change return output column
