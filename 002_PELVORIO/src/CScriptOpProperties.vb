@@ -326,16 +326,23 @@ Public Class CScriptReadOpProperties
             Return DirectCast(m_Params.ToArray(GetType(ReadOpParam)), ReadOpParam())
         End Get
         Set(ByVal value As ReadOpParam())
+            ' The new settings are read before any rows are deleted, since value may hold the
+            ' same wrappers as the stored list.
+            Dim Saved = (From Param As ReadOpParam In If(value, New ReadOpParam() {})
+                         Select Param.Name, ParamValue = Param.Value, Param.ValueType, Param.DataType).ToArray()
             ' The old list is emptied first, so AddParameter numbers the new parameters from 1
             ' again.
             While ParameterCount() > 0
+                Dim OldParam As ReadOpParam = DirectCast(m_Params(0), ReadOpParam)
+                OldParam.NameVal.Delete()
+                OldParam.ValueVal.Delete()
+                OldParam.ValueTypeVal.Delete()
+                OldParam.DataTypeVal.Delete()
                 RemoveParameter(0)
             End While
-            If value IsNot Nothing AndAlso value.Length > 0 Then
-                For Each Param As ReadOpParam In value
-                    AddParameter(Param.Name, Param.Value, Param.ValueType, Param.DataType)
-                Next Param
-            End If
+            For Each Param In Saved
+                AddParameter(Param.Name, Param.ParamValue, Param.ValueType, Param.DataType)
+            Next Param
         End Set
     End Property
 
@@ -471,8 +478,10 @@ Public Class CScriptReadOpProperties
             Return DirectCast(m_FldFmts.ToArray(GetType(ReadOpFieldFormat)), ReadOpFieldFormat())
         End Get
         Set(ByVal value As ReadOpFieldFormat())
+            ' The pairs are read before ClearFieldFormats deletes the rows behind value.
+            Dim Pairs = (From FldFmt As ReadOpFieldFormat In value Select FldFmt.Field, FldFmt.Format).ToArray()
             ClearFieldFormats()
-            For Each FldFmt As ReadOpFieldFormat In value
+            For Each FldFmt In Pairs
                 AddFieldFormat(FldFmt.Field, FldFmt.Format)
             Next FldFmt
         End Set

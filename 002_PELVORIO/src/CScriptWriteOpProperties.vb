@@ -321,8 +321,9 @@ Public Class CScriptWriteOpProperties
             Return m_MapFlds.ToArray(GetType(WriteOpFieldMapping))
         End Get
         Set(ByVal value() As WriteOpFieldMapping)
+            Dim Maps = (From mapping As WriteOpFieldMapping In value Select mapping.From, mapping.To, mapping.MapOption).ToArray()
             Me.ClearDestFieldMappings()
-            For Each mapping As WriteOpFieldMapping In value
+            For Each mapping In Maps
                 Me.AddDestFieldMapping(mapping.From, mapping.To, mapping.MapOption)
             Next
         End Set
@@ -449,8 +450,9 @@ Public Class CScriptWriteOpProperties
             Return m_FldFmts.ToArray(GetType(WriteOpFieldFormat))
         End Get
         Set(ByVal value() As WriteOpFieldFormat)
+            Dim Pairs = (From rw As WriteOpFieldFormat In value Select rw.Field, rw.Format).ToArray()
             Me.ClearFieldFormats()
-            For Each rw As WriteOpFieldFormat In value
+            For Each rw In Pairs
                 Me.AddFieldFormat(rw.Field, rw.Format)
             Next
         End Set
