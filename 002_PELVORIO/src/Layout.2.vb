@@ -237,9 +237,9 @@ Partial Public Class Layout
 
             If m_htRecSetAdding.ContainsKey(e.Row) Then
                 m_htRecSetAdding.Remove(e.Row)
-                Dim arrDataLayouts() As DATALAYOUTRow = e.Row.RecordSet.DataLayouts
+                Dim arrDataLayouts() As DATALAYOUTRow = e.Row.SubSet.DataLayouts
                 For Each Layout As DATALAYOUTRow In arrDataLayouts
-                    Layout.RaiseRecordSetAdded(e.Row.RecordSet)
+                    Layout.RaiseRecordSetAdded(e.Row.SubSet)
                 Next
             End If
             ' A record set queued by RecSet_RECORDSETRowChanging is announced here, when a record
@@ -444,7 +444,9 @@ Partial Public Class Layout
 
     Private Sub Record_FIELDRowDeleted(ByVal sender As Object, ByVal e As FIELDRowChangeEvent)
         If m_htFieldDeleting.Contains(e.Row) Then
-            CType(m_htFieldDeleting(e.Row), RECORDRow).RaiseFieldRemoved(e.Row)
+            Dim FieldRec As RECORDRow = CType(m_htFieldDeleting(e.Row), RECORDRow)
+            m_htFieldDeleting.Remove(e.Row)
+            FieldRec.RaiseFieldRemoved(e.Row)
         End If
     End Sub
 
