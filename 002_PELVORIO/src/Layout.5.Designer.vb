@@ -48,7 +48,7 @@ Partial Public Class Layout
         ''' </summary>
         Public Sub SetLIBID(ByVal LibraryID As Integer, ByVal Revision As Integer)
             If LibraryID > 0 Then
-                LIBID = CDec(String.Format("{0}.{1}", LibraryID, Revision))
+                LIBID = Decimal.Parse(String.Format(CultureInfo.InvariantCulture, "{0}.{1}", LibraryID, Revision), CultureInfo.InvariantCulture)
             Else
                 SetLIBIDNull()
             End If
@@ -192,7 +192,7 @@ Partial Public Class Layout
                 detached.Merge(OutputCategorySet.LayoutInfo())
             End If
 
-            detached.Merge(master.LAYOBJECTINFO.Select(String.Format("OBJTYPE={0}", ID), ""))
+            detached.Merge(master.LAYOBJECTINFO.Select(String.Format(CultureInfo.InvariantCulture, "OBJID={0}", ID), ""))
 
             If RecordSet IsNot Nothing Then
                 Dim d As Layout = RecordSet.LayoutInfo()
@@ -402,7 +402,10 @@ Partial Public Class Layout
                 Dim copyRecSeq As Dictionary(Of String, Integer) = m_libExternalFlds(copyFldID)
                 If copyRecSeq IsNot Nothing Then
                     For Each kv As KeyValuePair(Of String, Integer) In copyRecSeq
-                        Return m_externalFlds(kv.Key)(kv.Value)
+                        Dim extFlds As Dictionary(Of Integer, FIELDRow) = Nothing
+                        If m_externalFlds.TryGetValue(kv.Key, extFlds) AndAlso extFlds.ContainsKey(kv.Value) Then
+                            Return extFlds(kv.Value)
+                        End If
                     Next
                 End If
             End If
@@ -413,8 +416,8 @@ Partial Public Class Layout
             If (m_libInternalFlds IsNot Nothing) AndAlso m_libInternalFlds.ContainsKey(copyFldID) Then
                 Dim copyRecNm As Dictionary(Of String, String) = m_libInternalFlds(copyFldID)
                 For Each kv As KeyValuePair(Of String, String) In copyRecNm
-                    Dim intFlds As Dictionary(Of String, FIELDRow) = m_internalFlds(kv.Key)
-                    If intFlds.ContainsKey(kv.Value) Then
+                    Dim intFlds As Dictionary(Of String, FIELDRow) = Nothing
+                    If m_internalFlds.TryGetValue(kv.Key, intFlds) AndAlso intFlds.ContainsKey(kv.Value) Then
                         Return intFlds(kv.Value)
                     End If
                 Next
