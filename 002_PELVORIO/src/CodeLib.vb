@@ -969,7 +969,7 @@ Public Class CodeLib
 
                 Dim tmpsource As String = Me.SourceCode
 
-                Me.SOURCE = TBGlobals.Encrypt(Me.SITEID, Me.ID, System.Text.Encoding.ASCII.GetBytes(tmpsource))
+                Me.SOURCE = TBGlobals.Encrypt(Me.SITEID, Me.ID, System.Text.Encoding.UTF8.GetBytes(tmpsource))
 
             End If
 
@@ -995,7 +995,7 @@ Public Class CodeLib
                 Else
                     ' The stored bytes are decrypted with SITEID and ID and then decompressed, so
                     ' both values must match the ones in place when the source was written.
-                    cSourceCode = System.Text.Encoding.ASCII.GetString(TBGlobals.Decompress(TBGlobals.Decrypt(Me.SITEID, Me.ID, Me.SOURCE)))
+                    cSourceCode = System.Text.Encoding.UTF8.GetString(TBGlobals.Decompress(TBGlobals.Decrypt(Me.SITEID, Me.ID, Me.SOURCE)))
                 End If
 
                 Return cSourceCode
@@ -1004,14 +1004,13 @@ Public Class CodeLib
             Set(value As String)
 
                 ' Nothing and an empty string both clear SOURCE, and the getter returns Nothing
-                ' for a cleared SOURCE, so an empty string reads back as Nothing. Encoding.ASCII
-                ' turns characters outside ASCII into '?'.
+                ' for a cleared SOURCE, so an empty string reads back as Nothing.
                 If value Is Nothing OrElse value = String.Empty Then
                     Me.SetSOURCENull()
                 Else
                     ' The text is compressed first and then encrypted; the getter undoes these
                     ' steps in reverse order.
-                    Me.SOURCE = TBGlobals.Encrypt(Me.SITEID, Me.ID, TBGlobals.Compress(System.Text.Encoding.ASCII.GetBytes(value)))
+                    Me.SOURCE = TBGlobals.Encrypt(Me.SITEID, Me.ID, TBGlobals.Compress(System.Text.Encoding.UTF8.GetBytes(value)))
                 End If
 
                 Me.SetCodeType()

@@ -450,13 +450,13 @@ Partial Public Class Layout
             Get
                 Dim tempDS As String = Nothing
                 If Not (IsOBJDATANull()) AndAlso OBJDATA.Length > 0 Then
-                    tempDS = System.Text.Encoding.ASCII.GetString(TBGlobals.Decompress(TBGlobals.Decrypt(SITEID, OBJID, OBJDATA)))
+                    tempDS = System.Text.Encoding.UTF8.GetString(TBGlobals.Decompress(TBGlobals.Decrypt(SITEID, OBJID, OBJDATA)))
                 End If
                 Return tempDS
             End Get
             Set
                 If Not (String.IsNullOrEmpty(value)) Then
-                    OBJDATA = TBGlobals.Encrypt(SITEID, OBJID, TBGlobals.Compress(System.Text.Encoding.ASCII.GetBytes(value)))
+                    OBJDATA = TBGlobals.Encrypt(SITEID, OBJID, TBGlobals.Compress(System.Text.Encoding.UTF8.GetBytes(value)))
                 Else
                     If Not (IsOBJDATANull()) Then
                         SetOBJDATANull()
@@ -468,7 +468,7 @@ Partial Public Class Layout
         Public Sub DecompressSource()
             If Not (IsOBJDATANull()) AndAlso OBJDATA.Length > 0 Then
                 Dim src As String = Source
-                OBJDATA = TBGlobals.Encrypt(SITEID, OBJID, System.Text.Encoding.ASCII.GetBytes(src))
+                OBJDATA = TBGlobals.Encrypt(SITEID, OBJID, System.Text.Encoding.UTF8.GetBytes(src))
             End If
         End Sub
         
@@ -484,13 +484,13 @@ Partial Public Class Layout
             Get
                 Dim tempS As String = Nothing
                 If Not (IsOBJDATANull()) AndAlso OBJDATA.Length > 0 Then
-                    tempS = System.Text.Encoding.ASCII.GetString(TBGlobals.Decompress(TBGlobals.Decrypt(SITEID, OBJID, OBJDATA)))
+                    tempS = System.Text.Encoding.UTF8.GetString(TBGlobals.Decompress(TBGlobals.Decrypt(SITEID, OBJID, OBJDATA)))
                 End If
                 Return tempS
             End Get
             Set
                 If Not (String.IsNullOrEmpty(value)) Then
-                    OBJDATA = TBGlobals.Encrypt(SITEID, OBJID, TBGlobals.Compress(System.Text.Encoding.ASCII.GetBytes(value)))
+                    OBJDATA = TBGlobals.Encrypt(SITEID, OBJID, TBGlobals.Compress(System.Text.Encoding.UTF8.GetBytes(value)))
                 Else
                     If Not (IsOBJDATANull()) Then
                         SetOBJDATANull()

@@ -140,13 +140,13 @@ Partial Public Class UserTables
             Get
                 Dim tempDS As String = Nothing
                 If Not (IsOBJDATANull()) AndAlso OBJDATA.Length > 0 Then
-                    tempDS = System.Text.Encoding.ASCII.GetString(TBGlobals.Decompress(TBGlobals.Decrypt(SITEID, OBJID, OBJDATA)))
+                    tempDS = System.Text.Encoding.UTF8.GetString(TBGlobals.Decompress(TBGlobals.Decrypt(SITEID, OBJID, OBJDATA)))
                 End If
                 Return tempDS
             End Get
             Set
                 If Not (String.IsNullOrEmpty(value)) Then
-                    OBJDATA = TBGlobals.Encrypt(SITEID, OBJID, TBGlobals.Compress(System.Text.Encoding.ASCII.GetBytes(value)))
+                    OBJDATA = TBGlobals.Encrypt(SITEID, OBJID, TBGlobals.Compress(System.Text.Encoding.UTF8.GetBytes(value)))
                 Else
                     If Not (IsOBJDATANull()) Then
                         SetOBJDATANull()
@@ -159,13 +159,13 @@ Partial Public Class UserTables
             Get
                 Dim tempS As String = Nothing
                 If Not (IsOBJDATANull()) AndAlso OBJDATA.Length > 0 Then
-                    tempS = System.Text.Encoding.ASCII.GetString(TBGlobals.Decompress(TBGlobals.Decrypt(SITEID, OBJID, OBJDATA)))
+                    tempS = System.Text.Encoding.UTF8.GetString(TBGlobals.Decompress(TBGlobals.Decrypt(SITEID, OBJID, OBJDATA)))
                 End If
                 Return tempS
             End Get
             Set
                 If Not (String.IsNullOrEmpty(value)) Then
-                    OBJDATA = TBGlobals.Encrypt(SITEID, OBJID, TBGlobals.Compress(System.Text.Encoding.ASCII.GetBytes(value)))
+                    OBJDATA = TBGlobals.Encrypt(SITEID, OBJID, TBGlobals.Compress(System.Text.Encoding.UTF8.GetBytes(value)))
                 Else
                     If Not (IsOBJDATANull()) Then
                         SetOBJDATANull()

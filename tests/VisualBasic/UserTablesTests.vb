@@ -94,6 +94,8 @@ Public Class UserTablesTests
         Assert.Equal(TBGlobals.TableIDs.idCODELIBRARY, New TBGlobals.IDStruct().Parse(Code.ID).TableID())
         Assert.NotEqual("CLASS_TYPE=CODEBLOCK sum", System.Text.Encoding.ASCII.GetString(Code.SOURCE))
         Assert.Equal("CLASS_TYPE=CODEBLOCK sum", Code.SourceCode)
+        Code.SourceCode = "CLASS_TYPE=CODEBLOCK Z" & ChrW(252) & "rich"
+        Assert.Equal("CLASS_TYPE=CODEBLOCK Z" & ChrW(252) & "rich", Code.SourceCode)
         Assert.True(Code.IsCodeBlock())
         Assert.Same(Code, Site.TBCodeLib.Code("Totals"))
         Assert.Same(Code, Site.TBCodeLib.Code(12))
