@@ -395,7 +395,7 @@ Partial Public Class Layout
     End Function
     
     Public Function FindDataLayout(ByVal Name As String) As DATALAYOUTRow
-        Dim drLayouts As DATALAYOUTRow() = CType(Me.DATALAYOUT.Select(String.Format(TextResources.StringTable.DataLayoutNameFilter(), Name), TextResources.StringTable.DefaultText(), DataViewRowState.CurrentRows),DATALAYOUTRow())
+        Dim drLayouts As DATALAYOUTRow() = CType(Me.DATALAYOUT.Select(String.Format(TextResources.StringTable.DataLayoutNameFilter(), If(Name Is Nothing, Name, Name.Replace("'", "''"))), TextResources.StringTable.DefaultText(), DataViewRowState.CurrentRows),DATALAYOUTRow())
             
         If (drLayouts.Length > 0) Then
             Return drLayouts(0)

@@ -317,12 +317,12 @@ Partial Public Class RTScripts
             ' The first filter is tried first. The second is used only when the first finds
             ' nothing. When several rows match, the first one returned by Select wins; when none
             ' match, Nothing is returned.
-            Dim filter As String = String.Format(StringTable.NameFilter, Name)
+            Dim filter As String = String.Format(StringTable.NameFilter, Name.Replace("'", "''"))
             Dim rows() As RUNTIMESCRIPTGROUPRow = CType(Me.Select(filter), RUNTIMESCRIPTGROUPRow())
             If rows.Length > 0 Then
                 Return rows(0)
             Else
-                filter = String.Format(StringTable.SecondNameFilter, Name)
+                filter = String.Format(StringTable.SecondNameFilter, Name.Replace("'", "''"))
                 rows = CType(Me.Select(filter), RUNTIMESCRIPTGROUPRow())
                 If rows.Length > 0 Then
                     Return rows(0)

@@ -42,6 +42,8 @@ Public Class RTScriptsTests
         Assert.Equal(2, Data.FillOps().Length)
         Assert.Single(Data.ExtractOps())
         Assert.True(Data.Ops().All(Function(o) o.ScriptItem Is Data AndAlso o.SITEID = 7))
+        Dim Quoted = Scripts.RUNTIMESCRIPTGROUP.AddScriptGroup("Ann's run")
+        Assert.Same(Quoted, Scripts.RUNTIMESCRIPTGROUP.FindByName("Ann's run"))
     End Sub
 
     <Fact>
