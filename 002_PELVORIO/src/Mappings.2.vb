@@ -147,6 +147,7 @@ Partial Class Mappings
         Public Function AddProperties(ByVal Prop As MAPPROPERTIESRow) As MAPPROPERTIESRow
             Dim DS as Mappings = ctype(Me.Table.DataSet,Mappings)
             DS.MAPPROPERTIES.AddMAPPROPERTIESRow(Prop)
+            Me.MAPPROPERTIESRow = Prop
             Return Prop
         End Function
         
