@@ -60,7 +60,7 @@ Partial Public Class Mappings
                                 End Select
                             End If
                         Else
-                            length = 1
+                            length += 1
                         End If
                     End If
                 Next
@@ -189,7 +189,14 @@ Partial Public Class Mappings
                         Dim dataLayout As Mappings = Me.Table.DataSet
                         'import the data defined in the replacements as a demonstration
                         Dim row As TableData.TBLDATARow = dataLayout.TBUserTables.TBTableData.TBLDATA.FindByTBLID(Value.ID)
-                        dataLayout.TBUserTables.TABLELAYOUT.AddTableLayoutLike(Value, row, False, False, Nothing)
+                        Dim newLayout As UserTables.TABLELAYOUTRow = dataLayout.TBUserTables.TABLELAYOUT.AddTableLayoutLike(Value, row, False, False, Nothing)
+                        If Me(False) Is Nothing Then Me.MakeProperties()
+                        val = Me(False).Value(0, 9)
+                        If val Is Nothing Then
+                            Me(False).AddNumberValue(0, 9, newLayout)
+                        Else
+                            val.NumberObject = newLayout
+                        End If
                     End If
                 End If
             End Set
