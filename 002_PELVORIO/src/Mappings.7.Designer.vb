@@ -381,7 +381,7 @@ Partial Public Class Mappings
                     .SITEID = SITEID
                     .ID = 0
                     .DSTYPE = copyProp.DSTYPE
-                    .NAME = (Global.StringTable.Texts.PropertiesNamePrefix() & NAME)
+                    .NAME = (Global.StringTable.Texts.ValueSetNamePrefix() & NAME)
                     
                     DS.MAPVALUESET.AddMAPVALUESETRow(vs)
                     p.MAPVALUESETRow = vs
