@@ -379,6 +379,9 @@ Partial Public Class RTScripts
             End If
             With newVal
                 If IsNew Then
+                    If Me.RTVALUESETRow Is Nothing Then
+                        Me.RTVALUESETRow = ds.RTVALUESET.AddRTVALUESETRow(SITEID, 0D, 6, Global.VeltaNo.My.InternalToolBoxResources.ProjectInternalToolBoxNameSpace_ValueSetNamePrefix & NAME)
+                    End If
                     .SITEID = SITEID
                     .ID = 0D
                     .RTVALUESETRow = Me.RTVALUESETRow
