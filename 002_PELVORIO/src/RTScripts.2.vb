@@ -6,6 +6,7 @@ Partial Public Class RTScripts
 
     Private m_dictOpAdding As Dictionary(Of RUNTIMESCRIPTOPRow, RUNTIMESCRIPTRow)
     Private m_dictOpDeleting As Dictionary(Of RUNTIMESCRIPTOPRow, RUNTIMESCRIPTRow)
+    Private m_dictOpItemDeleting As New Dictionary(Of RUNTIMESCRIPTOPRow, RUNTIMESCRIPTITEMRow)
 
     Private m_htScriptGroupNameChanging As Hashtable
     Private m_htScriptNameChanging As Hashtable
@@ -190,14 +191,17 @@ Partial Public Class RTScripts
     Private Sub Op_RUNTIMESCRIPTOPRowDeleting(ByVal sender As Object, ByVal e As RUNTIMESCRIPTOPRowChangeEvent)
         If e.Row.ScriptItem IsNot Nothing AndAlso e.Row.ScriptItem.Script IsNot Nothing Then
             m_dictOpDeleting(e.Row) = e.Row.ScriptItem.Script
+            m_dictOpItemDeleting(e.Row) = e.Row.ScriptItem
         End If
     End Sub
 
     Private Sub Op_RUNTIMESCRIPTOPRowDeleted(ByVal sender As Object, ByVal e As RUNTIMESCRIPTOPRowChangeEvent)
         If m_dictOpDeleting.ContainsKey(e.Row) Then
             Dim scr = m_dictOpDeleting.Item(e.Row)
+            Dim itm = m_dictOpItemDeleting.Item(e.Row)
             m_dictOpDeleting.Remove(e.Row)
-            scr.RaiseOperationRemoved(e.Row.ScriptItem, e.Row)
+            m_dictOpItemDeleting.Remove(e.Row)
+            scr.RaiseOperationRemoved(itm, e.Row)
         End If
     End Sub
 
