@@ -755,8 +755,8 @@ Partial Public Class Layout
                     VALUETYPE = (VALUETYPE And &HFFFFFF) Or (CType(value, Integer) And &HFF000000)
                     ' When the text type really changes and there was text, the old text is
                     ' written back through TextObject so it is stored under the new type. Nothing
-                    ' is rewritten when TextType becomes 0.
-                    If Not VALUETYPE = CType(valOld, Integer) AndAlso Not TextType = CType(0, ValueTypes) AndAlso Not TextObjOld Is Nothing Then
+                    ' is rewritten when TextType becomes 0 or holds bytes.
+                    If Not VALUETYPE = CType(valOld, Integer) AndAlso Not TextType = CType(0, ValueTypes) AndAlso Not HasByteValue() AndAlso Not TextObjOld Is Nothing Then
                         TextObject = TextObjOld
                     End If
                 End If

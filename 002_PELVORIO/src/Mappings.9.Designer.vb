@@ -263,7 +263,7 @@ Partial Public Class Mappings
                     Dim t As TBGlobals.ValueTypes = VALUETYPE
                     Dim tObj As String = Me.TextObject
                     VALUETYPE = (VALUETYPE And &HFFFFFF) Or (CInt(value) And &HFF000000)
-                    If (VALUETYPE <> t) AndAlso (TextType <> TBGlobals.ValueTypes.vtNone) AndAlso (tObj IsNot Nothing) Then TextObject = tObj
+                    If (VALUETYPE <> t) AndAlso (TextType <> TBGlobals.ValueTypes.vtNone) AndAlso Not HasByteValue() AndAlso (tObj IsNot Nothing) Then TextObject = tObj
                 End If
             End Set
         End Property

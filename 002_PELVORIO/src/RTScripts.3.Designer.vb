@@ -315,7 +315,7 @@ Partial Public Class RTScripts
                     Me.VALUETYPE = ((Me.VALUETYPE And &HFFFFFF) _
                                     Or (CInt(value) And &HFF000000))
                     If ((Me.VALUETYPE <> CInt(oldType)) _
-                                AndAlso ((CInt(Me.TextType) <> 0) _
+                                AndAlso ((CInt(Me.TextType) <> 0) AndAlso Not Me.HasByteValue _
                                 AndAlso (Not (oldTextValue) Is Nothing))) Then
                         Me.TextObject = oldTextValue
                     End If

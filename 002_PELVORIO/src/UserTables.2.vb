@@ -705,10 +705,10 @@ Partial Public Class UserTables
                     Dim [saveText] As String = Me.TextObject
                     Me.VALUETYPE = CInt((Me.VALUETYPE And &HFFFFFF) Or _
                                          (CInt(value) And &HFF000000))
-                    ' The rewrite is skipped when the new TextType is vtNone or there was no text.
-                    ' So clearing TextType leaves the VALUETEXT column as it was.
+                    ' The rewrite is skipped when the new TextType is vtNone or holds bytes, or there
+                    ' was no text. So clearing TextType leaves the VALUETEXT column as it was.
                     If ( (Me.VALUETYPE <> [oldNumType]) AndAlso 
-                         (Me.TextType <> ValueTypes.vtNone) AndAlso 
+                         (Me.TextType <> ValueTypes.vtNone) AndAlso Not Me.HasByteValue AndAlso 
                          (CObj([saveText]) IsNot Nothing) ) Then
                         Me.TextObject = CType([saveText],String)
                     End If
