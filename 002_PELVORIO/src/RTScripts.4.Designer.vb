@@ -154,14 +154,14 @@ Partial Public Class RTScripts
                 Dim vs As String = Nothing
 
                 If Not Me.IsOBJDATANull AndAlso Me.OBJDATA.Length > 0 Then
-                    vs = System.Text.Encoding.ASCII.GetString(TBGlobals.Decompress(TBGlobals.Decrypt(Me.SITEID, Me.OBJID, Me.OBJDATA)))
+                    vs = System.Text.Encoding.UTF8.GetString(TBGlobals.Decompress(TBGlobals.Decrypt(Me.SITEID, Me.OBJID, Me.OBJDATA)))
                 End If
 
                 Return vs
             End Get
             Set(value As String)
                 If Not String.IsNullOrEmpty(value) Then
-                    Me.OBJDATA = TBGlobals.Encrypt(Me.SITEID, Me.OBJID, TBGlobals.Compress(System.Text.Encoding.ASCII.GetBytes(value)))
+                    Me.OBJDATA = TBGlobals.Encrypt(Me.SITEID, Me.OBJID, TBGlobals.Compress(System.Text.Encoding.UTF8.GetBytes(value)))
                 Else
                     If Not Me.IsOBJDATANull Then
                         Me.SetOBJDATANull()
