@@ -668,7 +668,7 @@ Partial Class RTScripts
         ' Inserting at an occupied position shifts every item at or after it up by one, disabled
         ' ones included. With items 1,2,3 and SEQ 2, the old 2 and 3 become 3 and 4.
         For Each rtRow As RTScripts.RUNTIMESCRIPTITEMRow In ScriptItems(True, True)
-          If rtRow.SEQ >= ScriptItem.SEQ Then
+          If rtRow IsNot ScriptItem AndAlso rtRow.SEQ >= ScriptItem.SEQ Then
             rtRow.SEQ += 1
           End If
         Next
