@@ -39,11 +39,10 @@ Partial Public Class RTScripts
 				If (op.Enabled OrElse IncludeDisabled) Then cpOps.Add(op.ID, op)
 			Next
 
-			' The sort key is text, so ordering is textual. Priority 10 sorts before 2, and within
-			' one priority "False" sorts before "True". Example keys: "10_False_7" comes before
-			' "2_False_3".
+			' Ops are ordered by numeric priority, then by a text key, so within one priority
+			' "False" sorts before "True". Example: priority 2 comes before priority 10.
 			Return (From op In cpOps.Values _
-							Order By String.Format("{0}_{1}_{2}", op.Priority, op.UsingSharedProperties.ToString, op.ID)).ToArray
+							Order By op.Priority, String.Format("{0}_{1}", op.UsingSharedProperties.ToString, op.ID)).ToArray
 		End Function
 
 		Public Function MapOps(Optional ByVal IncludeDisabled As Boolean = False) As RUNTIMESCRIPTOPRow()
@@ -638,6 +637,7 @@ Partial Public Class RTScripts
 					For Each value In copyOp.Properties.Values(TBGlobals.ValueTypes.vtField, True)
 
 						' copy the useful field and format property values
+						CopyField = Nothing
 						If Not value Is Nothing AndAlso value.NumType = TBGlobals.ValueTypes.vtField AndAlso Not value.IsVALUENUMBERNull Then
 							' Fields resolve only if an earlier copy registered them for this site
 							' with SetAddLikeObject. The format used for a field is the format

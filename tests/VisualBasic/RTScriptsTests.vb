@@ -90,7 +90,7 @@ Public Class RTScriptsTests
         Write.ScriptItemFrom = Item
 
         Assert.Equal({Map, Read}, Item.Ops())
-        ' The sort key is text built from priority, shared flag and ID.
+        ' Ops sort by priority, then by shared flag and ID.
         Assert.Equal({Write, Map, Read}, Item.Ops(True))
         Assert.Equal("tip", Map.ToolTip)
         Assert.True(Write.UsingSharedProperties)
@@ -105,6 +105,10 @@ Public Class RTScriptsTests
         Dim Secret = Map.Properties.AddTextValue(50, 0, "pw", True)
         Assert.NotEqual("pw", Secret.VALUETEXT)
         Assert.Equal("pw", Map.Properties.Value(50, 0).TextObject)
+
+        ' Priorities order as numbers, so 10 runs after 2.
+        Map.Priority = 10
+        Assert.Equal({Read, Map}, Item.Ops())
     End Sub
 
     <Fact>
