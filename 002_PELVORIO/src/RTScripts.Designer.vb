@@ -539,6 +539,9 @@ Partial Public Class RTScripts
         
         Public Sub AddReport(ByVal Report As PELVORIO.Reports.TBREPORTRow)
             If (Not (Report) Is Nothing) Then
+                If (Me.Properties Is Nothing) Then
+                    Me.MakeProperties
+                End If
                 Dim uidx As Integer = 0
                 Dim Value As RTVALUERow() = Me.Properties.Values(REPORTS_INDEX, True)
                 If (Value.Length > 0) Then
