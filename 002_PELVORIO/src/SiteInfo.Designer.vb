@@ -2299,18 +2299,20 @@ Public Class SiteInfo
                         'Clear any direct connects saved in source objects.
 
                         Setting.Setting = TestMode.ToString
-                        For Each Group As RTScripts.RUNTIMESCRIPTGROUPRow In TBSite.TBScripts.ScriptGroups()
-                            If Not Group.ActiveScript Is Nothing Then
-                                For Each ScriptItem As RTScripts.RUNTIMESCRIPTITEMRow In Group.ActiveScript.ScriptItems(False, True)
-                                    For Each ScriptOp As RTScripts.RUNTIMESCRIPTOPRow In ScriptItem.Ops(False)
-                                        Select Case ScriptOp.Operation
-                                            Case TBGlobals.RTScriptItemOps.Read, TBGlobals.RTScriptItemOps.Write
-                                                ScriptOp.Source = Nothing
-                                        End Select
+                        If Not TBSite.TBScripts Is Nothing Then
+                            For Each Group As RTScripts.RUNTIMESCRIPTGROUPRow In TBSite.TBScripts.ScriptGroups()
+                                If Not Group.ActiveScript Is Nothing Then
+                                    For Each ScriptItem As RTScripts.RUNTIMESCRIPTITEMRow In Group.ActiveScript.ScriptItems(False, True)
+                                        For Each ScriptOp As RTScripts.RUNTIMESCRIPTOPRow In ScriptItem.Ops(False)
+                                            Select Case ScriptOp.Operation
+                                                Case TBGlobals.RTScriptItemOps.Read, TBGlobals.RTScriptItemOps.Write
+                                                    ScriptOp.Source = Nothing
+                                            End Select
+                                        Next
                                     Next
-                                Next
-                            End If
-                        Next
+                                End If
+                            Next
+                        End If
                 End Select
 
             End Set
@@ -2335,18 +2337,20 @@ Public Class SiteInfo
                         'Clear any direct connects saved in source objects.
 
                         Setting.VALUE = ClickOnce.ToString
-                        For Each Group As RTScripts.RUNTIMESCRIPTGROUPRow In TBSite.TBScripts.ScriptGroups()
-                            If Not Group.ActiveScript Is Nothing Then
-                                For Each ScriptItem As RTScripts.RUNTIMESCRIPTITEMRow In Group.ActiveScript.ScriptItems(False, True)
-                                    For Each ScriptOp As RTScripts.RUNTIMESCRIPTOPRow In ScriptItem.Ops(False)
-                                        Select Case ScriptOp.Operation
-                                            Case TBGlobals.RTScriptItemOps.Read, TBGlobals.RTScriptItemOps.Write
-                                                ScriptOp.Source = Nothing
-                                        End Select
+                        If Not TBSite.TBScripts Is Nothing Then
+                            For Each Group As RTScripts.RUNTIMESCRIPTGROUPRow In TBSite.TBScripts.ScriptGroups()
+                                If Not Group.ActiveScript Is Nothing Then
+                                    For Each ScriptItem As RTScripts.RUNTIMESCRIPTITEMRow In Group.ActiveScript.ScriptItems(False, True)
+                                        For Each ScriptOp As RTScripts.RUNTIMESCRIPTOPRow In ScriptItem.Ops(False)
+                                            Select Case ScriptOp.Operation
+                                                Case TBGlobals.RTScriptItemOps.Read, TBGlobals.RTScriptItemOps.Write
+                                                    ScriptOp.Source = Nothing
+                                            End Select
+                                        Next
                                     Next
-                                Next
-                            End If
-                        Next
+                                End If
+                            Next
+                        End If
                 End Select
 
             End Set
