@@ -98,7 +98,7 @@ Public Class CTBGlobals
     Public Function IsCompressed(ByVal Data As String) As Boolean
 
         If Not String.IsNullOrEmpty(Data) AndAlso Data.Length >= 10 Then
-            Return TBGlobals.IsCompressed(ASCIIEncoding.ASCII.GetBytes(Data.Substring(0, 10)))
+            Return TBGlobals.IsCompressed(Encoding.GetEncoding(28591).GetBytes(Data.Substring(0, 10)))
         Else
             Return False
         End If

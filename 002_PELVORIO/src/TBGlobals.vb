@@ -256,8 +256,8 @@ retry:
 
     Public Function FixedPartOfIDSMatch(ByVal ID1 As Decimal, ByVal ID2 As Decimal) As Boolean
 
-        Dim Part1 As String = ID1.ToString.Substring(0, ID1.ToString.IndexOf("."c))
-        Dim Part2 As String = ID2.ToString.Substring(0, ID2.ToString.IndexOf("."c))
+        Dim Part1 As String = ID1.ToString(System.Globalization.CultureInfo.InvariantCulture).Substring(0, ID1.ToString(System.Globalization.CultureInfo.InvariantCulture).IndexOf("."c))
+        Dim Part2 As String = ID2.ToString(System.Globalization.CultureInfo.InvariantCulture).Substring(0, ID2.ToString(System.Globalization.CultureInfo.InvariantCulture).IndexOf("."c))
         Return Part1 = Part2
 
     End Function
@@ -1127,11 +1127,7 @@ retry:
                 Dim Password As String = String.Format("V{0:000000000000000}", SiteID)
                 Dim Salt As String = Fix(ID Mod 100000000).ToString("00000000")
                 Dim TripleDESCrypto As New SolvoLor.TBTripleDes(Password, Salt)
-                Try
-                    Return TripleDESCrypto.Decrypt(Data)
-                Catch ex As Exception
-                End Try
-                Return String.Empty
+                Return TripleDESCrypto.Decrypt(Data)
             End SyncLock
         End Try
     End Function
@@ -1162,11 +1158,7 @@ retry:
                 Dim Password As String = String.Format("V{0:000000000000000}", SiteID)
                 Dim Salt As String = Fix(ID Mod 100000000).ToString("00000000")
                 Dim TripleDESCrypto As New SolvoLor.TBTripleDes(Password, Salt)
-                Try
-                    Return TripleDESCrypto.Decrypt(Data)
-                Catch ex As Exception
-                End Try
-                Return New Byte() {}
+                Return TripleDESCrypto.Decrypt(Data)
             End SyncLock
         End Try
     End Function
@@ -1353,7 +1345,7 @@ retry:
         Dim ZipHeader As Byte() = {31, 139, 8}
         SyncLock m_LockCompressCheck
             If Not String.IsNullOrEmpty(Data) AndAlso Data.Length >= 10 Then
-                Dim DataHeader As Byte() = System.Text.Encoding.ASCII.GetBytes(Data.Substring(0, 10))
+                Dim DataHeader As Byte() = System.Text.Encoding.GetEncoding(28591).GetBytes(Data.Substring(0, 10))
                 If Data IsNot Nothing AndAlso Data.Length >= ZipHeader.Length Then
                     For Position As Integer = 0 To ZipHeader.GetUpperBound(0)
                         If DataHeader(Position) <> ZipHeader(Position) Then
@@ -2079,7 +2071,7 @@ retry:
             Key.Append(String.Format("{0},{1}", SiteID, TblID))
             Select Case RowType
                 Case DBTBSiteTable
-                    Key.Append(TBDataRow.Item(DBSiteIDColumn).ToString)
+                    Key.Append("," & TBDataRow.Item(DBSiteIDColumn).ToString)
                 Case DBAppSettingsTable
                     Key.Append(String.Format(",{0},{1}", TBDataRow.Item(DBTableIDColumn), TBDataRow.Item(DBObjectColumn)))
                 Case DBFieldTable
@@ -2093,7 +2085,7 @@ retry:
                 Case DBValueTable
                     Key.Append(String.Format(",{0},{1},{2}", TBDataRow.Item(DBParentColumn), TBDataRow.Item(DBObjectColumn), TBDataRow.Item(DBNameColumn)))
                 Case DBCodeLibraryTable, DBDataLayoutTable, DBTableLayoutTable
-                    Key.Append(String.Format(",{0},{1}", SiteID, TBDataRow.Item(DBTypeIDColumn), TBDataRow.Item(DBNameColumn)))
+                    Key.Append(String.Format(",{0},{1}", TBDataRow.Item(DBTypeIDColumn), TBDataRow.Item(DBNameColumn)))
                 Case Else
                     Try
                         Key.Append(TBDataRow.Item(ROW_IDENTIFIER_NAME).ToString)
@@ -2144,6 +2136,7 @@ retry:
                     End Select
             End Select
         Catch ignored As Exception
+            Return Nothing
         End Try
         Rows = Table.Select(Filter)
         If Rows.Length > 0 Then

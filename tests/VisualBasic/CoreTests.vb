@@ -18,6 +18,9 @@ Public Class CoreTests
         Assert.Equal(7, ID.SiteID())
         Assert.Equal(7, ID.CreatedSiteID())
         Assert.Equal(1, ID.SELVOLINSequence())
+        ' A sequence that is already taken is skipped.
+        Site.IDSequence(TBGlobals.TableIDs.idRUNTIMESCRIPTGROUP) = ID.ObjectSequence()
+        Assert.NotEqual(First.ID, Site.TBScripts.RUNTIMESCRIPTGROUP.AddScriptGroup("C").ID)
 
         ' A used-up sequence starts the next block.
         Site.IDSequence(TBGlobals.TableIDs.idRUNTIMESCRIPTGROUP) = TBGlobals.MAX_SEQUENCE_VALUE
@@ -214,9 +217,9 @@ Public Class CoreTests
                 Assert.Equal(Bytes, TBGlobals.Decrypt(SiteID, ID, Coded))
             Next
         Next
-        ' Data protected under another key takes the error path.
-        Assert.Equal(String.Empty, TBGlobals.Decrypt(8, 5D, TBGlobals.Encrypt(7, 5D, "secret")))
-        Assert.Empty(TBGlobals.Decrypt(8, 5D, TBGlobals.Encrypt(7, 5D, Bytes)))
+        ' Data protected under another key is refused, not read as empty.
+        Assert.Throws(Of Security.Cryptography.CryptographicException)(Function() TBGlobals.Decrypt(8, 5D, TBGlobals.Encrypt(7, 5D, "secret")))
+        Assert.Throws(Of Security.Cryptography.CryptographicException)(Function() TBGlobals.Decrypt(8, 5D, TBGlobals.Encrypt(7, 5D, Bytes)))
     End Sub
 
     <Fact>
