@@ -391,7 +391,7 @@ Imports System.Xml
             For Each objTbl As DataTable In objDiffData.Tables
                 Data.Merge(objDiffData.Tables(objTbl.TableName))
                 If RemoveDeletes Then
-                    For Each objRow As DataRow In objTbl.Select("", "", DataViewRowState.Deleted)
+                    For Each objRow As DataRow In Data.Tables(objTbl.TableName).Select("", "", DataViewRowState.Deleted)
                         If objDeleted Is Nothing OrElse Not objDeleted.Tables.Contains(objTbl.TableName) Then
                             objQueue.Enqueue(objRow)
                         Else
@@ -400,13 +400,13 @@ Imports System.Xml
                                 ' read from that version to build the composite key for Find.
                                 Dim objID(objTbl.PrimaryKey.Length - 1) As Object, intPos As Integer = 0
                                 For Each objCol As DataColumn In objTbl.PrimaryKey
-                                    objID(intPos) = objRow(objCol, DataRowVersion.Original)
+                                    objID(intPos) = objRow(objCol.ColumnName, DataRowVersion.Original)
                                     intPos += 1
                                 Next
                                 If objDeleted.Tables(objTbl.TableName).Rows.Find(objID) Is Nothing Then objQueue.Enqueue(objRow)
                             Else
                                 ' Single-column keys are read from the Original version as well.
-                                If objDeleted.Tables(objTbl.TableName).Rows.Find(objRow(objTbl.PrimaryKey(0), DataRowVersion.Original)) Is Nothing Then _
+                                If objDeleted.Tables(objTbl.TableName).Rows.Find(objRow(objTbl.PrimaryKey(0).ColumnName, DataRowVersion.Original)) Is Nothing Then _
                                     objQueue.Enqueue(objRow)
                             End If
                         End If
