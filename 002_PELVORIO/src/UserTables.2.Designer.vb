@@ -121,6 +121,7 @@ Partial Public Class UserTables
     Private Sub TableLayout_FIELDRowDeleted(ByVal sender As Object, ByVal e As TABLEFIELDRowChangeEvent)
         If Me.m_htFieldDeleting.Contains(e.Row) Then
             CType(Me.m_htFieldDeleting(e.Row), TABLELAYOUTRow).RaiseTableFieldRemoved(e.Row)
+            Me.m_htFieldDeleting.Remove(e.Row)
         End If
     End Sub
     
