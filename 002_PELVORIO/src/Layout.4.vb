@@ -96,9 +96,7 @@ Partial Public Class Layout
                     .VALUEORDER = copyVal.VALUEORDER
                     .VALUETYPE = copyVal.VALUETYPE
                 End If
-                .NumType = copyVal.NumType
                 If copyVal.HasNumericValue Then
-                    .VALUENUMBER = copyVal.VALUENUMBER
                     ' This list and the Select Case below must name the same types. A type listed
                     ' here but not below keeps the source number unchanged. A type below but not
                     ' here never gets OldLinkID and so always returns Nothing.
@@ -120,8 +118,7 @@ Partial Public Class Layout
                             OldLinkID = copyVal.VALUENUMBER
                         End If
                     End If
-                    ' .NumType was just copied from copyVal, so this switches on the source type.
-                    Select Case .NumType
+                    Select Case copyVal.NumType
                         Case ValueTypes.vtField
                             ' A source ID of 0 is never searched and ends in Nothing.
                             If LinkedRow Is Nothing AndAlso OldLinkID <> 0 Then
@@ -225,8 +222,11 @@ Partial Public Class Layout
                             Else
                                 Return Nothing
                             End If
+                        Case Else
+                            .VALUENUMBER = copyVal.VALUENUMBER
                     End Select
                 End If
+                .NumType = copyVal.NumType
                 ' TextType is set before the text so that TextObject on the target applies the
                 ' copied type.
                 .TextType = copyVal.TextType

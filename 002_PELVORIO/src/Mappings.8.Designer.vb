@@ -291,15 +291,13 @@ Partial Public Class Mappings
                     .VALUETYPE = copyVal.VALUETYPE
                 End If
                 If copyVal.HasNumericValue Then
-                    .NumType = copyVal.NumType
-                    .VALUENUMBER = copyVal.VALUENUMBER
                     If copyVal.NumType = ValueTypes.vtField OrElse copyVal.NumType = ValueTypes.vtFormat OrElse copyVal.NumType = ValueTypes.vtLayout OrElse copyVal.NumType = ValueTypes.vtMappingSet OrElse copyVal.NumType = ValueTypes.vtProp OrElse copyVal.NumType = ValueTypes.vtRec OrElse copyVal.NumType = ValueTypes.vtReport OrElse copyVal.NumType = ValueTypes.vtScriptItem OrElse copyVal.NumType = ValueTypes.vtTableField OrElse copyVal.NumType = ValueTypes.vtTableLayout OrElse copyVal.NumType = ValueTypes.vtCodeLib Then
                         valRow = TBGlobals.GetAddLikeObject(SITEID, copyVal.VALUENUMBER)
                         If valRow Is Nothing Then
                             AddExtra = copyVal.VALUENUMBER
                         End If
                     End If
-                    Select Case .NumType
+                    Select Case copyVal.NumType
                         Case ValueTypes.vtField
                             If valRow Is Nothing AndAlso AddExtra <> 0 Then valRow = mapDS.TBLayout.FIELD.FindByID(AddExtra)
                             If valRow IsNot Nothing Then
@@ -363,7 +361,10 @@ Partial Public Class Mappings
                             Else
                                 Return Nothing
                             End If
+                        Case Else
+                            .VALUENUMBER = copyVal.VALUENUMBER
                     End Select
+                    .NumType = copyVal.NumType
                 End If
                 If copyVal.HasTextValue Then
                     .TextType = copyVal.TextType

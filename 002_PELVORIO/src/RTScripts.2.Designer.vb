@@ -389,9 +389,7 @@ Partial Public Class RTScripts
                     .VALUEORDER = copyVal.VALUEORDER
                     .VALUETYPE = copyVal.VALUETYPE
                 End If
-                .NumType = copyVal.NumType
                 If copyVal.HasNumericValue Then
-                    .VALUENUMBER = copyVal.VALUENUMBER
                     If copyVal.NumType = TBGlobals.ValueTypes.vtField _
                                 OrElse copyVal.NumType = TBGlobals.ValueTypes.vtFormat _
                                 OrElse copyVal.NumType = TBGlobals.ValueTypes.vtLayout _
@@ -408,7 +406,7 @@ Partial Public Class RTScripts
                             LookupID = copyVal.VALUENUMBER
                         End If
                     End If
-                    Select Case .NumType
+                    Select Case copyVal.NumType
                         Case TBGlobals.ValueTypes.vtField
                             If LikeObject Is Nothing AndAlso LookupID <> 0D Then
                                 LikeObject = ds.TBLayout.FIELD.FindByID(LookupID)
@@ -508,8 +506,11 @@ Partial Public Class RTScripts
                             Else
                                 Return Nothing
                             End If
+                        Case Else
+                            .VALUENUMBER = copyVal.VALUENUMBER
                     End Select
                 End If
+                .NumType = copyVal.NumType
                 .TextType = copyVal.TextType
                 If copyVal.HasTextValue Then
                     If copyVal.TextType = TBGlobals.ValueTypes.vtProtected Then

@@ -45,9 +45,7 @@ Partial Public Class UserTables
                     .VALUEORDER = [copyVal].VALUEORDER
                     .VALUETYPE = [copyVal].VALUETYPE
                 End If
-                .NumType = [copyVal].NumType
                 If ([copyVal].HasNumericValue) Then
-                    .VALUENUMBER = [copyVal].VALUENUMBER
                     ' These types keep the ID of another row in VALUENUMBER, so the number cannot
                     ' simply be copied across.
                     If ([copyVal].NumType = ValueTypes.vtField OrElse
@@ -71,7 +69,7 @@ Partial Public Class UserTables
                     End If
                     ' Each case prefers the object from GetAddLikeObject. Failing that, it looks
                     ' up the original ID in the matching table of this dataset.
-                    Select Case [newObj].NumType
+                    Select Case [copyVal].NumType
                         Case ValueTypes.vtField
                             If ((CObj([refObj]) Is Nothing) AndAlso
                                 ([newId] <> CDec(0))) Then
@@ -174,8 +172,11 @@ Partial Public Class UserTables
                                 ' Can't Add - no matching format even though type was vtformat...
                                 Return Nothing
                             End If
+                        Case Else
+                            [newObj].VALUENUMBER = [copyVal].VALUENUMBER
                     End Select
                 End If
+                .NumType = [copyVal].NumType
                 ' TextType is set before any text is written. The setter's re-save then acts on
                 ' the old text, and the text assigned next is stored under the copied type.
                 .TextType = CType([copyVal].TextType,ValueTypes)
