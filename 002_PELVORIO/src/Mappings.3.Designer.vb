@@ -206,7 +206,7 @@ Partial Public Class Mappings
                     End If
                 End If
                 
-                mapVALUERows = Me.Select(q)
+                If q IsNot Nothing Then mapVALUERows = Me.Select(q) Else mapVALUERows = result
             Else
                 mapVALUERows = result
             End If

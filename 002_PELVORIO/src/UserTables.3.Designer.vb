@@ -83,7 +83,7 @@ Partial Public Class UserTables
                         sFilt = String.Format(StringTable.NumValueFilter(), CType(dv.Item(0).Row,TABLEVALUERow).SITEID, 16777216, CInt(NumType), Value)
                     End If
                 End If
-                Return CType(Me.Select(sFilt),TABLEVALUERow())
+                If (Not (sFilt) Is Nothing) Then Return CType(Me.Select(sFilt),TABLEVALUERow())
                 
             End If
             Return FoundRows
