@@ -33,12 +33,12 @@ Imports System.Runtime.Serialization.Formatters.Binary
             If LargeData Then
                 Dim Filename = My.Computer.FileSystem.GetTempFileName
                 Try
-                    Dim wrfile = My.Computer.FileSystem.GetFileInfo(Filename).OpenWrite
-                    Dim formatter As New BinaryFormatter
-                    formatter.Serialize(wrfile, Data)
-                    wrfile.Close()
+                    Using wrfile = My.Computer.FileSystem.GetFileInfo(Filename).OpenWrite
+                        Dim formatter As New BinaryFormatter
+                        formatter.Serialize(wrfile, Data)
+                        wrfile.Close()
+                    End Using
                     Return My.Computer.FileSystem.ReadAllBytes(Filename)
-                Catch ex As Exception
                 Finally
                     ' Runs on success and failure alike, so the temp file never outlives the call.
                     If My.Computer.FileSystem.FileExists(Filename) Then
