@@ -34,6 +34,7 @@ Public NotInheritable Class frmSplash
         'Horizontal line
         Dim MiddleY As Integer = CInt(lblIntegrating.Top + lblIntegrating.Height / 2)
         e.Graphics.DrawLine(Pen, 0, MiddleY, Me.ClientSize.Width, MiddleY)
+        Pen.Dispose()
 
     End Sub
 
