@@ -220,13 +220,15 @@ Partial Public Class RTScripts
 			Dim ds As RTScripts = Table.DataSet
 			Dim newOp As RUNTIMESCRIPTOPRow = ds.RUNTIMESCRIPTOP.NewRUNTIMESCRIPTOPRow
 
+			' An op gets its properties when its settings are first read, so a source op whose
+			' settings were never read gets them here, before they are copied.
+			If Op.Properties Is Nothing Then Op.MakeProperties()
+
 			With newOp
 				.SITEID = SITEID
 				.ID = 0
 				.Operation = Op.Operation
 				.MakePropertiesLike(Op.Properties)
-				' With no source properties, the new op keeps only what MakePropertiesLike
-				' created.
 				If Not Op.Properties Is Nothing Then
 					For Each rtv In Op.Properties.Values(True)
 						.Properties.AddValueLike(rtv)

@@ -197,6 +197,12 @@ Public Class RTScriptsTests
         Assert.Equal("load", NewLoad._ALIAS)
         Assert.Same(Items(0), NewLoad.ScriptItemFrom)
         Assert.Equal(2, Scripts.RUNTIMESCRIPTGROUP.Count)
+
+        ' A map op whose settings were never touched has no properties of its own yet.
+        Dim Bare = Second.AddScriptOp(TBGlobals.RTScriptItemOps.Map)
+        Assert.Null(Bare.Properties)
+        Dim BareCopy = First.AddScriptOpLike(Bare, Site.TBLayout, Site.TBMappings, Site.TBUserTables, Nothing, Site.TBCodeLib)
+        Assert.Equal(TBGlobals.RTScriptItemOps.Map, BareCopy.Operation)
     End Sub
 
 End Class
