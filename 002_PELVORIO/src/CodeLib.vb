@@ -887,7 +887,7 @@ Public Class CodeLib
 
                 If pos <> -1 Then
 
-                    pos += 13
+                    pos += 12
 
                     ' The old name runs from pos up to the next space, '{', LF or CR. If none of
                     ' these follows, nothing is renamed.

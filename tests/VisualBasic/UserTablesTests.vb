@@ -106,6 +106,8 @@ Public Class UserTablesTests
         Assert.NotEqual(Code.NAME, Copy.NAME)
         Assert.True(Copy.IsLIBIDNull())
         Assert.Equal(Code.SourceCode, Copy.SourceCode)
+        Dim Pkg As CodeLib.CODELIBRARYRow = Site.TBCodeLib.AddSourceCode(13D, "Pkg", "Class ELM_PACKAGE.Old" & vbLf)
+        Assert.Equal("Class ELM_PACKAGE." & Pkg.SourceName() & vbLf, Pkg.SourceCode)
     End Sub
 
     <Fact>
