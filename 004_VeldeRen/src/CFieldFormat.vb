@@ -304,9 +304,11 @@ Public Class CFieldFormat
 
             ' Add Negative
             If bNegative AndAlso (rc <> "") Then
-                ' When the text already fills the field, the sign replaces the first character
+                ' When the text already fills the field, the sign replaces a leading zero
                 ' instead of lengthening it. Example: "01:30" with Length 5 becomes "-1:30".
+                ' Without a leading zero there is no room for the sign, e.g. "12:30".
                 If rc.Length >= Length Then
+                    If rc(0) <> "0"c Then Throw New Exception("Field Overflow")
                     rc = "-" & rc.Substring(1)
                 Else
                     rc = "-" & rc

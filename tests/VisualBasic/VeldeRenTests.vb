@@ -24,10 +24,12 @@ Public Class VeldeRenTests
         Assert.Equal("00123:15", F.ToString("{ZFILL}{TOTHOURS}:{MINS}", DT.TimeSpan, 8, 0, Span))
         Assert.Equal(Of Object)(Span, RoundTrip("{ZFILL}{TOTHOURS}:{MINS}", DT.TimeSpan, 8, 0, Span))
         Assert.Equal(Of Object)(Span.Negate(), RoundTrip("{DAYS}.{HOURS}{MINS}", DT.TimeSpan, 8, 0, Span.Negate()))
+        Assert.Equal("-1:30", F.ToString("{HOURS}:{MINS}", DT.TimeSpan, 5, 0, New TimeSpan(-1, -30, 0)))
         Assert.Equal("Y  ", F.ToString("Y;N", DT.Boolean, 3, 0, True))
         Assert.Equal(Of Object)(CStr(False), RoundTrip("Y;N", DT.Boolean, 3, 0, False))
         Assert.Equal(CStr(True), F.FromString("Y;", DT.Boolean, 1, "X"))
         Assert.Equal(CStr(False), F.FromString(";N", DT.Boolean, 1, "X"))
+        Assert.Equal(Of Object)(CStr(True), RoundTrip(";N", DT.Boolean, 3, 0, True))
     End Sub
 
     <Fact>
@@ -44,6 +46,7 @@ Public Class VeldeRenTests
     Public Sub OverflowAndUnsupportedTokensThrow()
         Assert.Throws(Of Exception)(Function() F.ToString("00", DT.Integer, 2, 0, 123))
         Assert.Throws(Of Exception)(Function() F.ToString("0.00", DT.Decimal, 3, 2, 1.5D))
+        Assert.Throws(Of Exception)(Function() F.ToString("{HOURS}:{MINS}", DT.TimeSpan, 5, 0, New TimeSpan(-12, -30, 0)))
         Assert.Throws(Of Exception)(Function() F.ToString("{PACKDEC}000", DT.Decimal, 3, 0, 1D))
         Assert.Throws(Of Exception)(Function() F.FromString("{XYZ}000", DT.Integer, 3, "1"))
         Assert.Throws(Of Exception)(Function() F.FromString("Y;N", DT.Boolean, 1, "X"))
