@@ -160,6 +160,7 @@ Public Class frmMain
                 Environment.ExitCode = m_RunInfo.ERRORLEVEL
             Else
                 TBWinEventLog.WriteEntry(ErrMsg, EventLogEntryType.Error)
+                Environment.ExitCode = ex.Severity
             End If
             StatusMsg.Text = "Error while running Script"
 
